@@ -1,0 +1,134 @@
+Public Class DLDebugConsole
+
+    Public Event AskToGoInvisible()
+
+    Private _IncludeDate As Boolean = False 'if true write the date along w/ the log message
+
+#Region "Properties"
+
+    Public Property loggerObject As GalteZa.DLLogger
+        Get
+            Return Me.MyLoggerObject
+        End Get
+        Set(value As GalteZa.DLLogger)
+            Me.MyLoggerObject = value 'assign to private var
+        End Set
+    End Property
+
+    Private Function IsDarkBackground() As Boolean
+        'check brightness of background, < 0.5 counts as dark
+        Dim pBackColor As Color
+        Dim pBrightness As Single
+        pBackColor = Me.ConsoleBackColor
+        pBrightness = pBackColor.GetBrightness
+        ' GetBrightness ranges from 0 (black) to 1 (white).
+        If pBrightness < 0.5 Then
+            Return True
+        Else
+            Return False
+        End If
+
+
+    End Function
+
+
+    Public Property ConsoleBackColor As Color
+        Get
+
+            Return Me.RichTextBox1.BackColor
+        End Get
+        Set(value As Color)
+            Me.RichTextBox1.BackColor = value
+
+
+        End Set
+
+    End Property
+    Public Property IncludeDate As Boolean
+        Get
+            Return Me._IncludeDate
+        End Get
+        Set(value As Boolean)
+            Me._IncludeDate = value
+        End Set
+    End Property
+
+
+    ''' <summary>
+    ''' Because this field is WithEvents, assigning a logger through loggerObject hooks its
+    ''' LogWriteEvent, and assigning Nothing unhooks it.
+    ''' </summary>
+    Private WithEvents MyLoggerObject As GalteZa.DLLogger
+
+#End Region
+
+
+    Public Sub test()
+        Me.RichTextBox1.SelectionColor = Color.Blue
+        Me.RichTextBox1.AppendText("Hello ")
+        Me.RichTextBox1.SelectionColor = Color.Red
+        Me.RichTextBox1.AppendText("World")
+    End Sub
+
+    Private Sub Button1_Click(sender As Object, e As EventArgs)
+        test()
+    End Sub
+
+    Public Delegate Sub MyLoggerWriteToLog(ByVal LogMessage As String, ByVal LogSeverity As GalteZa.DLLogger.LogSeverity_Enum)
+
+    'when the logger raises an event, try to write the line to the output console
+    Private Sub MyLoggerObject_LogWriteEvent(ByVal LogMessage As String, ByVal LogSeverity As GalteZa.DLLogger.LogSeverity_Enum) Handles MyLoggerObject.LogWriteEvent
+        Try
+            If Me.InvokeRequired = False Then
+                If Me.MyLoggerObject IsNot Nothing Then
+
+                    ' The colour must be set before AppendText so the new text takes it. The
+                    ' colour choice depends on whether the background is dark.
+                    Me.RichTextBox1.SelectionColor = MyLogger.GetColorBySeverity(LogSeverity, Me.IsDarkBackground)
+                    If Me.IncludeDate = True Then
+
+                        LogMessage = "[" & Now.ToString & "] " & LogMessage
+
+                    End If
+                    Me.RichTextBox1.AppendText(LogMessage & vbCrLf)
+                    ' Putting the caret at the end keeps each later append, and its colour, after
+                    ' the existing text.
+                    Me.RichTextBox1.SelectionStart = Me.RichTextBox1.TextLength
+
+                End If
+            Else
+                ' Logger events may arrive on a worker thread. Invoke re-enters this handler on
+                ' the UI thread and blocks the caller until the line is written.
+                Me.Invoke(New MyLoggerWriteToLog(AddressOf MyLoggerObject_LogWriteEvent), LogMessage, LogSeverity)
+
+            End If
+
+        Catch ex As Exception
+            ' Errors only go to the console, so a failed write never throws back into the logger.
+            Console.WriteLine("DLDebugConsole Error: " & ex.Message)
+        End Try
+
+    End Sub
+
+    Private Sub cMenuClear_Click(sender As Object, e As EventArgs) Handles cMenuClear.Click
+        Me.RichTextBox1.Clear()
+    End Sub
+
+    Private Sub cMenuCopy_Click(sender As Object, e As EventArgs) Handles cMenuCopy.Click
+        'add selected text to the clipboard
+        Try
+            ' With nothing selected, SelectedText is empty, which SetText rejects. The catch
+            ' absorbs that.
+            Clipboard.SetText(Me.RichTextBox1.SelectedText, TextDataFormat.Text)
+        Catch ex As Exception
+            Console.WriteLine("DLDebugConsole Error: " & ex.Message)
+
+        End Try
+    End Sub
+
+    Private Sub MakeMeInvisibleToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles MakeMeInvisibleToolStripMenuItem.Click
+        ' The control does not hide itself; the host decides.
+        RaiseEvent AskToGoInvisible() 'fire off event to ask the host to remove us from screen
+    End Sub
+
+End Class

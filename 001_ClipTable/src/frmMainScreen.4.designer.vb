@@ -1,0 +1,52 @@
+Partial Class frmMainScreen
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents lblSummaryCreate As LinkLabel
+    Friend WithEvents Label9 As Label
+    Friend WithEvents lblSummaryTableName As LinkLabel
+    Friend WithEvents Label10 As Label
+    Friend WithEvents lblSummaryServer As LinkLabel
+    Friend WithEvents Label11 As Label
+    Friend WithEvents lblSummaryRows As LinkLabel
+    Friend WithEvents Label12 As Label
+    Friend WithEvents Label13 As Label
+    Friend WithEvents lblSummaryDatabase As LinkLabel
+    Friend WithEvents Label14 As Label
+    Friend WithEvents lblSummaryDataSize As LinkLabel
+    Friend WithEvents btnCancelClipboardImport As DLAlphaButton
+    Friend WithEvents btnCancelCreateTable As DLAlphaButton
+    Friend WithEvents btnGoGoGo_Options As DLAlphaButton
+    Friend WithEvents cMenuExecuteOptions As ContextMenuStrip
+    Friend WithEvents GenerateINSERTStatementsOnlyToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents GenerateBULKINSERTStatementToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents Label15 As Label
+    Friend WithEvents FlowLayoutPanel1 As FlowLayoutPanel
+    Friend WithEvents GenerateBCPINCommandToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ConvertSelectedColumnToStringToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents lblBetaExpiredMessage As Label
+    Friend WithEvents cMenuRepositoryExtender As ContextMenuStrip
+    Friend WithEvents ThisIsClipTableToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents OneWithImageToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents OneWithSubMenuToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents TheSubMenuToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents AndAnotherSubMenuToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents chkIgnoreSerialDelimiterAppearance As CheckBox
+    Friend WithEvents DlAlphaButton1 As DLAlphaButton
+    Friend WithEvents TimerFadeInEffect As Timer
+    Friend WithEvents TimerContactUsFadeIn As Timer
+    Friend WithEvents TimerTipsScroll As Timer
+    Friend WithEvents btnShowImportLog As DLAlphaButton
+    Friend WithEvents PanelProcessLog As Panel
+    Friend WithEvents DLProcessLogConsole As DLDebugConsole
+    Friend WithEvents LoadingCircle1 As MRG.Controls.UI.LoadingCircle
+    Friend WithEvents TimerDelayedProgressBarEffect As Timer
+    Friend WithEvents btnHelpRepository As DLAlphaButton
+    Friend WithEvents chkAutomaticallyDetectJSONString As CheckBox
+    Friend WithEvents chkOptimizeColumnDataTypes As CheckBox
+    Friend WithEvents lblImport As Label
+    Friend WithEvents btnImportFileContextMenu As DLAlphaButton
+    Friend WithEvents btnImportFile As DLAlphaButton
+    Friend WithEvents Label1 As Label
+    Friend WithEvents txtManualRowDelimiterHex As TextBox
+    Friend WithEvents txtManualRowDelimiter As TextBox
+End Class

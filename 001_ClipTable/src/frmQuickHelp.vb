@@ -1,0 +1,29 @@
+Public Class frmQuickHelp
+
+    ''' <summary>
+    ''' The value needs a leading backslash, because it is appended to the startup folder without a
+    ''' separator.
+    ''' </summary>
+    Private _StartupObject As String = "\html\ClipTableIntro.htm"
+
+    Public Sub ShowContent()
+
+        Dim TempString As String = Application.StartupPath + StartupObject
+        WebBrowser1.Url = New Uri(TempString)
+    End Sub
+
+    Public Property StartupObject() As String
+        Get
+            Return _StartupObject
+        End Get
+        Set(ByVal Value As String)
+            ' Setting the value navigates at once, even before the form loads.
+            _StartupObject = Value
+            ShowContent()
+        End Set
+    End Property
+
+    Private Sub frmHelpScreen_Load(sender As System.Object, e As System.EventArgs) Handles Me.Load
+        ShowContent()
+    End Sub
+End Class
