@@ -11,7 +11,6 @@ Imports UCRepository.GalteZaRepository.Repository.DLRepositoryCollection
 Partial Public Class frmMainScreen
     Inherits System.Windows.Forms.Form
 
-    Private WithEvents ClipTableCore As ClipTableCore
     Public WithEvents fRepository As UCRepository.frmRepositoryMain
     Private WithEvents BetaPop As DLPopup
     Private WithEvents fAbout As System.Windows.Forms.Form
@@ -70,9 +69,13 @@ Partial Public Class frmMainScreen
 
             Dim startFile As String = helpLocation
 
-            ' If helpLocation is Nothing or not an absolute URI, New Uri throws. The rest of this
-            ' Try block, including startup parameters, tips and auto-connect, is then skipped.
-            WebBrowser1.Url = New Uri(startFile)
+            ' A bad helpLocation, or a WebBrowser with no engine (Mono), is reported here, so the
+            ' startup parameters, tips and auto-connect below still run.
+            Try
+                WebBrowser1.Url = New Uri(startFile)
+            Catch ex As Exception
+                ReportError(ex, "WebBrowser1", DLLogger.LogSeverity_Enum.Warning)
+            End Try
 
             EnableDisableWizardKeys(TabControl1)
 
@@ -88,9 +91,9 @@ Partial Public Class frmMainScreen
 
                 Dim AutoServer As IRepositoryServer = GetAutoConnectServerAddress()
 
-                ' An auto-connect server with no address means no connection is attempted at
-                ' startup.
-                If Not AutoServer.serverAddress Is Nothing Then
+                ' No auto-connect server, or one with no address, means no connection is
+                ' attempted at startup.
+                If AutoServer IsNot Nothing AndAlso AutoServer.serverAddress IsNot Nothing Then
 
                     f_RepositoryItemSelected(RepositoryType_Enum.Server, AutoServer, Nothing)
 

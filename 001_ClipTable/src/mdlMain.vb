@@ -227,7 +227,7 @@ Module mdlMain
 
     Sub Main()
         Dim frm As New frmMainScreen
-        frm.Show()
+        Application.Run(frm)
     End Sub
 
 End Module
