@@ -257,6 +257,43 @@ Namespace ICSharpCode.TextEditor
                 Return _textArea.Caret
             End Get
         End Property
+
+        Public ReadOnly Property SelectionManager() As SelectionManager
+            Get
+                Return New SelectionManager(_document)
+            End Get
+        End Property
+    End Class
+
+    ''' <summary>A place in the text: column and line, both from 0.</summary>
+    Public Structure TextLocation
+        Public Column As Integer
+        Public Line As Integer
+
+        Public Sub New(ByVal column As Integer, ByVal line As Integer)
+            Me.Column = column
+            Me.Line = line
+        End Sub
+    End Structure
+
+    ''' <summary>Selects a range of the text box between two places.</summary>
+    Public Class SelectionManager
+        Private ReadOnly _document As Doc.TextDocument
+
+        Friend Sub New(ByVal document As Doc.TextDocument)
+            _document = document
+        End Sub
+
+        Public Sub SetSelection(ByVal startPosition As TextLocation, ByVal endPosition As TextLocation)
+            Dim first As Integer = _document.PositionToOffset(startPosition)
+            _document.Box.Select(first, _document.PositionToOffset(endPosition) - first)
+        End Sub
+
+        Public ReadOnly Property SelectedText() As String
+            Get
+                Return _document.Box.SelectedText
+            End Get
+        End Property
     End Class
 
     Public Class TextArea
@@ -502,6 +539,21 @@ Namespace ICSharpCode.TextEditor.Document
                 _strategy = value
             End Set
         End Property
+
+        Friend ReadOnly Property Box() As TextBox
+            Get
+                Return _box
+            End Get
+        End Property
+
+        Public Function OffsetToPosition(ByVal offset As Integer) As TextLocation
+            Dim line As Integer = _box.GetLineFromCharIndex(offset)
+            Return New TextLocation(offset - _box.GetFirstCharIndexFromLine(line), line)
+        End Function
+
+        Public Function PositionToOffset(ByVal p As TextLocation) As Integer
+            Return _box.GetFirstCharIndexFromLine(p.Line) + p.Column
+        End Function
 
         Friend Sub RaiseDocumentChanged()
             RaiseEvent DocumentChanged(Me, New DocumentEventArgs(Me))

@@ -12,6 +12,14 @@ Public Class DLDataGridViewExtender
 
     End Sub
 
+    ' Set by the designers; the owning form handles field sizes, colours and row numbers itself.
+    Public Property AutoExtendFieldSize As Boolean
+    Public Property ColumnColors As Dictionary(Of String, Color)
+    Public Property ColumnValueColors As Dictionary(Of String, Color)
+    Public Property Mylogger As GalteZa.DLLogger
+    Public Property ShowRowNumber As Boolean
+    Public Property WR As GalteZa.Common.DLProjectWrapper
+
     Protected Overrides Sub OnPaint(ByVal e As System.Windows.Forms.PaintEventArgs)
         MyBase.OnPaint(e)
     End Sub
@@ -166,3 +174,8 @@ Public Class DLDataGridViewExtender
         End Try
     End Sub
 End Class
+
+' ClipTable's GalteZaUC.UserControls.DLDataGridViewExtender is this grid.
+Namespace Global.GalteZaUC.UserControls
+    Public Class DLDataGridViewExtender : Inherits Global.ClipTable.DLDataGridViewExtender : End Class
+End Namespace

@@ -59,6 +59,39 @@ Public Class DLDebugConsole
     ''' LogWriteEvent, and assigning Nothing unhooks it.
     ''' </summary>
     Private WithEvents MyLoggerObject As GalteZa.DLLogger
+    Private WithEvents MyLoggerExtra1 As GalteZa.DLLogger
+    Private WithEvents MyLoggerExtra2 As GalteZa.DLLogger
+
+    ''' <summary>Two more loggers whose lines the console also shows.</summary>
+    Public Property loggerObjectExtra1 As GalteZa.DLLogger
+        Get
+            Return MyLoggerExtra1
+        End Get
+        Set(value As GalteZa.DLLogger)
+            MyLoggerExtra1 = value
+        End Set
+    End Property
+
+    Public Property loggerObjectExtra2 As GalteZa.DLLogger
+        Get
+            Return MyLoggerExtra2
+        End Get
+        Set(value As GalteZa.DLLogger)
+            MyLoggerExtra2 = value
+        End Set
+    End Property
+
+    ''' <summary>The oldest lines are dropped beyond this many; 0 keeps all.</summary>
+    Public Property MaximumLines As Integer = 100000
+    ''' <summary>Keeps the newest line in view.</summary>
+    Public Property ScrollEnabled As Boolean = True
+    ''' <summary>
+    ''' The severities shown, one bit each: bit n (value 2^n) for severity n, so 30 shows Verbose (1)
+    ''' to Error (4) and the default 62 adds Custom (5).
+    ''' </summary>
+    Public Property SeverityOutput As Integer = 62
+    ''' <summary>Name of the pipe the designers give the console; nothing here opens it.</summary>
+    Public Property PipeName As String
 
 #End Region
 
@@ -77,10 +110,11 @@ Public Class DLDebugConsole
     Public Delegate Sub MyLoggerWriteToLog(ByVal LogMessage As String, ByVal LogSeverity As GalteZa.DLLogger.LogSeverity_Enum)
 
     'when the logger raises an event, try to write the line to the output console
-    Private Sub MyLoggerObject_LogWriteEvent(ByVal LogMessage As String, ByVal LogSeverity As GalteZa.DLLogger.LogSeverity_Enum) Handles MyLoggerObject.LogWriteEvent
+    Private Sub MyLoggerObject_LogWriteEvent(ByVal LogMessage As String, ByVal LogSeverity As GalteZa.DLLogger.LogSeverity_Enum) Handles MyLoggerObject.LogWriteEvent, MyLoggerExtra1.LogWriteEvent, MyLoggerExtra2.LogWriteEvent
         Try
+            If LogSeverity < 0 OrElse LogSeverity > 30 OrElse (SeverityOutput And (1 << LogSeverity)) = 0 Then Return
             If Me.InvokeRequired = False Then
-                If Me.MyLoggerObject IsNot Nothing Then
+                If Me.MyLoggerObject IsNot Nothing OrElse MyLoggerExtra1 IsNot Nothing OrElse MyLoggerExtra2 IsNot Nothing Then
 
                     ' The colour must be set before AppendText so the new text takes it. The
                     ' colour choice depends on whether the background is dark.
@@ -94,6 +128,8 @@ Public Class DLDebugConsole
                     ' Putting the caret at the end keeps each later append, and its colour, after
                     ' the existing text.
                     Me.RichTextBox1.SelectionStart = Me.RichTextBox1.TextLength
+                    TrimLines()
+                    If ScrollEnabled Then Me.RichTextBox1.ScrollToCaret()
 
                 End If
             Else
@@ -108,6 +144,16 @@ Public Class DLDebugConsole
             Console.WriteLine("DLDebugConsole Error: " & ex.Message)
         End Try
 
+    End Sub
+
+    Private Sub TrimLines()
+        Dim extra As Integer = Me.RichTextBox1.Lines.Length - 1 - MaximumLines
+        If MaximumLines <= 0 OrElse extra <= 0 Then Return
+        Me.RichTextBox1.ReadOnly = False
+        Me.RichTextBox1.Select(0, Me.RichTextBox1.GetFirstCharIndexFromLine(extra))
+        Me.RichTextBox1.SelectedText = ""
+        Me.RichTextBox1.ReadOnly = True
+        Me.RichTextBox1.SelectionStart = Me.RichTextBox1.TextLength
     End Sub
 
     Private Sub cMenuClear_Click(sender As Object, e As EventArgs) Handles cMenuClear.Click

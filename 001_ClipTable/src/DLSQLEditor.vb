@@ -5,9 +5,27 @@ Public Class DLSQLEditor
     Private _LastException As Exception
     Private Sub ReportError(ByVal ex As Exception, Optional ByVal sExtra As String = "")
         Try
-
+            _LastException = ex
+            WriteDebug("DLSQLEditor: " & sExtra & ex.Message, "DLSQLEditor", GalteZa.DLLogger.LogSeverity_Enum.Warning)
         Catch
         End Try
+    End Sub
+
+    ''' <summary>The editor's text.</summary>
+    <System.ComponentModel.Browsable(True), System.ComponentModel.DesignerSerializationVisibility(System.ComponentModel.DesignerSerializationVisibility.Visible)>
+    Public Overrides Property Text() As String
+        Get
+            Return SQLText.Text
+        End Get
+        Set(ByVal value As String)
+            SQLText.Text = value
+            SQLText.Refresh()
+        End Set
+    End Property
+
+    ''' <summary>Names the highlighting of the text (for example "SQL"); "" shows plain text.</summary>
+    Public Sub SetHighlighting(ByVal name As String)
+        SQLText.SetHighlighting(name)
     End Sub
 
     ''------------------------------------
@@ -43,6 +61,17 @@ Public Class DLSQLEditor
     End Property
 
     Private _ToolbarVisible As Boolean
+
+    Public Property BackgroundColor() As Color
+        Get
+            Return SQLText.BackColor
+        End Get
+        Set(ByVal value As Color)
+            SQLText.BackColor = value
+        End Set
+    End Property
+
+    Public Property HighlightButtonVisible() As Boolean
 
     Private _ToolbarHighColor As Color = Color.White
     Public Property ToolbarHighColor() As Color
@@ -166,6 +195,8 @@ Public Class DLSQLEditor
                 SQLText.Font = New Font(SQLText.Font.Name, _
                 fPart, SQLText.Font.Style, SQLText.Font.Unit)
             Next
+            ' The float steps can stop short of the target, so the last size is set exactly.
+            SQLText.Font = New Font(SQLText.Font.Name, fCurFont, SQLText.Font.Style, SQLText.Font.Unit)
         Else
             SQLText.Font = New Font(SQLText.Font.Name, _
             fCurFont, SQLText.Font.Style, SQLText.Font.Unit)
@@ -287,25 +318,40 @@ Public Class DLSQLEditor
 
 
 #End Region
-    Private Function _SearchText(ByVal sText As String) As Integer
+    ''' <summary>
+    ''' Finds sText (ignoring case) after the caret, or before it when bBackward, wrapping round the
+    ''' end; selects and shows the match and returns its offset, or -1 when the text has none.
+    ''' </summary>
+    Public Function _SearchText(ByVal sText As String, Optional ByVal bBackward As Boolean = False) As Integer
+        Dim sAllText As String = SQLText.Document.TextContent
+        If sText = "" OrElse sAllText = "" Then Return -1
+        Dim iCaret As Integer = SQLText.ActiveTextAreaControl.Caret.Offset
         Dim iFound As Integer
-        Dim iLength As Integer = 0
-        iFound = 0
-        Dim sAllText As String
-        With SQLText
-            sAllText = .Document.TextContent
-            iLength = InStr(sAllText, sText)
-            If iLength > 0 Then
-                iFound = iFound + 1
-            End If
-        End With
+        If bBackward Then
+            iFound = If(iCaret > 0, sAllText.LastIndexOf(sText, iCaret - 1, StringComparison.OrdinalIgnoreCase), -1)
+            If iFound < 0 Then iFound = sAllText.LastIndexOf(sText, StringComparison.OrdinalIgnoreCase)
+        Else
+            iFound = sAllText.IndexOf(sText, Math.Min(iCaret + 1, sAllText.Length), StringComparison.OrdinalIgnoreCase)
+            If iFound < 0 Then iFound = sAllText.IndexOf(sText, StringComparison.OrdinalIgnoreCase)
+        End If
+        If iFound >= 0 Then
+            With SQLText.ActiveTextAreaControl
+                .Caret.Offset = iFound
+                .Caret.UpdateCaretPosition()
+                .SelectionManager.SetSelection(SQLText.Document.OffsetToPosition(iFound), SQLText.Document.OffsetToPosition(iFound + sText.Length))
+            End With
+        End If
         Return iFound
     End Function
 
-    Private Sub btnNavNext_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnNavNext.Click
+    Private Sub btnNavNext_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnNavNext.Click, btnNavPrev.Click
         If txtSearch.Text <> "" Then
-            _SearchText(txtSearch.Text)
+            _SearchText(txtSearch.Text, sender Is btnNavPrev)
         End If
+    End Sub
+
+    Private Sub txtSearch_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles txtSearch.KeyDown
+        If e.KeyCode = Keys.Enter Then btnNavNext_Click(btnNavNext, e)
     End Sub
 
     Private Sub DoEditAction(ByVal txtControl As ICSharpCode.TextEditor.TextEditorControl, _

@@ -1,4 +1,4 @@
-Imports GalteZa
+Imports ClipTable.GalteZa
 Imports Ascend
 
 Partial Class __Form3

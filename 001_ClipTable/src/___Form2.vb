@@ -1,13 +1,13 @@
 Imports DLCoreEngine
-Imports GalteZa.SQLLibConnectionSettings
+Imports ClipTable.GalteZa.SQLLibConnectionSettings
 
 Public Class ___Form2
 
     Public Sub New()
         InitializeComponent()
-        ' The intro page is read from the Html folder beside the executable; if it is missing,
+        ' The intro page is read from the html folder beside the executable; if it is missing,
         ' ReadAllText throws and the form cannot be constructed.
-        Dim introHtml As String = System.IO.File.ReadAllText(Application.StartupPath & "\Html\ClipTableIntro.htm")
+        Dim introHtml As String = System.IO.File.ReadAllText(Application.StartupPath & "\html\ClipTableIntro.htm")
         HtmlPanel1.Text = introHtml
     End Sub
 
@@ -21,6 +21,7 @@ Public Class ___Form2
     End Sub
 
     Private Sub _DWMHandleLoad()
+        If Environment.OSVersion.Platform <> PlatformID.Win32NT Then Return ' dwmapi exists on Windows only
         ' The frame is extended only while composition is on, since extending it without
         ' composition has no glass to show.
         If DWM.DwmIsCompositionEnabled() Then
@@ -34,8 +35,8 @@ Public Class ___Form2
             ' Me.Handle already exists during Load, so this call does not create the window early.
             DWM.DwmExtendFrameIntoClientArea(Me.Handle, margins)
             Dim options As New DWM.WTA_OPTIONS()
-            options.Flags = DWM.WTNCA_NODRAWCAPTION & DWM.WTNCA_NODRAWICON
-            options.Mask = DWM.WTNCA_NODRAWCAPTION & DWM.WTNCA_NODRAWICON
+            options.Flags = DWM.WTNCA_NODRAWCAPTION Or DWM.WTNCA_NODRAWICON
+            options.Mask = DWM.WTNCA_NODRAWCAPTION Or DWM.WTNCA_NODRAWICON
         End If
     End Sub
 
@@ -45,6 +46,8 @@ Public Class ___Form2
 
 End Class
 
+' btnDebug opens this form as Form2.
+Public Class Form2 : Inherits ___Form2 : End Class
 
 Public Class DWM
     '    typedef enum _WINDOWTHEMEATTRIBUTETYPE

@@ -1,8 +1,8 @@
 Imports System.Security.Cryptography.X509Certificates
 Imports ClipTable.ClipTableCore
-Imports GalteZa
-Imports GalteZa.Common.DLCommonFunctions
-Imports GalteZa.Effects
+Imports ClipTable.GalteZa
+Imports ClipTable.GalteZa.Common.DLCommonFunctions
+Imports ClipTable.GalteZa.Effects
 Imports GalteZa.Interfaces
 Imports GalteZa.Interfaces.DLGlobalInterfaces
 Imports UCRepository

@@ -1,5 +1,5 @@
 Imports System.ComponentModel
-Imports GalteZa
+Imports ClipTable.GalteZa
 Imports GalteZa.DLCoreEngine
 Imports GalteZa.DLExcel
 

@@ -1,7 +1,7 @@
 Imports System.ComponentModel
-Imports GalteZa
-Imports GalteZa.DLLogger
-Imports GalteZa.Effects
+Imports ClipTable.GalteZa
+Imports ClipTable.GalteZa.DLLogger
+Imports ClipTable.GalteZa.Effects
 Imports GalteZa.DLImporter
 Imports GalteZaUC
 Imports GalteZa.UserControls
@@ -9,7 +9,7 @@ Imports Ascend.Windows.Controls
 Imports UCRepository
 Imports UCRepositoryWrapper
 Imports GalteZa.DLCoreEngine
-Imports GalteZa.DLCoreEngineCs
+Imports ClipTable.GalteZa.DLCoreEngineCs
 
 Partial Public Class frmMainScreen
     Inherits System.Windows.Forms.Form

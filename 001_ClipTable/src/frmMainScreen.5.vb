@@ -1,4 +1,4 @@
-Imports GalteZa.Common
+Imports ClipTable.GalteZa.Common
 Imports GalteZa.ClipDataEngine
 
 Partial Public Class frmMainScreen

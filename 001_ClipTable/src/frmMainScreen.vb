@@ -1,4 +1,4 @@
-Imports GalteZa.Common
+Imports ClipTable.GalteZa.Common
 
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()>
 Partial Public Class frmMainScreen

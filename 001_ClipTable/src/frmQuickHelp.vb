@@ -9,7 +9,12 @@ Public Class frmQuickHelp
     Public Sub ShowContent()
 
         Dim TempString As String = Application.StartupPath + StartupObject
-        WebBrowser1.Url = New Uri(TempString)
+        Try
+            WebBrowser1.Url = New Uri(TempString)
+        Catch ex As Exception
+            ' Mono's WebBrowser has no engine here; the window still opens, and the page stays beside the exe.
+            ReportError(ex, "frmQuickHelp.ShowContent " & TempString, GalteZa.DLLogger.LogSeverity_Enum.Warning)
+        End Try
     End Sub
 
     Public Property StartupObject() As String

@@ -4,3 +4,6 @@
 Public Class frmSQLViewer
 
 End Class
+
+' frmAbout opens the change log in frmTextViewer, which is this viewer.
+Public Class frmTextViewer : Inherits frmSQLViewer : End Class

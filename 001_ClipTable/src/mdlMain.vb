@@ -191,7 +191,7 @@ Module mdlMain
     ''' Returns a saved server only for a "/connect" switch whose value parses as a Guid and loads a
     ''' server with an address. Every other case returns Nothing.
     ''' </summary>
-    Public Function GetAutoConnectServerAddress() As GalteZa.Interfaces.DLGlobalInterfaces.IRepositoryServer
+    Public Function GetAutoConnectServerAddress() As Global.GalteZa.Interfaces.DLGlobalInterfaces.IRepositoryServer
         Try
             Dim connectCmd As String = CF.ParseCommandLineArgs(System.Environment.GetCommandLineArgs, "/connect")
 
@@ -205,7 +205,7 @@ Module mdlMain
                     guid1 = New Guid(switchValue)
                     Dim RC As New UCRepository.UCRepository(WR.myLogger, WR.Reg)
                     RC.RepositoryItems.InitStandaloneConnection()
-                    Dim srv As GalteZa.Interfaces.DLGlobalInterfaces.IRepositoryServer = RC.RepositoryItems.serverLoad(guid1, Nothing, Nothing)
+                    Dim srv As Global.GalteZa.Interfaces.DLGlobalInterfaces.IRepositoryServer = RC.RepositoryItems.serverLoad(guid1, Nothing, Nothing)
                     ' A Nothing address is treated as an unknown guid. It is logged, and the code
                     ' falls through to Return Nothing.
                     If srv.serverAddress Is Nothing Then
@@ -213,6 +213,8 @@ Module mdlMain
                     Else
                         Return srv
                     End If
+                Else
+                    WriteDebug("Invalid auto-connect guid sent: " & switchValue, CStr(8))
                 End If
             Else
                 Return Nothing
@@ -223,6 +225,13 @@ Module mdlMain
         ' Reached when the value is not a Guid, the server is unknown, or an exception was
         ' reported.
         Return Nothing
+    End Function
+
+    ''' <summary>
+    ''' The straight-line distance between two screen locations.
+    ''' </summary>
+    Public Function LocationDistance(ByVal a As Point, ByVal b As Point) As Double
+        Return Math.Sqrt((a.X - b.X) ^ 2 + (a.Y - b.Y) ^ 2)
     End Function
 
     Sub Main()

@@ -29,6 +29,30 @@ Public Class ContactLinks
         End Set
     End Property
 
+    Public Property GradientHighColor As Color
+        Get
+            Return Me.btnWWW.GradientHighColor
+        End Get
+        Set(ByVal value As Color)
+            Me.btnWWW.GradientHighColor = value
+            Me.btnEmail.GradientHighColor = value
+            Me.btnGooglePlus.GradientHighColor = value
+            Me.btnTwitter.GradientHighColor = value
+        End Set
+    End Property
+
+    Public Property GradientLowColor As Color
+        Get
+            Return Me.btnWWW.GradientLowColor
+        End Get
+        Set(ByVal value As Color)
+            Me.btnWWW.GradientLowColor = value
+            Me.btnEmail.GradientLowColor = value
+            Me.btnGooglePlus.GradientLowColor = value
+            Me.btnTwitter.GradientLowColor = value
+        End Set
+    End Property
+
     ''' <summary>
     ''' Errors from Process.Start are only written to the console and never reach the caller.
     ''' </summary>

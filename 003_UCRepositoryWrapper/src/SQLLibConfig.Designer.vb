@@ -1,5 +1,5 @@
 <System.CodeDom.Compiler.GeneratedCodeAttribute("Microsoft.VisualStudio.Editors.SettingsDesigner.SettingsSingleFileGenerator", "10.0.0.0")> _
-Friend NotInheritable Class SQLLibConfig
+Public NotInheritable Class SQLLibConfig
     Inherits Global.System.Configuration.ApplicationSettingsBase
 
     Private Shared defaultInstance As SQLLibConfig = CType(Global.System.Configuration.ApplicationSettingsBase.Synchronized(New SQLLibConfig), SQLLibConfig)

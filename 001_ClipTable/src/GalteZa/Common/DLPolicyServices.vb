@@ -10,7 +10,7 @@ Namespace GalteZa.Common
 ''' several clocks.
 ''' </summary>
 Public Class DLPolicyServices
-    Private MyLogger As DLLogger = New DLLogger
+    Public MyLogger As DLLogger = New DLLogger
     Private MyCommon As DLCommonFunctions = New DLCommonFunctions
 
     Public Property LoggerObject() As DLLogger

@@ -1,0 +1,241 @@
+Imports System.IO
+Imports System.Threading
+Imports ClipTable.GalteZa.Common
+Imports ClipTable.GalteZa.DLCoreEngineCs.Common
+Imports Xunit
+
+Public Class DLCommonFunctionsTests
+
+    ''' <summary>A parser set up as frmMainScreen._Import sets it with the form's default options.</summary>
+    Private Shared Function NewCF() As DLCommonFunctions
+        Return New DLCommonFunctions With {.LimitInputSizeKb = 1024, .treatEmptyStringAsNull = True, .headersIncluded = True, .treatNullStringAsNull = True,
+            .TextQualifier = """", .AutomaticallyDetectXMLString = True, .AutomaticallyDetectJsonString = True, .FixedColNumberAutoCalculate = True,
+            .fixedColNumberValue = 5, .OptimizeColumnDataTypes = True}
+    End Function
+
+    Private Shared Function Parse(cf As DLCommonFunctions, text As String) As DataTable
+        Return cf.stringToDataTable(text, True, True, False, Nothing)
+    End Function
+
+    Private Shared Function Cells(dt As DataTable) As String
+        Return String.Join("/", dt.Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", r.ItemArray.Select(Function(v) If(IsDBNull(v), "~", v.ToString)))))
+    End Function
+
+    Private Shared Function Names(dt As DataTable) As String
+        Return String.Join("|", dt.Columns.Cast(Of DataColumn).Select(Function(c) c.ColumnName))
+    End Function
+
+    Private Shared Sub InSta(action As Action)
+        Dim err As Exception = Nothing
+        Dim t As New Thread(Sub()
+                                Try
+                                    action()
+                                Catch ex As Exception
+                                    err = ex
+                                End Try
+                            End Sub)
+        t.SetApartmentState(ApartmentState.STA)
+        t.Start() : t.Join()
+        If err IsNot Nothing Then Throw New Exception("STA thread failed", err)
+    End Sub
+
+    '#### one test per job, as the program calls the parser
+
+    <Fact> Public Sub J2_ClipboardTabTextAndEmptyClipboard()
+        InSta(Sub()
+                  Dim cf = NewCF()
+                  Clipboard.SetText("Name" & vbTab & "Qty" & vbCrLf & "Apple" & vbTab & "3" & vbCrLf & "Pear" & vbTab & "" & vbCrLf)
+                  Dim dt = cf.ClipboardToDataTable()
+                  Assert.Equal("Name|Qty", Names(dt))
+                  Assert.Equal("Apple|3/Pear|~", Cells(dt))
+                  Assert.Equal(GetType(Integer), dt.Columns("Qty").DataType)
+                  Assert.Equal(DLCommonFunctions.LastImportRunStatusEnum.ImportSucceeded, cf.LastImportRunStatus)
+                  Clipboard.Clear()
+                  Assert.Null(cf.ClipboardToDataTable())
+                  Assert.Equal(DLCommonFunctions.LastImportRunStatusEnum.ImportFailed, cf.LastImportRunStatus)
+              End Sub)
+    End Sub
+
+    <Fact> Public Sub J4_FileWithHeaderRow()
+        Dim f = Path.GetTempFileName()
+        File.WriteAllText(f, "id;city" & vbCrLf & "1;Oslo" & vbCrLf & "2;Rome" & vbCrLf)
+        Dim cf = NewCF()
+        Dim dt = cf.FileToDataTable(f)
+        File.Delete(f)
+        Assert.Equal("id|city", Names(dt))
+        Assert.Equal("1|Oslo/2|Rome", Cells(dt))
+        Assert.Equal(";", cf.CurrentDelimiters.Field)
+    End Sub
+
+    <Fact> Public Sub J5_DroppedCsvText()
+        Dim dt = Parse(NewCF(), "a,b" & vbLf & "x,y" & vbLf)
+        Assert.Equal("x|y", Cells(dt))
+    End Sub
+
+    <Fact> Public Sub J6_ReAnalyzeGridTable()
+        Dim cf = NewCF()
+        cf.OptimizeColumnDataTypes = False
+        Dim dt = Parse(cf, "n,d" & vbCrLf & "5,2024-01-05" & vbCrLf)
+        Assert.Equal(GetType(String), dt.Columns(0).DataType)
+        Dim typed = cf.OptimizeDatatableDataTypes(dt)
+        Assert.Equal(GetType(Integer), typed.Columns("n").DataType)
+        Assert.Equal(New DateTime(2024, 1, 5), typed.Rows(0)("d"))
+    End Sub
+
+    <Fact> Public Sub J11_DelimitersAsEscapeSequences()
+        Dim cf = NewCF()
+        Parse(cf, "a" & vbTab & "b" & vbCrLf & "1" & vbTab & "2")
+        Assert.Equal("\t", cf.ConvertStringToValidEscapeSequences(cf.CurrentDelimiters.Field))
+        Assert.Equal("\r\n", cf.ConvertStringToValidEscapeSequences(cf.CurrentDelimiters.Row))
+        Assert.Equal("\\|\0", cf.ConvertStringToValidEscapeSequences("\|" & vbNullChar))
+    End Sub
+
+    <Fact> Public Sub J13_CommandLineAndXmlConfigFile()
+        Dim cf = NewCF()
+        Dim f = Path.GetTempFileName()
+        File.WriteAllText(f, "<arguments><argument>/importfromfile:C:\data\a.csv</argument><argument>OutputTableName:FromFile</argument></arguments>")
+        Dim args = {"ClipTable.exe", "/ConfigFile:" & f, "/outputtablename:FromCmd", "/importclipboard", "/EliminateQuotedIdentifiers"}
+        Dim h As New DLArgumentHandler(args) With {.ArgumentEq = ":", .ArgumentSwitch = "/"}
+        Assert.Equal(f, h.GetXmlConfigFileFromArgs)
+        h.AddArgsFromXmlFile(h.GetXmlConfigFileFromArgs)
+        File.Delete(f)
+        Assert.Equal("C:\data\a.csv", cf.ParseCommandLineValues(h.Args, "/ImportFromFile", ":", False))
+        Assert.Equal("FromCmd", cf.ParseCommandLineValues(h.Args, "/OutputTableName", ":", False))
+        Assert.Equal("FromFile", cf.ParseCommandLineValues(h.Args, "/OutputTableName", ":", True))
+        Assert.Equal("/importclipboard", cf.ParseCommandLineArgs(h.Args, "/ImportClipboard"))
+        Assert.Null(cf.ParseCommandLineArgs(h.Args, "/import"))
+        Assert.Null(cf.ParseCommandLineValues(h.Args, "/EliminateQuotedIdentifiers", ":", False))
+        Assert.True(cf.IsGuid("b4c5b3e8-8b9b-4a77-9d3c-6f0e5e6d7c11", True))
+        Assert.False(cf.IsGuid("{b4c5b3e8-8b9b-4a77-9d3c-6f0e5e6d7c11}", True))
+    End Sub
+
+    <Fact> Public Sub J14_ChangeLogTextAndCpu()
+        Dim cf = NewCF()
+        Dim f = Path.GetTempFileName()
+        File.WriteAllText(f, "v1.0" & vbCrLf & "ü")
+        Assert.Equal("v1.0" & vbCrLf & "ü", cf.FileToString(f))
+        File.Delete(f)
+        Assert.InRange(cf.GetCPUUsagePercent(), 0, 100)
+    End Sub
+
+    '#### option rules
+
+    <Fact> Public Sub Delimiters_DetectionOverridesAndSerialRuns()
+        Dim cf = NewCF()
+        cf.OptimizeColumnDataTypes = False
+        Assert.Equal("1|2,5", Cells(Parse(cf, "a;b" & vbCr & "1;2,5")))
+        Assert.Equal(vbCr, cf.CurrentDelimiters.Row)
+        Assert.Equal("x|y", Cells(Parse(cf, "a|b" & vbLf & "x|y")))
+        cf.OverrideColumnDelimiter = True : cf.OverrideColumnDelimiterString = "#"
+        cf.OverrideRowDelimiter = True : cf.OverrideRowDelimiterString = "~~"
+        Assert.Equal("1,2|3/4|~", Cells(Parse(cf, "a#b~~1,2#3~~4#")))
+        cf.OverrideColumnDelimiterString = " "
+        Assert.Equal("1|~|2", Cells(Parse(cf, "a b c~~1  2")))
+        cf.IgnoreSerialDelimiterAppearance = True
+        Assert.Equal("1|2|~", Cells(Parse(cf, "a b c~~1  2")))
+    End Sub
+
+    <Fact> Public Sub FieldNames_HeadersUniqueSpecialCharsQuoted()
+        Dim cf = NewCF()
+        Assert.Equal("id|ID_2|Column3", Names(Parse(cf, "id,ID," & vbCrLf & "1,2,3")))
+        cf.removeSpecialCharsFromFieldName = True : cf.EliminateQuotedIdentifiers = True
+        Dim dt = Parse(cf, """Unit Price ($)"",""b""" & vbCrLf & "5,""x""")
+        Assert.Equal("Unit_Price_|b", Names(dt))
+        Assert.Equal("5|x", Cells(dt))
+        cf.headersIncluded = False
+        Assert.Equal("Column1|Column2", Names(Parse(cf, "1,2")))
+    End Sub
+
+    <Fact> Public Sub Values_NullRulesAndThousandSeparators()
+        Dim cf = NewCF()
+        cf.OptimizeColumnDataTypes = False
+        Dim text = "a" & vbTab & "b" & vbTab & "c" & vbCrLf & "" & vbTab & "null" & vbTab & "1,234,567.5"
+        Assert.Equal("~|~|1,234,567.5", Cells(Parse(cf, text)))
+        cf.treatEmptyStringAsNull = False : cf.treatNullStringAsNull = False : cf.EliminateCommaSeparatorInNumbers = True
+        Assert.Equal("|null|1234567.5", Cells(Parse(cf, text)))
+    End Sub
+
+    <Fact> Public Sub TextQualifier_HoldsDelimitersLineBreaksAndDoubledQualifiers()
+        Dim cf = NewCF()
+        Dim text = "id,name" & vbLf & "1,""Smith, John" & vbLf & "said """"hi"""""""
+        Assert.Equal(2, Parse(cf, text).Rows.Count)
+        cf.UseTextQualifier = True
+        Assert.Equal("1|Smith, John" & vbLf & "said ""hi""", Cells(Parse(cf, text)))
+    End Sub
+
+    <Fact> Public Sub FixedColumnNumber_AutoAndGivenValue()
+        Dim cf = NewCF()
+        cf.FixedColNumberEnabled = True
+        Dim text = "t,level,msg" & vbLf & "1,E,disk full, retry" & vbLf & "2,W,ok" & vbLf & "3,I"
+        Assert.Equal("1|E|disk full, retry/2|W|ok/3|I|~", Cells(Parse(cf, text)))
+        cf.FixedColNumberAutoCalculate = False : cf.fixedColNumberValue = 2
+        Assert.Equal("1|E,disk full, retry", Cells(Parse(cf, text)).Split("/"c)(0))
+    End Sub
+
+    <Fact> Public Sub SizeLimit_TruncatesWithAndWithoutPartialLine()
+        Dim cf = NewCF()
+        cf.LimitInputSizeKb = 1
+        Dim text = "n" & vbCrLf & String.Join(vbCrLf, Enumerable.Range(1000, 400))
+        Dim dt = Parse(cf, text)
+        Assert.True(cf.IsDataTruncated)
+        Assert.Equal(DLCommonFunctions.LastImportRunStatusEnum.ImportSucceeded, cf.LastImportRunStatus)
+        Assert.Equal(171, dt.Rows.Count)
+        Assert.Equal(1, dt.Rows(170)(0))
+        cf.RemovePartialLine = True
+        dt = Parse(cf, text)
+        Assert.Equal(170, dt.Rows.Count)
+        Assert.Equal(1169, dt.Rows(169)(0))
+        cf.LimitInputSizeKb = 0
+        Assert.Equal(400, Parse(cf, text).Rows.Count)
+        Assert.False(cf.IsDataTruncated)
+    End Sub
+
+    <Fact> Public Sub XmlAndJson_DetectedOrForced()
+        Dim cf = NewCF()
+        Dim xml = "<r><row id=""1""><v>a</v></row><row id=""2""><v>b</v></row></r>"
+        Assert.Equal("a|1/b|2", Cells(Parse(cf, xml)))
+        Dim json = "[{""a"":1,""d"":""2024-01-05""},{""a"":2,""b"":null,""n"":{""k"":[1]}}]"
+        Dim dt = Parse(cf, json)
+        Assert.Equal("a|d|b|n", Names(dt))
+        Assert.Equal(New DateTime(2024, 1, 5), dt.Rows(0)("d"))
+        Assert.Equal({2, DBNull.Value, DBNull.Value, "{""k"":[1]}"}, dt.Rows(1).ItemArray)
+        cf.AutomaticallyDetectXMLString = False : cf.AutomaticallyDetectJsonString = False
+        Assert.StartsWith("[{", Names(Parse(cf, json)))
+        cf.IsXMLString = True
+        Assert.Equal(2, Parse(cf, xml).Rows.Count)
+        Assert.Null(Parse(cf, "<broken"))
+        Assert.Equal(DLCommonFunctions.LastImportRunStatusEnum.ImportFailed, cf.LastImportRunStatus)
+    End Sub
+
+    <Fact> Public Sub OptimizeTypes_NarrowestTypeOrStringWithMaxLength()
+        Dim cf = NewCF()
+        Dim dt = Parse(cf, "i,l,m,d,b,zip,s,e" & vbCrLf & "1,5000000000,1.5,2024-02-03 10:00,true,007,abc,NULL" & vbCrLf & "-2,1,2,3/4/2024,False,010,x,")
+        Assert.Equal({GetType(Integer), GetType(Long), GetType(Decimal), GetType(DateTime), GetType(Boolean), GetType(String), GetType(String), GetType(String)},
+                     dt.Columns.Cast(Of DataColumn).Select(Function(c) c.DataType).ToArray)
+        Assert.Equal({3, 3, 1}, {dt.Columns("zip").MaxLength, dt.Columns("s").MaxLength, dt.Columns("e").MaxLength})
+    End Sub
+
+    <Fact> Public Sub Cancel_StopsParseWithPartialResult()
+        Dim cf = NewCF()
+        Dim progress As New List(Of Integer)
+        AddHandler cf.ProgressChanged, Sub(t, p)
+                                           progress.Add(p)
+                                           If p >= 10 Then cf.stringToDataTableCancel()
+                                       End Sub
+        Dim dt = Parse(cf, "n" & vbCrLf & String.Join(vbCrLf, Enumerable.Range(1, 1000)))
+        Assert.Equal(DLCommonFunctions.LastImportRunStatusEnum.ImportPartial, cf.LastImportRunStatus)
+        Assert.InRange(dt.Rows.Count, 1, 200)
+        Assert.Equal(100, progress.Last)
+    End Sub
+
+    <Fact> Public Sub Hex_RoundTripAndValidity()
+        Dim cf = NewCF()
+        Assert.Equal("0D0A", cf.StringToHex(vbCrLf))
+        Assert.Equal(";", cf.HexToString("0x3B"))
+        Assert.Equal("é", cf.HexToString(cf.StringToHex("é")))
+        Assert.False(cf.isValidHexString("3"))
+        Assert.False(cf.isValidHexString("ZZ"))
+        Assert.True(cf.inArray({"Srv1", "srv2"}, "SRV2"))
+    End Sub
+
+End Class
