@@ -7,20 +7,6 @@ Imports Xunit
 ''' <summary>The GalteZa controls and windows: logger and debug console, popups, SQL editor, alpha button, docking panel, registry, effects.</summary>
 Public Class ControlsTests
 
-    Private Shared Sub InSta(action As Action)
-        Dim err As Exception = Nothing
-        Dim t As New Thread(Sub()
-                                Try
-                                    action()
-                                Catch ex As Exception
-                                    err = ex
-                                End Try
-                            End Sub)
-        t.SetApartmentState(ApartmentState.STA)
-        t.Start() : t.Join()
-        If err IsNot Nothing Then Throw New Exception("STA thread failed", err)
-    End Sub
-
     Private Shared Sub Pump(ms As Integer)
         Dim sw = Diagnostics.Stopwatch.StartNew()
         While sw.ElapsedMilliseconds < ms

@@ -25,20 +25,6 @@ Public Class DLCommonFunctionsTests
         Return String.Join("|", dt.Columns.Cast(Of DataColumn).Select(Function(c) c.ColumnName))
     End Function
 
-    Private Shared Sub InSta(action As Action)
-        Dim err As Exception = Nothing
-        Dim t As New Thread(Sub()
-                                Try
-                                    action()
-                                Catch ex As Exception
-                                    err = ex
-                                End Try
-                            End Sub)
-        t.SetApartmentState(ApartmentState.STA)
-        t.Start() : t.Join()
-        If err IsNot Nothing Then Throw New Exception("STA thread failed", err)
-    End Sub
-
     '#### one test per job, as the program calls the parser
 
     <Fact> Public Sub J2_ClipboardTabTextAndEmptyClipboard()

@@ -81,7 +81,6 @@ Public Class DLDataGridViewExtender
             e.Column.SortMode = DataGridViewColumnSortMode.NotSortable
 
         End If
-        Application.DoEvents()
 
     End Sub
     Private Sub DataGridView1_DataError(sender As Object, e As DataGridViewDataErrorEventArgs) Handles Me.DataError

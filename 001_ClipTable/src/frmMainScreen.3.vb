@@ -299,7 +299,6 @@ Partial Public Class frmMainScreen
         If e.Column.SortMode <> DataGridViewColumnSortMode.NotSortable Then
             e.Column.SortMode = DataGridViewColumnSortMode.NotSortable
         End If
-        Application.DoEvents()
     End Sub
 
     Private Sub dataGridView1_RowPostPaint(sender As Object, e As DataGridViewRowPostPaintEventArgs) Handles DataGridView1.RowPostPaint
@@ -540,6 +539,8 @@ Partial Public Class frmMainScreen
 
                     ' Clearing the value keeps a later call from importing the same file again.
                     If .ImportFromFile IsNot Nothing Then
+                        ' Kept for the BULK INSERT and bcp scripts, as a file chosen in the window is.
+                        LastFileName = .ImportFromFile
                         _Import(.ImportFromFile, Nothing, Nothing)
                         .ImportFromFile = Nothing
                         TabControl1.SelectTab(1)

@@ -154,10 +154,14 @@ Partial Public Class frmMainScreen
             If .SelectedCells.Count > 0 Then
                 .BeginEdit(False)
                 Dim dt As DataTable = .DataSource
+                ' The edit ends before the removal, or its value lands in the next column.
+                .EndEdit()
                 ' Removes from the bound DataTable by grid column index, using the same index rule
                 ' as the rename.
                 dt.Columns.RemoveAt(DataGridView1.SelectedCells.Item(0).ColumnIndex)
-                .EndEdit()
+                ' Unbound and bound again so the grid drops the removed column too (Mono keeps it).
+                .DataSource = Nothing
+                .DataSource = dt
                 .Refresh()
 
             End If
@@ -168,19 +172,18 @@ Partial Public Class frmMainScreen
     Private Sub __RemoveRow()
         With DataGridView1
             If .SelectedCells.Count > 0 Then
-                .BeginEdit(False)
-                ' Runs once per selected whole row and always removes the row of the first
-                ' selected cell, which shifts to another row after each removal. When only cells,
-                ' not whole rows, are selected, n is -1 and nothing is removed.
+                ' Runs once per selected whole row and always removes the first selected row that
+                ' is left. When only cells, not whole rows, are selected, n is -1 and nothing is
+                ' removed.
                 Dim n As Integer = DataGridView1.SelectedRows.Count - 1
                 DataGridView1.SuspendLayout()
                 For index As Integer = 0 To n
-                    DataGridView1.Rows.RemoveAt(DataGridView1.SelectedCells.Item(0).RowIndex)
+                    ' Deleted through its DataRowView: Mono's Rows.RemoveAt removes the current row.
+                    CType(DataGridView1.SelectedRows(0).DataBoundItem, DataRowView).Delete()
                 Next
                 DataGridView1.ResumeLayout()
 
 
-                .EndEdit()
                 .Refresh()
             End If
         End With
