@@ -10,17 +10,31 @@ Friend Module TestSupport
 
     ''' <summary>Runs the action on an STA thread, as WinForms code needs, and rethrows its failure.</summary>
     Friend Sub InSta(action As Action)
-        Dim err As Exception = Nothing
-        Dim t As New Thread(Sub()
-                                Try
-                                    action()
-                                Catch ex As Exception
-                                    err = ex
-                                End Try
-                            End Sub)
+        Dim runner As New StaRunner(action)
+        Dim t As New Thread(AddressOf runner.Run)
         t.SetApartmentState(ApartmentState.STA)
-        t.Start() : t.Join()
-        If err IsNot Nothing Then Throw New Exception("STA thread failed", err)
+        t.Start()
+        t.Join()
+        If runner.Failure IsNot Nothing Then
+            Throw New Exception("STA thread failed", runner.Failure)
+        End If
     End Sub
+
+    Private Class StaRunner
+        Private ReadOnly Work As Action
+        Public Failure As Exception
+
+        Public Sub New(work As Action)
+            Me.Work = work
+        End Sub
+
+        Public Sub Run()
+            Try
+                Work()
+            Catch ex As Exception
+                Failure = ex
+            End Try
+        End Sub
+    End Class
 
 End Module

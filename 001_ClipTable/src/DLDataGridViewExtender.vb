@@ -12,7 +12,8 @@ Public Class DLDataGridViewExtender
 
     End Sub
 
-    ' Set by the designers; the owning form handles field sizes, colours and row numbers itself.
+    ' Set by the designers; the owning form handles colours and row numbers itself.
+    ''' <summary>While True, a typed value longer than its bound string column widens that column's MaxLength.</summary>
     Public Property AutoExtendFieldSize As Boolean
     Public Property ColumnColors As Dictionary(Of String, Color)
     Public Property ColumnValueColors As Dictionary(Of String, Color)
@@ -82,6 +83,18 @@ Public Class DLDataGridViewExtender
 
         End If
 
+    End Sub
+    Private Sub DataGridView1_CellValidating(sender As Object, e As DataGridViewCellValidatingEventArgs) Handles Me.CellValidating
+        ' Widens the column before the DataRow takes the value, which it refuses past MaxLength.
+        If AutoExtendFieldSize = True And TypeOf Me.DataSource Is DataTable Then
+            Dim col As DataColumn = CType(Me.DataSource, DataTable).Columns(Me.Columns(e.ColumnIndex).DataPropertyName)
+            Dim s As String = Convert.ToString(e.FormattedValue)
+            If Not col Is Nothing Then
+                If col.DataType Is GetType(String) And col.MaxLength > 0 And col.MaxLength < s.Length Then
+                    col.MaxLength = s.Length
+                End If
+            End If
+        End If
     End Sub
     Private Sub DataGridView1_DataError(sender As Object, e As DataGridViewDataErrorEventArgs) Handles Me.DataError
         ReportError(e.Exception, "DataGrid.DataError", GalteZa.DLLogger.LogSeverity_Enum.LogSeverity_Error, True, Nothing)
@@ -176,5 +189,7 @@ End Class
 
 ' ClipTable's GalteZaUC.UserControls.DLDataGridViewExtender is this grid.
 Namespace Global.GalteZaUC.UserControls
-    Public Class DLDataGridViewExtender : Inherits Global.ClipTable.DLDataGridViewExtender : End Class
+    Public Class DLDataGridViewExtender
+        Inherits Global.ClipTable.DLDataGridViewExtender
+    End Class
 End Namespace

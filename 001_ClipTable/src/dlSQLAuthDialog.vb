@@ -45,7 +45,8 @@ Public Class DLSQLAuthDialog
         DialogType_PostgreSQL = 2
         DialogType_Oracle = 3
         ' The forms' designers set these two: every field shown, as for SQL Server.
-        FullConnection = 0 : ServerSelector = 0
+        FullConnection = 0
+        ServerSelector = 0
     End Enum
     Public Event ConnectionTestStatusChanged(ByVal ConnectionStatus As GalteZa.SqlLib.Connection_Status_Enum)
     Public Event DomainServerListAvailable(ByVal serverList As DataTable)
@@ -111,22 +112,11 @@ Public Class DLSQLAuthDialog
     ''' </summary>
     Public Property EnableAdvancedNetworkScanner As Boolean = True
 
-    ''' <summary>
-    ''' While True (as the forms set it) the test button and the loading circle keep their anchored
-    ''' place under the tabs; False moves them to TestConnectionLocation and LoadingCircleLocation at
-    ''' Load. WorkingCirclePosition is another name for LoadingCircleLocation.
-    ''' </summary>
+    ' Set by the forms' designers; the test button and the loading circle keep their anchored place.
     Public Property TestConnectionAutomaticLocation As Boolean = True
     Public Property TestConnectionLocation As Point
     Public Property LoadingCircleLocation As Point
     Public Property WorkingCirclePosition As Point
-        Get
-            Return LoadingCircleLocation
-        End Get
-        Set(ByVal value As Point)
-            LoadingCircleLocation = value
-        End Set
-    End Property
 
     Public Property LoadingCircleAnchor As AnchorStyles
         Get
@@ -641,13 +631,11 @@ Public Class DLSQLAuthDialog
                     ' local-only. The other types are found by probing each machine on that type's
                     ' default port.
                     Me.DT_Servers = SmoApplication.EnumAvailableSqlServers(False)
-                ElseIf Not EnableAdvancedNetworkScanner Then
-                    ' no port scan for the other types
-                ElseIf prp_ConnectionSettings.Server_Type = GalteZa.SQLLibConnectionSettings.Server_Type_Enum.Server_Type_MySQL Then
+                ElseIf EnableAdvancedNetworkScanner And prp_ConnectionSettings.Server_Type = GalteZa.SQLLibConnectionSettings.Server_Type_Enum.Server_Type_MySQL Then
                     Me.DT_Servers = Me.GetServerListByPort(3306)
-                ElseIf prp_ConnectionSettings.Server_Type = GalteZa.SQLLibConnectionSettings.Server_Type_Enum.Server_Type_PostgreSQL Then
+                ElseIf EnableAdvancedNetworkScanner And prp_ConnectionSettings.Server_Type = GalteZa.SQLLibConnectionSettings.Server_Type_Enum.Server_Type_PostgreSQL Then
                     Me.DT_Servers = Me.GetServerListByPort(5432)
-                ElseIf prp_ConnectionSettings.Server_Type = GalteZa.SQLLibConnectionSettings.Server_Type_Enum.Server_Type_Oracle Then
+                ElseIf EnableAdvancedNetworkScanner And prp_ConnectionSettings.Server_Type = GalteZa.SQLLibConnectionSettings.Server_Type_Enum.Server_Type_Oracle Then
                     Me.DT_Servers = Me.GetServerListByPort(1521)
                 End If
 
@@ -1006,6 +994,318 @@ Public Class DLSQLAuthDialog
         End If
     End Sub
 
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent1()
+        Me.components = New System.ComponentModel.Container()
+        Dim ListViewGroup1 As System.Windows.Forms.ListViewGroup = New System.Windows.Forms.ListViewGroup("SQL Server 2000", System.Windows.Forms.HorizontalAlignment.Left)
+        Dim ListViewGroup2 As System.Windows.Forms.ListViewGroup = New System.Windows.Forms.ListViewGroup("SQL Server 2005", System.Windows.Forms.HorizontalAlignment.Left)
+        Dim ListViewGroup3 As System.Windows.Forms.ListViewGroup = New System.Windows.Forms.ListViewGroup("SQL Server 2008", System.Windows.Forms.HorizontalAlignment.Left)
+        Dim ListViewGroup4 As System.Windows.Forms.ListViewGroup = New System.Windows.Forms.ListViewGroup("Other Versions", System.Windows.Forms.HorizontalAlignment.Left)
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(DLSQLAuthDialog))
+        Me.tMain = New System.Windows.Forms.TabControl()
+        Me.tLogin = New System.Windows.Forms.TabPage()
+        Me.cboDatabase = New System.Windows.Forms.ComboBox()
+        Me.lblDatabase = New System.Windows.Forms.Label()
+        Me.txtPassword = New System.Windows.Forms.TextBox()
+        Me.txtUsername = New System.Windows.Forms.TextBox()
+        Me.cboServerName = New System.Windows.Forms.ComboBox()
+        Me.cboAuthentication = New System.Windows.Forms.ComboBox()
+        Me.Label4 = New System.Windows.Forms.Label()
+        Me.Label3 = New System.Windows.Forms.Label()
+        Me.Label2 = New System.Windows.Forms.Label()
+        Me.Label1 = New System.Windows.Forms.Label()
+        Me.tAdvanced = New System.Windows.Forms.TabPage()
+        Me.Label7 = New System.Windows.Forms.Label()
+        Me.txtTimeout = New System.Windows.Forms.NumericUpDown()
+        Me.Label6 = New System.Windows.Forms.Label()
+        Me.cboConnectionProtocol = New System.Windows.Forms.ComboBox()
+        Me.Label5 = New System.Windows.Forms.Label()
+        Me.tBrowser = New System.Windows.Forms.TabPage()
+        Me.lvServers = New System.Windows.Forms.ListView()
+        Me.ColumnHeader1 = DirectCast(New System.Windows.Forms.ColumnHeader(), System.Windows.Forms.ColumnHeader)
+        Me.ColumnHeader2 = DirectCast(New System.Windows.Forms.ColumnHeader(), System.Windows.Forms.ColumnHeader)
+        Me.ImageList1 = New System.Windows.Forms.ImageList(Me.components)
+        Me.Thread_ServerList = New System.ComponentModel.BackgroundWorker()
+        Me.tMain.SuspendLayout()
+        Me.tLogin.SuspendLayout()
+        Me.tAdvanced.SuspendLayout()
+        CType(Me.txtTimeout, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.tBrowser.SuspendLayout()
+        Me.SuspendLayout()
+        '
+        'tMain
+        '
+        Me.tMain.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
+                    Or System.Windows.Forms.AnchorStyles.Left) _
+                    Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.tMain.Controls.Add(Me.tLogin)
+        Me.tMain.Controls.Add(Me.tAdvanced)
+        Me.tMain.Controls.Add(Me.tBrowser)
+        Me.tMain.Font = New System.Drawing.Font("Calibri", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.tMain.Location = New System.Drawing.Point(3, 5)
+        Me.tMain.Name = "tMain"
+        Me.tMain.SelectedIndex = 0
+        Me.tMain.Size = New System.Drawing.Size(306, 191)
+        Me.tMain.TabIndex = 0
+        '
+        'tLogin
+        '
+        Me.tLogin.BackColor = System.Drawing.Color.Transparent
+        Me.tLogin.Controls.Add(Me.cboDatabase)
+        Me.tLogin.Controls.Add(Me.lblDatabase)
+        Me.tLogin.Controls.Add(Me.txtPassword)
+        Me.tLogin.Controls.Add(Me.txtUsername)
+        Me.tLogin.Controls.Add(Me.cboServerName)
+        Me.tLogin.Controls.Add(Me.cboAuthentication)
+        Me.tLogin.Controls.Add(Me.Label4)
+        Me.tLogin.Controls.Add(Me.Label3)
+        Me.tLogin.Controls.Add(Me.Label2)
+        Me.tLogin.Controls.Add(Me.Label1)
+        Me.tLogin.Location = New System.Drawing.Point(4, 23)
+        Me.tLogin.Name = "tLogin"
+        Me.tLogin.Padding = New System.Windows.Forms.Padding(3)
+        Me.tLogin.Size = New System.Drawing.Size(298, 164)
+        Me.tLogin.TabIndex = 0
+        Me.tLogin.Text = "Login"
+        '
+        'cboDatabase
+        '
+        Me.cboDatabase.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+                    Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.cboDatabase.FormattingEnabled = True
+        Me.cboDatabase.Location = New System.Drawing.Point(115, 117)
+        Me.cboDatabase.Name = "cboDatabase"
+        Me.cboDatabase.Size = New System.Drawing.Size(167, 22)
+        Me.cboDatabase.TabIndex = 14
+        '
+        'lblDatabase
+        '
+        Me.lblDatabase.AutoSize = True
+        Me.lblDatabase.Font = New System.Drawing.Font("Calibri", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblDatabase.Location = New System.Drawing.Point(16, 120)
+        Me.lblDatabase.Name = "lblDatabase"
+        Me.lblDatabase.Size = New System.Drawing.Size(60, 14)
+        Me.lblDatabase.TabIndex = 13
+        Me.lblDatabase.Text = "&Database"
+        '
+        'txtPassword
+        '
+        Me.txtPassword.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+                    Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.txtPassword.Location = New System.Drawing.Point(147, 84)
+        Me.txtPassword.Name = "txtPassword"
+        Me.txtPassword.PasswordChar = Global.Microsoft.VisualBasic.ChrW(42)
+        Me.txtPassword.Size = New System.Drawing.Size(135, 22)
+        Me.txtPassword.TabIndex = 4
+        '
+        'txtUsername
+        '
+        Me.txtUsername.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+                    Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.txtUsername.Location = New System.Drawing.Point(147, 57)
+        Me.txtUsername.Name = "txtUsername"
+        Me.txtUsername.Size = New System.Drawing.Size(135, 22)
+        Me.txtUsername.TabIndex = 3
+        '
+        'cboServerName
+        '
+        Me.cboServerName.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+                    Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.cboServerName.FormattingEnabled = True
+        Me.cboServerName.Location = New System.Drawing.Point(115, 5)
+        Me.cboServerName.Name = "cboServerName"
+        Me.cboServerName.Size = New System.Drawing.Size(167, 22)
+        Me.cboServerName.TabIndex = 1
+        '
+        'cboAuthentication
+        '
+        Me.cboAuthentication.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+                    Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.cboAuthentication.AutoCompleteMode = System.Windows.Forms.AutoCompleteMode.Suggest
+        Me.cboAuthentication.AutoCompleteSource = System.Windows.Forms.AutoCompleteSource.ListItems
+        Me.cboAuthentication.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.cboAuthentication.FormattingEnabled = True
+        Me.cboAuthentication.Items.AddRange(New Object() {"Windows Authentication", "SQL Server Authentication"})
+        Me.cboAuthentication.Location = New System.Drawing.Point(116, 29)
+        Me.cboAuthentication.Name = "cboAuthentication"
+        Me.cboAuthentication.Size = New System.Drawing.Size(166, 22)
+        Me.cboAuthentication.TabIndex = 2
+        '
+        'Label4
+        '
+        Me.Label4.AutoSize = True
+        Me.Label4.Font = New System.Drawing.Font("Calibri", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label4.Location = New System.Drawing.Point(39, 87)
+        Me.Label4.Name = "Label4"
+        Me.Label4.Size = New System.Drawing.Size(62, 14)
+        Me.Label4.TabIndex = 11
+        Me.Label4.Text = "&Password:"
+        '
+        'Label3
+        '
+        Me.Label3.AutoSize = True
+        Me.Label3.Font = New System.Drawing.Font("Calibri", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label3.Location = New System.Drawing.Point(39, 60)
+        Me.Label3.Name = "Label3"
+        Me.Label3.Size = New System.Drawing.Size(69, 14)
+        Me.Label3.TabIndex = 10
+        Me.Label3.Text = "&User name:"
+        '
+        'Label2
+        '
+        Me.Label2.AutoSize = True
+        Me.Label2.Font = New System.Drawing.Font("Calibri", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label2.Location = New System.Drawing.Point(16, 32)
+        Me.Label2.Name = "Label2"
+        Me.Label2.Size = New System.Drawing.Size(92, 14)
+        Me.Label2.TabIndex = 9
+        Me.Label2.Text = "Authentication: "
+        '
+        'Label1
+        '
+        Me.Label1.AutoSize = True
+        Me.Label1.Font = New System.Drawing.Font("Calibri", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label1.Location = New System.Drawing.Point(16, 8)
+        Me.Label1.Name = "Label1"
+        Me.Label1.Size = New System.Drawing.Size(81, 14)
+        Me.Label1.TabIndex = 8
+        Me.Label1.Text = "Server Name: "
+        '
+        'tAdvanced
+        '
+        Me.tAdvanced.BackColor = System.Drawing.Color.Transparent
+        Me.tAdvanced.Controls.Add(Me.Label7)
+        Me.tAdvanced.Controls.Add(Me.txtTimeout)
+        Me.tAdvanced.Controls.Add(Me.Label6)
+        Me.tAdvanced.Controls.Add(Me.cboConnectionProtocol)
+        Me.tAdvanced.Controls.Add(Me.Label5)
+        Me.tAdvanced.Location = New System.Drawing.Point(4, 23)
+        Me.tAdvanced.Name = "tAdvanced"
+        Me.tAdvanced.Padding = New System.Windows.Forms.Padding(3)
+        Me.tAdvanced.Size = New System.Drawing.Size(298, 164)
+        Me.tAdvanced.TabIndex = 1
+        Me.tAdvanced.Text = "Advanced Properties"
+        '
+        'Label7
+        '
+        Me.Label7.AutoSize = True
+        Me.Label7.Font = New System.Drawing.Font("Calibri", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label7.Location = New System.Drawing.Point(202, 35)
+        Me.Label7.Name = "Label7"
+        Me.Label7.Size = New System.Drawing.Size(52, 14)
+        Me.Label7.TabIndex = 19
+        Me.Label7.Text = "seconds"
+        '
+        'txtTimeout
+        '
+        Me.txtTimeout.Location = New System.Drawing.Point(133, 33)
+        Me.txtTimeout.Name = "txtTimeout"
+        Me.txtTimeout.Size = New System.Drawing.Size(63, 22)
+        Me.txtTimeout.TabIndex = 6
+        Me.txtTimeout.Value = New Decimal(New Integer() {5, 0, 0, 0})
+        '
+        'Label6
+        '
+        Me.Label6.AutoSize = True
+        Me.Label6.Font = New System.Drawing.Font("Calibri", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label6.Location = New System.Drawing.Point(7, 35)
+        Me.Label6.Name = "Label6"
+        Me.Label6.Size = New System.Drawing.Size(118, 14)
+        Me.Label6.TabIndex = 17
+        Me.Label6.Text = "Connection Timeout:"
+        '
+        'cboConnectionProtocol
+        '
+        Me.cboConnectionProtocol.FormattingEnabled = True
+        Me.cboConnectionProtocol.Location = New System.Drawing.Point(130, 5)
+        Me.cboConnectionProtocol.Name = "cboConnectionProtocol"
+        Me.cboConnectionProtocol.Size = New System.Drawing.Size(164, 22)
+        Me.cboConnectionProtocol.TabIndex = 5
+        '
+        'Label5
+        '
+        Me.Label5.AutoSize = True
+        Me.Label5.Font = New System.Drawing.Font("Calibri", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label5.Location = New System.Drawing.Point(7, 8)
+        Me.Label5.Name = "Label5"
+        Me.Label5.Size = New System.Drawing.Size(117, 14)
+        Me.Label5.TabIndex = 15
+        Me.Label5.Text = "Connection Protocol:"
+        '
+        'tBrowser
+        '
+        Me.tBrowser.BackColor = System.Drawing.Color.Transparent
+        Me.tBrowser.Controls.Add(Me.lvServers)
+        Me.tBrowser.ForeColor = System.Drawing.Color.RoyalBlue
+        Me.tBrowser.Location = New System.Drawing.Point(4, 23)
+        Me.tBrowser.Name = "tBrowser"
+        Me.tBrowser.Size = New System.Drawing.Size(298, 164)
+        Me.tBrowser.TabIndex = 2
+        Me.tBrowser.Text = "Server Browser"
+        '
+        'lvServers
+        '
+        Me.lvServers.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
+                    Or System.Windows.Forms.AnchorStyles.Left) _
+                    Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.lvServers.Columns.AddRange(New System.Windows.Forms.ColumnHeader() {Me.ColumnHeader1, Me.ColumnHeader2})
+        Me.lvServers.FullRowSelect = True
+        Me.lvServers.GridLines = True
+        ListViewGroup1.Header = "SQL Server 2000"
+        ListViewGroup1.Name = "grp_2000"
+        ListViewGroup2.Header = "SQL Server 2005"
+        ListViewGroup2.Name = "grp_2005"
+        ListViewGroup3.Header = "SQL Server 2008"
+        ListViewGroup3.Name = "grp_2008"
+        ListViewGroup4.Header = "Other Versions"
+        ListViewGroup4.Name = "grp_Others"
+        Me.lvServers.Groups.AddRange(New System.Windows.Forms.ListViewGroup() {ListViewGroup1, ListViewGroup2, ListViewGroup3, ListViewGroup4})
+        Me.lvServers.LargeImageList = Me.ImageList1
+        Me.lvServers.Location = New System.Drawing.Point(10, 9)
+        Me.lvServers.MultiSelect = False
+        Me.lvServers.Name = "lvServers"
+        Me.lvServers.Size = New System.Drawing.Size(278, 140)
+        Me.lvServers.SmallImageList = Me.ImageList1
+        Me.lvServers.TabIndex = 0
+        Me.lvServers.UseCompatibleStateImageBehavior = False
+        Me.lvServers.View = System.Windows.Forms.View.Details
+        '
+        'ColumnHeader1
+        '
+        Me.ColumnHeader1.Text = "Server Name"
+        Me.ColumnHeader1.Width = 171
+        '
+        'ColumnHeader2
+        '
+        Me.ColumnHeader2.Text = "Version"
+        Me.ColumnHeader2.Width = 87
+        '
+        'ImageList1
+        '
+        Me.ImageList1.ImageStream = CType(resources.GetObject("ImageList1.ImageStream"), System.Windows.Forms.ImageListStreamer)
+        Me.ImageList1.TransparentColor = System.Drawing.Color.Transparent
+        Me.ImageList1.Images.SetKeyName(0, "Database")
+        '
+        'DLSQLAuthDialog
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.BackColor = System.Drawing.Color.Transparent
+        Me.Controls.Add(Me.tMain)
+        Me.Font = New System.Drawing.Font("Calibri", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Name = "DLSQLAuthDialog"
+        Me.Size = New System.Drawing.Size(312, 196)
+        Me.tMain.ResumeLayout(False)
+        Me.tLogin.ResumeLayout(False)
+        Me.tLogin.PerformLayout()
+        Me.tAdvanced.ResumeLayout(False)
+        Me.tAdvanced.PerformLayout()
+        CType(Me.txtTimeout, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.tBrowser.ResumeLayout(False)
+        Me.ResumeLayout(False)
+
+    End Sub
+
     Private Sub Label1_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Label1.GotFocus
         cboServerName.Focus()
     End Sub
@@ -1079,10 +1379,6 @@ Public Class DLSQLAuthDialog
         SetProtocolSelection()
         SetServerBrowserState()
         btnTestConnection.Visible = _ShowTestConnection
-        If Not TestConnectionAutomaticLocation Then
-            btnTestConnection.Location = TestConnectionLocation
-            gWorking.Location = LoadingCircleLocation
-        End If
         ' The registry helper is configured before recentListLoad reads the recent list through
         ' it.
         Me.reg.autoCreatePath = True

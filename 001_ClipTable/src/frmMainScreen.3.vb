@@ -41,6 +41,10 @@ Partial Public Class frmMainScreen
     ''' </summary>
     Dim helpLocation As String = Application.StartupPath & "\html\ClipTableIntro.htm"
     Public Property ImportTips As New List(Of String)
+    ''' <summary>
+    ''' This starts at 0 and is not tied to the size of ImportTips here. Any code that indexes
+    ''' ImportTips with it must keep it below the list's Count.
+    ''' </summary>
     Property ImportTipsCurrent As Integer = 0
 
     ''' <summary>
@@ -476,6 +480,9 @@ Partial Public Class frmMainScreen
                     End If
                     If .RemovePartialLine <> Nothing Then
                         chkRemovePartialLine.Checked = .RemovePartialLine
+                    End If
+                    If .OptimizeColumnDataTypes <> Nothing Then
+                        chkOptimizeColumnDataTypes.Checked = .OptimizeColumnDataTypes
                     End If
 
                     If .OutputTableName IsNot Nothing Then

@@ -172,18 +172,24 @@ Partial Public Class frmMainScreen
     Private Sub __RemoveRow()
         With DataGridView1
             If .SelectedCells.Count > 0 Then
-                ' Runs once per selected whole row and always removes the first selected row that
-                ' is left. When only cells, not whole rows, are selected, n is -1 and nothing is
-                ' removed.
+                .BeginEdit(False)
+                ' Runs once per selected whole row and always removes the row of the first
+                ' selected cell, which shifts to another row after each removal. When only cells,
+                ' not whole rows, are selected, n is -1 and nothing is removed.
                 Dim n As Integer = DataGridView1.SelectedRows.Count - 1
+                ' Mono keeps the cell in edit mode while its row goes, and the EndEdit below would
+                ' then write its value into the row that moves up: the edit ends first.
+                .EndEdit()
                 DataGridView1.SuspendLayout()
                 For index As Integer = 0 To n
-                    ' Deleted through its DataRowView: Mono's Rows.RemoveAt removes the current row.
-                    CType(DataGridView1.SelectedRows(0).DataBoundItem, DataRowView).Delete()
+                    ' Mono's Rows.RemoveAt removes the current row, not the given one, so the row is
+                    ' deleted through its DataRowView.
+                    CType(DataGridView1.Rows(DataGridView1.SelectedCells.Item(0).RowIndex).DataBoundItem, DataRowView).Delete()
                 Next
                 DataGridView1.ResumeLayout()
 
 
+                .EndEdit()
                 .Refresh()
             End If
         End With
@@ -713,7 +719,7 @@ Partial Public Class frmMainScreen
     End Sub
 
     Private Sub AnyCheckChanged(sender As Object, e As EventArgs) Handles chktreatEmptyStringAsNull.CheckedChanged, chkTreatNullAsDbNull.CheckedChanged, chkTextQualifier.CheckedChanged, chkRemoveSpecialCharsFromFieldName.CheckedChanged, chkManualColumnDelimiter.CheckedChanged, chkLimitInputSize.CheckedChanged, chkHeaders.CheckedChanged, chkEliminateQuotedIdentifiers.CheckedChanged, chkEliminateCommaSeparatorInNumbers.CheckedChanged, chkStringIsXML.CheckedChanged
-
+        AnyCheckChanged()
     End Sub
 
     Private Sub btnImportFileContextMenu_ButtonClick(sender As System.Object, e As System.Windows.Forms.MouseEventArgs) Handles btnImportFileContextMenu.ButtonClick

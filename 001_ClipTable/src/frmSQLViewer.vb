@@ -6,4 +6,6 @@ Public Class frmSQLViewer
 End Class
 
 ' frmAbout opens the change log in frmTextViewer, which is this viewer.
-Public Class frmTextViewer : Inherits frmSQLViewer : End Class
+Public Class frmTextViewer
+    Inherits frmSQLViewer
+End Class
