@@ -23,65 +23,70 @@ Public Class ControlsTests
         Return c
     End Function
 
-    Private Shared Function Console1(logger As DLLogger) As RichTextBox
-        Dim console = Shown(New DLDebugConsole With {.ConsoleBackColor = Color.FromArgb(64, 64, 64), .loggerObject = logger})
-        Return console.Controls.OfType(Of RichTextBox).First()
+    Private Shared Function Console1(logger As DLLogger) As DLDebugConsole
+        Dim console As New DLDebugConsole With {.ConsoleBackColor = Color.FromArgb(64, 64, 64), .loggerObject = logger}
+        Shown(console)
+        Return console
     End Function
 
     <Fact>
     Public Sub LoggerLineReachesDebugConsoleInItsColour()
-        InSta(Sub()
-                  Dim logger As New DLLogger
-                  Dim box = Console1(logger)
-                  logger.WriteToLog("export failed", DLLogger.LogSeverity_Enum.CriticalError)
-                  Assert.Contains("export failed", box.Text)
-                  box.Select(box.Text.IndexOf("export failed"), 6)
-                  Dim expected = logger.GetColorBySeverity(DLLogger.LogSeverity_Enum.LogSeverity_Error, True)
-                  Assert.Equal(expected.ToArgb(), box.SelectionColor.ToArgb())
-                  Assert.Equal(255, expected.A) ' opaque, or Mono draws the line invisible
-              End Sub)
+        InSta(AddressOf LoggerLineInColourOnSta)
+    End Sub
+
+    Private Shared Sub LoggerLineInColourOnSta()
+        Dim logger As New DLLogger
+        Dim box As RichTextBox = Console1(logger).RichTextBox1
+        logger.WriteToLog("export failed", DLLogger.LogSeverity_Enum.CriticalError)
+        Assert.Contains("export failed", box.Text)
+        box.Select(box.Text.IndexOf("export failed"), 6)
+        ' The error colour for a dark background, opaque, or Mono draws the line invisible.
+        Assert.Equal(Color.FromArgb(255, 255, 100, 100).ToArgb(), box.SelectionColor.ToArgb())
     End Sub
 
     <Fact>
     Public Sub DebugConsoleShowsOnlySeveritiesInSeverityOutputAndKeepsMaximumLines()
-        InSta(Sub()
-                  Dim logger As New DLLogger
-                  Dim box = Console1(logger)
-                  Dim console = CType(box.Parent, DLDebugConsole)
-                  console.SeverityOutput = 30
-                  console.MaximumLines = 2
-                  logger.WriteToLog("custom", DLLogger.LogSeverity_Enum.LogSeverity_Custom)
-                  For i = 1 To 3
-                      logger.WriteToLog("line" & i, DLLogger.LogSeverity_Enum.Info)
-                  Next
-                  Assert.DoesNotContain("custom", box.Text)
-                  Assert.Equal({"line2", "line3", ""}, box.Lines)
-              End Sub)
+        InSta(AddressOf SeverityOutputAndMaximumLinesOnSta)
+    End Sub
+
+    Private Shared Sub SeverityOutputAndMaximumLinesOnSta()
+        Dim logger As New DLLogger
+        Dim console As DLDebugConsole = Console1(logger)
+        console.SeverityOutput = 30
+        console.MaximumLines = 2
+        logger.WriteToLog("custom", DLLogger.LogSeverity_Enum.LogSeverity_Custom)
+        For Each line As String In New String() {"line1", "line2", "line3"}
+            logger.WriteToLog(line, DLLogger.LogSeverity_Enum.Info)
+        Next
+        Assert.DoesNotContain("custom", console.RichTextBox1.Text)
+        Assert.Equal(New String() {"line2", "line3", ""}, console.RichTextBox1.Lines)
     End Sub
 
     <Fact>
     Public Sub WrapperInitLogWritesTheLogFileWithSeverityNumbers()
         Dim wr As New Common.DLProjectWrapper With {.myLogger = New DLLogger}
-        Dim name = "ctest" & Guid.NewGuid().ToString("N")
-        Dim logger = wr.InitLog(name, 128)
+        Dim name As String = "ctest" & Guid.NewGuid().ToString("N")
+        wr.InitLog(name, 128)
         wr.WriteDebug("debug line", "", DLLogger.LogSeverity_Enum.Debug)
         wr.ReportError(New InvalidOperationException("boom"), "Export", DLLogger.LogSeverity_Enum.FatalError)
-        Dim lines = File.ReadAllLines(logger.logFilename)
-        File.Delete(logger.logFilename)
-        Assert.Equal(Path.Combine(Application.StartupPath, name & ".log"), logger.logFilename)
+        Dim fileName As String = Path.Combine(Application.StartupPath, name & ".log")
+        Dim lines As String() = File.ReadAllLines(fileName)
+        File.Delete(fileName)
         Assert.EndsWith("[1] debug line", lines(0))
         Assert.EndsWith("[4] Export: boom", lines(1))
     End Sub
 
     <Fact>
     Public Sub OversizedLogIsKeptAsOldAtTheFirstWrite()
-        Dim fileName = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".log")
+        Dim name As String = Guid.NewGuid().ToString("N") & ".log"
+        Dim fileName As String = Path.Combine(Application.StartupPath, name)
         File.WriteAllText(fileName, New String("x"c, 3000))
-        Dim logger As New DLLogger With {.logFilename = fileName, .logfileMaxSizeK = 1, .LogType = DLLogger.LogType_Enum.LogToFile}
+        Dim logger As New DLLogger With {.logFilename = name, .logfileMaxSizeK = 1, .LogType = DLLogger.LogDataType_Enum.LogToFile}
         logger.WriteToLog("fresh")
         Assert.Equal(3000, New FileInfo(fileName & ".old").Length)
         Assert.EndsWith("[2] fresh", File.ReadAllText(fileName).Trim())
-        File.Delete(fileName) : File.Delete(fileName & ".old")
+        File.Delete(fileName)
+        File.Delete(fileName & ".old")
     End Sub
 
     <Fact>

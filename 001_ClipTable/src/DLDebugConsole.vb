@@ -59,27 +59,9 @@ Public Class DLDebugConsole
     ''' LogWriteEvent, and assigning Nothing unhooks it.
     ''' </summary>
     Private WithEvents MyLoggerObject As GalteZa.DLLogger
-    Private WithEvents MyLoggerExtra1 As GalteZa.DLLogger
-    Private WithEvents MyLoggerExtra2 As GalteZa.DLLogger
-
-    ''' <summary>Two more loggers whose lines the console also shows.</summary>
+    ''' <summary>Two more loggers the designers name; the console does not listen to them.</summary>
     Public Property loggerObjectExtra1 As GalteZa.DLLogger
-        Get
-            Return MyLoggerExtra1
-        End Get
-        Set(value As GalteZa.DLLogger)
-            MyLoggerExtra1 = value
-        End Set
-    End Property
-
     Public Property loggerObjectExtra2 As GalteZa.DLLogger
-        Get
-            Return MyLoggerExtra2
-        End Get
-        Set(value As GalteZa.DLLogger)
-            MyLoggerExtra2 = value
-        End Set
-    End Property
 
     ''' <summary>The oldest lines are dropped beyond this many; 0 keeps all.</summary>
     Public Property MaximumLines As Integer = 100000
@@ -110,15 +92,17 @@ Public Class DLDebugConsole
     Public Delegate Sub MyLoggerWriteToLog(ByVal LogMessage As String, ByVal LogSeverity As GalteZa.DLLogger.LogSeverity_Enum)
 
     'when the logger raises an event, try to write the line to the output console
-    Private Sub MyLoggerObject_LogWriteEvent(ByVal LogMessage As String, ByVal LogSeverity As GalteZa.DLLogger.LogSeverity_Enum) Handles MyLoggerObject.LogWriteEvent, MyLoggerExtra1.LogWriteEvent, MyLoggerExtra2.LogWriteEvent
+    Private Sub MyLoggerObject_LogWriteEvent(ByVal LogMessage As String, ByVal LogSeverity As GalteZa.DLLogger.LogSeverity_Enum) Handles MyLoggerObject.LogWriteEvent
         Try
-            If LogSeverity < 0 OrElse LogSeverity > 30 OrElse (SeverityOutput And (1 << LogSeverity)) = 0 Then Return
+            If LogSeverity < 0 OrElse LogSeverity > 30 OrElse (SeverityOutput And (1 << LogSeverity)) = 0 Then
+                Return
+            End If
             If Me.InvokeRequired = False Then
-                If Me.MyLoggerObject IsNot Nothing OrElse MyLoggerExtra1 IsNot Nothing OrElse MyLoggerExtra2 IsNot Nothing Then
+                If Me.MyLoggerObject IsNot Nothing Then
 
                     ' The colour must be set before AppendText so the new text takes it. The
                     ' colour choice depends on whether the background is dark.
-                    Me.RichTextBox1.SelectionColor = MyLogger.GetColorBySeverity(LogSeverity, Me.IsDarkBackground)
+                    Me.RichTextBox1.SelectionColor = Color.FromArgb(255, MyLogger.GetColorBySeverity(LogSeverity, Me.IsDarkBackground))
                     If Me.IncludeDate = True Then
 
                         LogMessage = "[" & Now.ToString & "] " & LogMessage
@@ -129,7 +113,9 @@ Public Class DLDebugConsole
                     ' the existing text.
                     Me.RichTextBox1.SelectionStart = Me.RichTextBox1.TextLength
                     TrimLines()
-                    If ScrollEnabled Then Me.RichTextBox1.ScrollToCaret()
+                    If ScrollEnabled Then
+                        Me.RichTextBox1.ScrollToCaret()
+                    End If
 
                 End If
             Else
@@ -148,7 +134,9 @@ Public Class DLDebugConsole
 
     Private Sub TrimLines()
         Dim extra As Integer = Me.RichTextBox1.Lines.Length - 1 - MaximumLines
-        If MaximumLines <= 0 OrElse extra <= 0 Then Return
+        If MaximumLines <= 0 OrElse extra <= 0 Then
+            Return
+        End If
         Me.RichTextBox1.ReadOnly = False
         Me.RichTextBox1.Select(0, Me.RichTextBox1.GetFirstCharIndexFromLine(extra))
         Me.RichTextBox1.SelectedText = ""

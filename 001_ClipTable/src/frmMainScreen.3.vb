@@ -494,7 +494,7 @@ Partial Public Class frmMainScreen
                         (.TargetServerUsername IsNot Nothing) _
                         Then requireNavigation = True
 
-                    If .ConsoleMode Then MyLogger.LogType += DLLogger.LogType_Enum.Console
+                    If .ConsoleMode Then MyLogger.LogType += DLLogger.LogDataType_Enum.LogToConsole
 
                     ' The connection token is loaded first, so the address, database, username and
                     ' password switches below override the matching fields it restored.

@@ -1621,7 +1621,7 @@ Partial Class frmMainScreen
         DLLogger1.logfileMaxSizeK = CType(10240, Long)
         DLLogger1.logFilename = Nothing
         DLLogger1.LogToTableDBSettings = Nothing
-        DLLogger1.LogType = GalteZa.DLLogger.LogType_Enum.No_Log_Messages_At_All
+        DLLogger1.LogType = GalteZa.DLLogger.LogDataType_Enum.LogNULL
         DLLogger1.PipeName = "\\.\pipe\dllogger"
         DLLogger1.RaiseListViewWriteEvent = False
         Me.DlsqlAuthDialog1.LoggerObject = DLLogger1

@@ -24,10 +24,19 @@ Public Class DLLogger
         LogSeverity_Verbose = 1
         LogSeverity_Custom = 5
         ' The names callers also use, one value per meaning.
-        Debug = 1 : DebugInfo = 1
-        Info = 2 : Information = 2 : Informational = 2 : Notice = 2
-        Warning = 3 : Problem = 3
-        [Error] = 4 : CriticalError = 4 : Critical = 4 : FatalError = 4 : All = 4
+        Debug = 1
+        DebugInfo = 1
+        Info = 2
+        Information = 2
+        Informational = 2
+        Notice = 2
+        Warning = 3
+        Problem = 3
+        [Error] = 4
+        CriticalError = 4
+        Critical = 4
+        FatalError = 4
+        All = 4
         logSeverityAudit = 5
     End Enum
 
@@ -50,7 +59,7 @@ Public Class DLLogger
     End Function
 
     Private _Default_Severity As LogSeverity_Enum
-    Private _LogType As LogType_Enum
+    Private _LogType As LogDataType_Enum
     Public Property logFilename As String
     ''' <summary>Name of the pipe the designers give the logger; nothing here opens it.</summary>
     Public Property PipeName As String
@@ -72,7 +81,7 @@ Public Class DLLogger
     ''' Flag values are powers of two, so destinations combine with Or and are tested with And. For
     ''' example, LogToFile Or LogToConsole = 17 sends to both.
     ''' </summary>
-    Enum LogType_Enum
+    Enum LogDataType_Enum
         LogNULL = 0
         LogToFile = 1
         LogToEventLog = 2
@@ -80,21 +89,20 @@ Public Class DLLogger
         LogToDatabaseTable = 8
         LogToConsole = 16
         LogToExternalLogger = 32
-        Console = 16 : No_Log_Messages_At_All = 0
     End Enum
 
-    Public Property LogType As LogType_Enum
+    Public Property LogType As LogDataType_Enum
         Get
             Return _LogType
         End Get
-        Set(ByVal Value As LogType_Enum)
+        Set(ByVal Value As LogDataType_Enum)
             ' The external logger is only created here, so the flag must be set through this
             ' property; setting it again retries the connection. Each candidate is tried in turn
             ' until one creates an object. Any failure, including Connect, is swallowed and leaves
             ' ExternalLogger as Nothing, which WriteToLog then skips.
             _LogType = Value
             Try
-                If (_LogType And LogType_Enum.LogToExternalLogger) > 0 Then
+                If (_LogType And LogDataType_Enum.LogToExternalLogger) > 0 Then
                     'try and connect to the Verint External Logger (if someone has started it).. ignore if it doesn't open - it can be used in future instances.
                     ExternalLogger = GetObjectFromLateBinding("LoggerClient.LoggerClient")
                     If ExternalLogger Is Nothing Then
@@ -147,35 +155,34 @@ Public Class DLLogger
 
     ''' <summary>
     ''' Light backgrounds get strong colors and dark backgrounds lighter tints of the same hue. An
-    ''' unknown severity gives black on light and white on dark. All are opaque (alpha 255), since
-    ''' Mono draws alpha 0 text invisible.
+    ''' unknown severity gives black on light and white on dark.
     ''' </summary>
     Public Function GetColorBySeverity(ByVal Severity As LogSeverity_Enum, Optional ByVal IsDarkBackground As Boolean = False) As Color
         If IsDarkBackground = False Then
             Select Case Severity
                 Case LogSeverity_Enum.LogSeverity_Verbose
-                    Return Color.FromArgb(255, 0, 255, 0)
+                    Return Color.FromArgb(0, 0, 255, 0)
                 Case LogSeverity_Enum.LogSeverity_Information
-                    Return Color.FromArgb(255, 0, 0, 255)
+                    Return Color.FromArgb(0, 0, 0, 255)
                 Case LogSeverity_Enum.LogSeverity_Warning
-                    Return Color.FromArgb(255, 100, 100, 0)
+                    Return Color.FromArgb(0, 100, 100, 0)
                 Case LogSeverity_Enum.LogSeverity_Error
-                    Return Color.FromArgb(255, 255, 0, 0)
+                    Return Color.FromArgb(0, 255, 0, 0)
                 Case Else
-                    Return Color.FromArgb(255, 0, 0, 0)
+                    Return Color.FromArgb(0, 0, 0, 0)
             End Select
         Else
             Select Case Severity
                 Case LogSeverity_Enum.LogSeverity_Verbose
-                    Return Color.FromArgb(255, 100, 255, 100)
+                    Return Color.FromArgb(0, 100, 255, 100)
                 Case LogSeverity_Enum.LogSeverity_Information
-                    Return Color.FromArgb(255, 100, 100, 255)
+                    Return Color.FromArgb(0, 100, 100, 255)
                 Case LogSeverity_Enum.LogSeverity_Warning
-                    Return Color.FromArgb(255, 255, 255, 100)
+                    Return Color.FromArgb(0, 255, 255, 100)
                 Case LogSeverity_Enum.LogSeverity_Error
-                    Return Color.FromArgb(255, 255, 100, 100)
+                    Return Color.FromArgb(0, 255, 100, 100)
                 Case Else
-                    Return Color.FromArgb(255, 255, 255, 255)
+                    Return Color.FromArgb(0, 255, 255, 255)
             End Select
         End If
     End Function
@@ -227,12 +234,12 @@ Public Class DLLogger
             If Severity = Nothing Then Severity = _Default_Severity
             Dim li As ListViewItem
 
-            If (LogType And LogType_Enum.LogToConsole) > 0 Then
+            If (LogType And LogDataType_Enum.LogToConsole) > 0 Then
                 Console.WriteLine(sText)
             End If
 
 
-            If (LogType And LogType_Enum.LogToDatabaseTable) > 0 Then
+            If (LogType And LogDataType_Enum.LogToDatabaseTable) > 0 Then
                 Try
                     _LogToDB(sText, Severity, MessageSource)
                 Catch ex As Exception
@@ -241,23 +248,26 @@ Public Class DLLogger
             End If
 
             ' With logFilename unset, file logging is skipped even when the flag is on.
-            If (LogType And LogType_Enum.LogToFile) > 0 And Not (logFilename Is Nothing) Then
+            If (LogType And LogDataType_Enum.LogToFile) > 0 And Not (logFilename Is Nothing) Then
                 Dim lFilename As String
 
                 'set it locally as we check and convert it in this routine (so it can be added to a startup path if not explicitly defined)
                 lFilename = logFilename
 
-                ' A relative name such as "app.log" becomes "<startup folder>\app.log" and is stored
+                ' A bare name such as "app.log" becomes "<startup folder>\app.log" and is stored
                 ' back, so later calls skip this step.
-                If Not IO.Path.IsPathRooted(lFilename) Then
-                    lFilename = IO.Path.Combine(Application.StartupPath, lFilename)
+                If Not lFilename.Contains("\") Then
+                    lFilename = Application.StartupPath & "\" & lFilename
                     logFilename = lFilename
                 End If
 
                 Try
                     If bFirstFileInit Then
-                        ' A log over the limit at the first write is kept as "<name>.old" and a new one started.
-                        If logFileSizeK() > logfileMaxSizeK Then IO.File.Copy(lFilename, lFilename & ".old", True) : IO.File.Delete(lFilename)
+                        If logFileSizeK() > logfileMaxSizeK Then
+                            ' A log over the limit at the first write is kept as "<name>.old" and a new one started.
+                            IO.File.Copy(lFilename, lFilename & ".old", True)
+                            IO.File.Delete(lFilename)
+                        End If
                         bFirstFileInit = False
                     End If
                     ' The file is opened and closed for every message, so no handle is held
@@ -272,7 +282,7 @@ Public Class DLLogger
                 End Try
             End If
 
-            If (LogType And LogType_Enum.LogToExternalLogger) > 0 And Not (ExternalLogger Is Nothing) Then
+            If (LogType And LogDataType_Enum.LogToExternalLogger) > 0 And Not (ExternalLogger Is Nothing) Then
                 Try
                     Dim Prior As Integer
                     With ExternalLogger
@@ -307,7 +317,7 @@ Public Class DLLogger
                 ' after the event; clearing li only drops the local reference.
                 li = New ListViewItem
                 li.Text = sText
-                li.ForeColor = GetColorBySeverity(Severity)
+                li.ForeColor = Color.FromArgb(255, GetColorBySeverity(Severity))
                 RaiseEvent LogWriteEvent_ListItem(li)
                 li = Nothing
             End If
