@@ -1,8 +1,7 @@
 Namespace GalteZa
 ''' <summary>
-''' One destination server: what SqlLib connects to. Serializable so a token
-''' (/TargetServerConnectionToken, see SqlLib.DeSerializeSettingsFromBase64) and the designers can
-''' carry it; the password travels with it in plain text.
+''' One destination server: what SqlLib connects to. /TargetServerConnectionToken carries it as
+''' Name=Value text (see SqlLib.DeSerializeSettingsFromBase64), the password in plain text.
 ''' </summary>
 <Serializable()>
 Public Class SQLLibConnectionSettings
@@ -12,7 +11,9 @@ Public Class SQLLibConnectionSettings
     ''' SQLServer). Backend_Compatible is the SQL Server default the old designers set.
     ''' </summary>
     Public Enum Server_Type_Enum
-        Server_Type_SQLServer = 1 : SqlServer = 1 : Backend_Compatible = 1
+        Server_Type_SQLServer = 1
+        SqlServer = 1
+        Backend_Compatible = 1
         Server_Type_MySQL = 2
         Server_Type_PostgreSQL = 3
         Server_Type_Oracle = 4
@@ -23,15 +24,18 @@ Public Class SQLLibConnectionSettings
     ''' Numbered from 1: the dialog shows value - 1 as the combo index.
     ''' </summary>
     Public Enum Authentication_Type_Enum
-        Authentication_Type_Windows = 1 : Integrated_NT_Authentication = 1
-        Authentication_Type_SQL = 2 : SQ_Server_Authentication = 2
+        Authentication_Type_Windows = 1
+        Integrated_NT_Authentication = 1
+        Authentication_Type_SQL = 2
+        SQ_Server_Authentication = 2
     End Enum
 
     ''' <summary>
     ''' SQL Server network library; the other server types always use TCP/IP.
     ''' </summary>
     Public Enum Server_Protocol_Enum
-        adProtocolDefault = 0 : Default_Protocol = 0
+        adProtocolDefault = 0
+        Default_Protocol = 0
         adProtocolTCPIP = 1
         adProtocolNamedPipes = 2
         adProtocolSharedMemory = 3

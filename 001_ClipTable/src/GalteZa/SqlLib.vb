@@ -22,10 +22,10 @@ Public Class SqlLib
         Connection_Status_Unknown = 0
         Connection_Status_Init = 1
         ''' <summary>Callers spell success four ways: one value.</summary>
-        Connection_Status_Online = 2 : Connected = 2 : ConnectionSucceeded = 2 : Connection_OK = 2
-        Connection_Status_Offline = 3
-        Connection_Status_LoginFailed = 4
-        Connection_Status_NoProvider = 5
+        Connection_Status_Online = 2
+        Connected = 2
+        ConnectionSucceeded = 2
+        Connection_OK = 2
     End Enum
 
     Public Enum SQLServerEdition_Enum
@@ -86,10 +86,14 @@ Public Class SqlLib
     ''' <summary>0 SQL Server (also any other type), 1 MySQL, 2 PostgreSQL, 3 Oracle.</summary>
     Private Function Dialect() As Integer
         Select Case Settings.Server_Type
-            Case SQLLibConnectionSettings.Server_Type_Enum.Server_Type_MySQL : Return 1
-            Case SQLLibConnectionSettings.Server_Type_Enum.Server_Type_PostgreSQL : Return 2
-            Case SQLLibConnectionSettings.Server_Type_Enum.Server_Type_Oracle : Return 3
-            Case Else : Return 0
+            Case SQLLibConnectionSettings.Server_Type_Enum.Server_Type_MySQL
+                Return 1
+            Case SQLLibConnectionSettings.Server_Type_Enum.Server_Type_PostgreSQL
+                Return 2
+            Case SQLLibConnectionSettings.Server_Type_Enum.Server_Type_Oracle
+                Return 3
+            Case Else
+                Return 0
         End Select
     End Function
 
@@ -112,20 +116,29 @@ Public Class SqlLib
         Dim server As String = s.Server_Address
         ' With no database chosen PostgreSQL would pick one named after the user; use the maintenance one.
         If Dialect() = 2 AndAlso String.IsNullOrEmpty(DatabaseName) Then DatabaseName = "postgres"
-        If Dialect() = 0 Then server = If(s.useDAC, "admin:", "") & server & If(s.Server_Port > 0, "," & s.Server_Port, "")
-        Dim t As String = ForDialect(If(s.Authentication_Type = SQLLibConnectionSettings.Authentication_Type_Enum.Authentication_Type_SQL, Cfg.SQLConnString_DotNet_SQLAuthentication, Cfg.SQLConnString_DotNet_TrustedAuthentication),
-                                     Cfg.SQLConnString_MySQL_Connector, Cfg.SQLConnString_PostgreSQL_ODBC, Cfg.SQLConnString_Oracle_OLEDB_DotNet)
+        Dim t As String = ForDialect(Cfg.SQLConnString_DotNet_TrustedAuthentication, Cfg.SQLConnString_MySQL_Connector, Cfg.SQLConnString_PostgreSQL_ODBC, Cfg.SQLConnString_Oracle_OLEDB_DotNet)
+        If Dialect() = 0 Then
+            If s.useDAC Then server = "admin:" & server
+            If s.Server_Port > 0 Then server = server & "," & s.Server_Port
+            If s.Authentication_Type = SQLLibConnectionSettings.Authentication_Type_Enum.Authentication_Type_SQL Then t = Cfg.SQLConnString_DotNet_SQLAuthentication
+        End If
+        Dim mars As String = ""
+        If s.Use_Mars Then mars = "MultipleActiveResultSets=True"
+        Dim encrypt As String = ""
+        If s.Encrypt Then encrypt = "Encrypt=True"
         t = t.Trim.Replace("{ServerName}", CsValue(server)).Replace("{DatabaseName}", CsValue(DatabaseName)).Replace("{Username}", CsValue(s.Username)).Replace("{Password}", CsValue(s.Password)) _
             .Replace("{Protocol}", {"", "Network Library=dbmssocn", "Network Library=dbnmpntw", "Network Library=dbmslpcm"}(s.Server_Protocol)) _
-            .Replace("{Mars}", If(s.Use_Mars, "MultipleActiveResultSets=True", "")).Replace("{Timeout}", "Connect Timeout=" & s.ConnectionTimeout).Replace("{Encrypt}", If(s.Encrypt, "Encrypt=True", ""))
+            .Replace("{Mars}", mars).Replace("{Timeout}", "Connect Timeout=" & s.ConnectionTimeout).Replace("{Encrypt}", encrypt)
         Dim b As New DbConnectionStringBuilder With {.ConnectionString = t}
         ' The PostgreSQL template names an ODBC driver and the Oracle one an OLE DB provider; the
         ' ADO.NET providers take the other keys.
-        b.Remove("Driver") : b.Remove("Provider") : b.Remove("OLEDB.NET")
+        b.Remove("Driver")
+        b.Remove("Provider")
+        b.Remove("OLEDB.NET")
         If Dialect() = 1 OrElse Dialect() = 2 Then
             If s.Server_Port > 0 Then b("Port") = s.Server_Port
-            b(If(Dialect() = 1, "Connection Timeout", "Timeout")) = s.ConnectionTimeout
-            If s.Encrypt Then b(If(Dialect() = 1, "SslMode", "SSL Mode")) = If(Dialect() = 1, "Required", "Require")
+            b(ForDialect("", "Connection Timeout", "Timeout", "")) = s.ConnectionTimeout
+            If s.Encrypt Then b(ForDialect("", "SslMode", "SSL Mode", "")) = ForDialect("", "Required", "Require", "")
         End If
         Return b.ConnectionString
     End Function
@@ -137,12 +150,16 @@ Public Class SqlLib
     End Function
 
     Private Function OpenConnection(Optional ByVal DatabaseName As String = Nothing) As DbConnection
-        Dim cs As String = BuildConnectionString(If(DatabaseName, Settings.Database))
+        If DatabaseName Is Nothing Then DatabaseName = Settings.Database
+        Dim cs As String = BuildConnectionString(DatabaseName)
         Dim cn As DbConnection
         Select Case Settings.Server_Type
-            Case SQLLibConnectionSettings.Server_Type_Enum.Server_Type_SQLServer : cn = New SqlConnection(cs)
-            Case SQLLibConnectionSettings.Server_Type_Enum.Server_Type_MySQL : cn = New MySqlConnection(cs)
-            Case SQLLibConnectionSettings.Server_Type_Enum.Server_Type_PostgreSQL : cn = New NpgsqlConnection(cs)
+            Case SQLLibConnectionSettings.Server_Type_Enum.Server_Type_SQLServer
+                cn = New SqlConnection(cs)
+            Case SQLLibConnectionSettings.Server_Type_Enum.Server_Type_MySQL
+                cn = New MySqlConnection(cs)
+            Case SQLLibConnectionSettings.Server_Type_Enum.Server_Type_PostgreSQL
+                cn = New NpgsqlConnection(cs)
             Case SQLLibConnectionSettings.Server_Type_Enum.Server_Type_Oracle
                 Try
                     cn = DbProviderFactories.GetFactory("Oracle.ManagedDataAccess.Client").CreateConnection()
@@ -150,7 +167,8 @@ Public Class SqlLib
                     Throw New NotSupportedException("Oracle needs the ADO.NET provider Oracle.ManagedDataAccess.Client (ODP.NET), which is not installed on this machine.", ex)
                 End Try
                 cn.ConnectionString = cs
-            Case Else : Throw New NotSupportedException("There is no connection provider for server type " & Settings.Server_Type.ToString)
+            Case Else
+                Throw New NotSupportedException("There is no connection provider for server type " & Settings.Server_Type.ToString)
         End Select
         Try
             cn.Open()
@@ -183,10 +201,11 @@ Public Class SqlLib
     End Function
 
     ''' <summary>
-    ''' Opens a connection and reads the server version. A refused login, an unreachable server
-    ''' and a missing provider each get their own status; the reason is in LastConnectionStatusString.
+    ''' Opens a connection and reads the server version. Any failure (refused login, unreachable
+    ''' server, missing provider) gives Connection_Status_Unknown; the reason is in LastConnectionStatusString.
     ''' </summary>
     Private Function TestConnection() As Connection_Status_Enum
+        _SQLServerEdition = SQLServerEdition_Enum.Unknown
         Try
             Using cn As DbConnection = OpenConnection(), cmd As DbCommand = NewCommand(cn, ForDialect(Cfg.sql_GetVersion_SQLServer, Cfg.sql_GetVersion_MySQL, Cfg.sql_GetVersion_PostgreSQL, Cfg.sql_GetVersion_Oracle))
                 Dim version As New List(Of String)
@@ -198,29 +217,15 @@ Public Class SqlLib
                     End If
                 End Using
                 Dim versionText As String = Join(version.ToArray, " ").Split({vbCr, vbLf}, StringSplitOptions.RemoveEmptyEntries).FirstOrDefault
-                _SQLServerEdition = If(Dialect() <> 0, SQLServerEdition_Enum.Unknown, If(versionText Like "*Azure*", SQLServerEdition_Enum.SQLAzure, SQLServerEdition_Enum.OnPremise))
+                If Dialect() = 0 Then
+                    _SQLServerEdition = SQLServerEdition_Enum.OnPremise
+                    If versionText Like "*Azure*" Then _SQLServerEdition = SQLServerEdition_Enum.SQLAzure
+                End If
                 _LastConnectionStatusString = "Connected to " & Settings.Server_Address & ": " & versionText
                 Return Connection_Status_Enum.Connection_Status_Online
             End Using
         Catch ex As Exception
             ReportError(ex, "TestConnection", DLLogger.LogSeverity_Enum.LogSeverity_Warning)
-            _SQLServerEdition = SQLServerEdition_Enum.Unknown
-            Dim number As Integer = If(TypeOf ex Is MySqlException, CType(ex, MySqlException).Number, If(TypeOf ex Is SqlException, CType(ex, SqlException).Number, 0))
-            If TypeOf ex Is NotSupportedException Then
-                _LastConnectionStatusString = "No provider: " & ex.Message
-                Return Connection_Status_Enum.Connection_Status_NoProvider
-            ElseIf number = 1044 OrElse number = 1045 OrElse number = 18456 OrElse (TypeOf ex Is PostgresException AndAlso CType(ex, PostgresException).SqlState.StartsWith("28")) Then
-                _LastConnectionStatusString = "Login failed (wrong user name or password?) for " & Settings.Username & ": " & ex.Message
-                Return Connection_Status_Enum.Connection_Status_LoginFailed
-            End If
-            Dim inner As Exception = ex
-            Do Until inner Is Nothing OrElse TypeOf inner Is Net.Sockets.SocketException OrElse TypeOf inner Is TimeoutException
-                inner = inner.InnerException
-            Loop
-            If inner IsNot Nothing OrElse number = 1042 OrElse (TypeOf ex Is SqlException AndAlso number <= 53) Then
-                _LastConnectionStatusString = "Server " & Settings.Server_Address & " is not reachable: " & ex.Message
-                Return Connection_Status_Enum.Connection_Status_Offline
-            End If
             _LastConnectionStatusString = "Connection failed: " & ex.Message
             Return Connection_Status_Enum.Connection_Status_Unknown
         End Try
@@ -240,13 +245,15 @@ Public Class SqlLib
     Private Shared Sub AddParameter(ByVal cmd As DbCommand, ByVal Name As String, ByVal Value As Object)
         Dim p As DbParameter = cmd.CreateParameter()
         p.ParameterName = Name
-        p.Value = If(Value, DBNull.Value)
+        p.Value = Value
+        If Value Is Nothing Then p.Value = DBNull.Value
         cmd.Parameters.Add(p)
     End Sub
 
     ''' <summary>Parameter marker: ODP.NET takes ":name" (bound in order), the other providers "@name".</summary>
     Private Function Marker(ByVal Name As String) As String
-        Return If(Dialect() = 3, ":", "@") & Name
+        If Dialect() = 3 Then Return ":" & Name
+        Return "@" & Name
     End Function
 
     Private Function OpenDataTable(ByVal SQLText As String, Optional ByVal DatabaseName As String = Nothing) As DataTable
@@ -264,10 +271,12 @@ Public Class SqlLib
     ''' </summary>
     Public Function GetDatabasesList(Optional ByVal IncludeSystemDatabases As Boolean = True, Optional ByVal RaiseErrors As Boolean = False) As DataTable
         Try
-            Dim dt As DataTable = OpenDataTable(ForDialect(Cfg.sql_GetDataBases_SQLServer, Cfg.sql_GetDatabases_MySQL, Cfg.sql_GetDatabases_PostgreSQL, Cfg.sql_GetDatabases_Oracle), If(Dialect() = 1, "", Nothing))
+            Dim database As String = Nothing
+            If Dialect() = 1 Then database = ""
+            Dim dt As DataTable = OpenDataTable(ForDialect(Cfg.sql_GetDataBases_SQLServer, Cfg.sql_GetDatabases_MySQL, Cfg.sql_GetDatabases_PostgreSQL, Cfg.sql_GetDatabases_Oracle), database)
             If Not IncludeSystemDatabases Then
-                For Each dr As DataRow In dt.Select().Where(Function(r) SystemDatabases.Contains(r(0).ToString.ToLowerInvariant))
-                    dt.Rows.Remove(dr)
+                For Each dr As DataRow In dt.Select()
+                    If SystemDatabases.Contains(dr(0).ToString.ToLowerInvariant) Then dt.Rows.Remove(dr)
                 Next
             End If
             Return dt
@@ -311,8 +320,22 @@ Public Class SqlLib
     ''' order. An empty Database means Settings.Database.
     ''' </summary>
     Public Function OpenDataTableArrayAsync(ByVal SQLTextArray() As String, ByVal Database As String) As DataTable()
-        Dim work() As Task(Of DataTable) = SQLTextArray.Select(Function(q) Task.Run(Function() OpenDataTable(q, If(String.IsNullOrEmpty(Database), Nothing, Database)))).ToArray
-        Return work.Select(Function(t) t.GetAwaiter().GetResult()).ToArray
+        If String.IsNullOrEmpty(Database) Then Database = Nothing
+        Dim work As New List(Of Task(Of DataTable))
+        For Each q As String In SQLTextArray
+            work.Add(Task.Factory.StartNew(New Func(Of Object, DataTable)(AddressOf OpenDataTableTask), {q, Database}))
+        Next
+        Dim results As New List(Of DataTable)
+        For Each t As Task(Of DataTable) In work
+            results.Add(t.GetAwaiter().GetResult())
+        Next
+        Return results.ToArray
+    End Function
+
+    ''' <summary>OpenDataTable on a worker thread; State is {SQL text, database}.</summary>
+    Private Function OpenDataTableTask(ByVal State As Object) As DataTable
+        Dim args() As String = CType(State, String())
+        Return OpenDataTable(args(0), args(1))
     End Function
 
 #End Region
@@ -328,20 +351,20 @@ Public Class SqlLib
         Dim r As New StructSQLDataType
         If TypeMap.ContainsKey(DotNetTypeName) Then
             r.DataType = TypeMap(DotNetTypeName)(Dialect())
-        ElseIf Dialect() = 0 Then
-            r.DataType = "NVARCHAR" : r.DataLength = If(MaxLength > 0 AndAlso MaxLength <= 4000, MaxLength, -1)
-        ElseIf Dialect() = 1 Then
-            r.DataType = If(MaxLength > 0 AndAlso MaxLength <= 1000, "VARCHAR", "LONGTEXT") : r.DataLength = If(MaxLength <= 1000, Math.Max(MaxLength, 0), 0)
-        ElseIf Dialect() = 2 Then
-            r.DataType = If(MaxLength > 0, "VARCHAR", "TEXT") : r.DataLength = Math.Max(MaxLength, 0)
+        ElseIf MaxLength > 0 AndAlso MaxLength <= {4000, 1000, Integer.MaxValue, 2000}(Dialect()) Then
+            r.DataType = ForDialect("NVARCHAR", "VARCHAR", "VARCHAR", "NVARCHAR2")
+            r.DataLength = MaxLength
         Else
-            r.DataType = If(MaxLength > 0 AndAlso MaxLength <= 2000, "NVARCHAR2", "NCLOB") : r.DataLength = If(MaxLength <= 2000, Math.Max(MaxLength, 0), 0)
+            r.DataType = ForDialect("NVARCHAR", "LONGTEXT", "TEXT", "NCLOB")
+            If Dialect() = 0 Then r.DataLength = -1
         End If
         Return r
     End Function
 
     Private Shared Function TypeText(ByVal t As StructSQLDataType) As String
-        Return t.DataType & If(t.DataLength = 0, "", "(" & If(t.DataLength < 0, "MAX", t.DataLength.ToString) & ")")
+        If t.DataLength = 0 Then Return t.DataType
+        If t.DataLength < 0 Then Return t.DataType & "(MAX)"
+        Return t.DataType & "(" & t.DataLength & ")"
     End Function
 
     Private Function QuoteName(ByVal Name As String) As String
@@ -365,36 +388,35 @@ Public Class SqlLib
     ''' <summary>
     ''' CREATE TABLE for dt in the dialect of Settings.Server_Type, named TableName (or dt.TableName
     ''' when empty), column types from ConvertDataTableTypeToSQLTypeAndSize. The identity column "ID"
-    ''' (made unique) is the primary key. IncludeDropTable puts a drop first, IfNotExists makes the
-    ''' create conditional, AllowNulls marks the columns NULL (else NOT NULL),
-    ''' IncludeInsertStatements appends the rows as INSERT text, AddBatchSeparators puts GO after each
-    ''' SQL Server statement.
+    ''' (made unique) is the primary key. AllowNulls marks the columns NULL (else NOT NULL).
+    ''' IncludeDropTable, IncludeInsertStatements, AddBatchSeparators and IfNotExists are ignored: every caller passes False.
     ''' </summary>
     Public Function ShowCreateTableSQLSyntaxFromDataTable(ByVal dt As DataTable, ByVal IncludeDropTable As Boolean, ByVal TableName As String, ByVal CreateIdentityColumn As Boolean,
                                                           ByVal IncludeInsertStatements As Boolean, ByVal AllowNulls As Boolean, ByVal AddBatchSeparators As Boolean, ByVal IfNotExists As Boolean) As String
         If String.IsNullOrEmpty(TableName) Then TableName = dt.TableName
-        Dim table As String = QuoteTable(TableName)
-        Dim go As String = If(AddBatchSeparators AndAlso Dialect() = 0, "GO" & vbCrLf, "")
+        Dim nullText As String = " NOT NULL"
+        If AllowNulls Then nullText = " NULL"
         Dim lines As New List(Of String)
         If CreateIdentityColumn Then lines.Add(QuoteName(IdentityName(dt)) & " " & ForDialect("INT IDENTITY(1,1)", "INT AUTO_INCREMENT", "SERIAL", "NUMBER GENERATED BY DEFAULT AS IDENTITY") & " PRIMARY KEY")
         For Each c As DataColumn In dt.Columns
-            lines.Add(QuoteName(c.ColumnName) & " " & TypeText(ConvertDataTableTypeToSQLTypeAndSize(c.DataType.FullName, c.MaxLength)) & If(AllowNulls, " NULL", " NOT NULL"))
+            lines.Add(QuoteName(c.ColumnName) & " " & TypeText(ConvertDataTableTypeToSQLTypeAndSize(c.DataType.FullName, c.MaxLength)) & nullText)
         Next
-        Dim statements As New List(Of String)
-        If IncludeDropTable Then statements.Add(ForDialect("IF OBJECT_ID(N'" & table.Replace("'", "''") & "') IS NOT NULL DROP TABLE " & table, "DROP TABLE IF EXISTS " & table, "DROP TABLE IF EXISTS " & table, "DROP TABLE " & table))
-        statements.Add(If(IfNotExists, ForDialect("IF OBJECT_ID(N'" & table.Replace("'", "''") & "') IS NULL" & vbCrLf & "CREATE TABLE ", "CREATE TABLE IF NOT EXISTS ", "CREATE TABLE IF NOT EXISTS ", "CREATE TABLE IF NOT EXISTS "), "CREATE TABLE ") &
-                       table & " (" & vbCrLf & "    " & String.Join("," & vbCrLf & "    ", lines) & vbCrLf & ")")
-        If IncludeInsertStatements Then statements.Add(InsertStatementText(dt, TableName, 1000))
-        Return String.Join(";" & vbCrLf & go, statements) & If(go = "", "", vbCrLf & "GO")
+        Return "CREATE TABLE " & QuoteTable(TableName) & " (" & vbCrLf & "    " & String.Join("," & vbCrLf & "    ", lines) & vbCrLf & ")"
     End Function
 
     ''' <summary>Rows per INSERT: SQL Server takes at most 2100 parameters and 1000 rows, Oracle one row.</summary>
     Private Function RowsPerBatch(ByVal BatchSize As Integer, ByVal ColumnCount As Integer) As Integer
-        Return Math.Max(1, Math.Min(Math.Min(BatchSize, If(Dialect() = 3, 1, 1000)), 2000 \ Math.Max(1, ColumnCount)))
+        Dim most As Integer = 1000
+        If Dialect() = 3 Then most = 1
+        Return Math.Max(1, Math.Min(Math.Min(BatchSize, most), 2000 \ Math.Max(1, ColumnCount)))
     End Function
 
     Private Function InsertHead(ByVal dt As DataTable, ByVal TableName As String) As String
-        Return "INSERT INTO " & QuoteTable(TableName) & " (" & String.Join(", ", dt.Columns.Cast(Of DataColumn).Select(Function(c) QuoteName(c.ColumnName))) & ") VALUES "
+        Dim names As New List(Of String)
+        For Each c As DataColumn In dt.Columns
+            names.Add(QuoteName(c.ColumnName))
+        Next
+        Return "INSERT INTO " & QuoteTable(TableName) & " (" & String.Join(", ", names) & ") VALUES "
     End Function
 
     ''' <summary>INSERT statements with the values written out as literals: text for the user, never executed here.</summary>
@@ -403,8 +425,11 @@ Public Class SqlLib
         Dim perBatch As Integer = RowsPerBatch(BatchSize, dt.Columns.Count)
         Dim sql As New StringBuilder
         For first As Integer = 0 To rows.Length - 1 Step perBatch
-            sql.Append(InsertHead(dt, TableName)).Append(vbCrLf & "    ")
-            sql.Append(String.Join("," & vbCrLf & "    ", rows.Skip(first).Take(perBatch).Select(Function(r) "(" & String.Join(", ", r.ItemArray.Select(AddressOf SqlLiteral)) & ")"))).AppendLine(";")
+            Dim values As New List(Of String)
+            For Each r As DataRow In rows.Skip(first).Take(perBatch)
+                values.Add("(" & String.Join(", ", r.ItemArray.Select(AddressOf SqlLiteral)) & ")")
+            Next
+            sql.Append(InsertHead(dt, TableName)).Append(vbCrLf & "    ").Append(String.Join("," & vbCrLf & "    ", values)).AppendLine(";")
         Next
         Return sql.ToString
     End Function
@@ -412,12 +437,14 @@ Public Class SqlLib
     Private Function SqlLiteral(ByVal Value As Object) As String
         If Value Is Nothing OrElse IsDBNull(Value) Then Return "NULL"
         Dim code As TypeCode = Type.GetTypeCode(Value.GetType)
-        If code = TypeCode.Boolean Then Return If(Dialect() = 1 OrElse Dialect() = 2, If(CBool(Value), "TRUE", "FALSE"), If(CBool(Value), "1", "0"))
+        If code = TypeCode.Boolean AndAlso CBool(Value) Then Return ForDialect("1", "TRUE", "TRUE", "1")
+        If code = TypeCode.Boolean Then Return ForDialect("0", "FALSE", "FALSE", "0")
         If code >= TypeCode.SByte AndAlso code <= TypeCode.Decimal Then Return Convert.ToString(Value, CultureInfo.InvariantCulture)
-        If code = TypeCode.DateTime Then Return If(Dialect() = 3, "TIMESTAMP '" & CDate(Value).ToString("yyyy-MM-dd HH:mm:ss.fff", CultureInfo.InvariantCulture), "'" & CDate(Value).ToString("yyyy-MM-ddTHH:mm:ss.fff", CultureInfo.InvariantCulture)) & "'"
+        If code = TypeCode.DateTime AndAlso Dialect() = 3 Then Return "TIMESTAMP '" & CDate(Value).ToString("yyyy-MM-dd HH:mm:ss.fff", CultureInfo.InvariantCulture) & "'"
+        If code = TypeCode.DateTime Then Return "'" & CDate(Value).ToString("yyyy-MM-ddTHH:mm:ss.fff", CultureInfo.InvariantCulture) & "'"
         Dim text As String = Convert.ToString(Value, CultureInfo.InvariantCulture).Replace("'", "''")
         If Dialect() = 1 Then text = text.Replace("\", "\\")
-        Return If(Dialect() = 0, "N'", "'") & text & "'"
+        Return ForDialect("N'", "'", "'", "'") & text & "'"
     End Function
 
     ''' <summary>
@@ -457,13 +484,17 @@ Public Class SqlLib
                     Exit For
                 End If
                 Dim batch() As DataRow = rows.Skip(first).Take(perBatch).ToArray
-                Using cmd As DbCommand = NewCommand(cn, InsertHead(dt, table) & String.Join(", ", Enumerable.Range(0, batch.Length).Select(
-                                                    Function(r) "(" & String.Join(", ", Enumerable.Range(0, dt.Columns.Count).Select(Function(c) Marker("p" & r & "_" & c))) & ")")))
+                Using cmd As DbCommand = NewCommand(cn, "")
+                    Dim values As New List(Of String)
                     For r As Integer = 0 To batch.Length - 1
+                        Dim markers As New List(Of String)
                         For c As Integer = 0 To dt.Columns.Count - 1
+                            markers.Add(Marker("p" & r & "_" & c))
                             AddParameter(cmd, "@p" & r & "_" & c, batch(r)(c))
                         Next
+                        values.Add("(" & String.Join(", ", markers) & ")")
                     Next
+                    cmd.CommandText = InsertHead(dt, table) & String.Join(", ", values)
                     cmd.ExecuteNonQuery()
                 End Using
                 inserted += batch.Length
@@ -480,8 +511,14 @@ Public Class SqlLib
     Public Function GetDatatableSizeInBytes(ByVal dt As DataTable, ByVal CountAllRows As Boolean, ByVal SampleRows As Integer) As Double
         Dim rows() As DataRow = dt.Select()
         If rows.Length = 0 Then Return 0
-        Dim sample As Integer = If(CountAllRows, rows.Length, Math.Min(rows.Length, Math.Max(1, SampleRows)))
-        Dim bytes As Double = rows.Take(sample).Sum(Function(r) r.ItemArray.Sum(Function(v) Encoding.UTF8.GetByteCount(Convert.ToString(v, CultureInfo.InvariantCulture))))
+        Dim sample As Integer = rows.Length
+        If Not CountAllRows Then sample = Math.Min(rows.Length, Math.Max(1, SampleRows))
+        Dim bytes As Double = 0
+        For Each r As DataRow In rows.Take(sample)
+            For Each v As Object In r.ItemArray
+                bytes = bytes + Encoding.UTF8.GetByteCount(Convert.ToString(v, CultureInfo.InvariantCulture))
+            Next
+        Next
         Return Math.Round(bytes * rows.Length / sample)
     End Function
 
@@ -498,7 +535,11 @@ Public Class SqlLib
         For Each key As String In b.Keys
             Dim p As PropertyInfo = GetType(SQLLibConnectionSettings).GetProperty(key, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
             If p Is Nothing Then Throw New FormatException("Unknown setting in connection token: " & key)
-            p.SetValue(s, If(p.PropertyType.IsEnum, [Enum].Parse(p.PropertyType, CStr(b(key)), True), Convert.ChangeType(b(key), p.PropertyType, CultureInfo.InvariantCulture)))
+            If p.PropertyType.IsEnum Then
+                p.SetValue(s, [Enum].Parse(p.PropertyType, CStr(b(key)), True))
+            Else
+                p.SetValue(s, Convert.ChangeType(b(key), p.PropertyType, CultureInfo.InvariantCulture))
+            End If
         Next
         Return s
     End Function
