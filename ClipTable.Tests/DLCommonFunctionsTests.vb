@@ -17,29 +17,49 @@ Public Class DLCommonFunctionsTests
         Return cf.stringToDataTable(text, True, True, False, Nothing)
     End Function
 
+    ''' <summary>Rows joined by "/", values by "|", DBNull as "~".</summary>
     Private Shared Function Cells(dt As DataTable) As String
-        Return String.Join("/", dt.Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", r.ItemArray.Select(Function(v) If(IsDBNull(v), "~", v.ToString)))))
+        Dim rows As New List(Of String)
+        For Each r As DataRow In dt.Rows
+            Dim values As New List(Of String)
+            For Each v In r.ItemArray
+                If IsDBNull(v) Then
+                    values.Add("~")
+                Else
+                    values.Add(v.ToString)
+                End If
+            Next
+            rows.Add(String.Join("|", values))
+        Next
+        Return String.Join("/", rows)
     End Function
 
     Private Shared Function Names(dt As DataTable) As String
-        Return String.Join("|", dt.Columns.Cast(Of DataColumn).Select(Function(c) c.ColumnName))
+        Dim columnNames As New List(Of String)
+        For Each c As DataColumn In dt.Columns
+            columnNames.Add(c.ColumnName)
+        Next
+        Return String.Join("|", columnNames)
     End Function
 
     '#### one test per job, as the program calls the parser
 
     <Fact> Public Sub J2_ClipboardTabTextAndEmptyClipboard()
-        InSta(Sub()
-                  Dim cf = NewCF()
-                  Clipboard.SetText("Name" & vbTab & "Qty" & vbCrLf & "Apple" & vbTab & "3" & vbCrLf & "Pear" & vbTab & "" & vbCrLf)
-                  Dim dt = cf.ClipboardToDataTable()
-                  Assert.Equal("Name|Qty", Names(dt))
-                  Assert.Equal("Apple|3/Pear|~", Cells(dt))
-                  Assert.Equal(GetType(Integer), dt.Columns("Qty").DataType)
-                  Assert.Equal(DLCommonFunctions.LastImportRunStatusEnum.ImportSucceeded, cf.LastImportRunStatus)
-                  Clipboard.Clear()
-                  Assert.Null(cf.ClipboardToDataTable())
-                  Assert.Equal(DLCommonFunctions.LastImportRunStatusEnum.ImportFailed, cf.LastImportRunStatus)
-              End Sub)
+        InSta(AddressOf ClipboardTabTextAndEmptyClipboard)
+    End Sub
+
+    ''' <summary>The body of J2: the clipboard needs an STA thread.</summary>
+    Private Sub ClipboardTabTextAndEmptyClipboard()
+        Dim cf = NewCF()
+        Clipboard.SetText("Name" & vbTab & "Qty" & vbCrLf & "Apple" & vbTab & "3" & vbCrLf & "Pear" & vbTab & "" & vbCrLf)
+        Dim dt = cf.ClipboardToDataTable()
+        Assert.Equal("Name|Qty", Names(dt))
+        Assert.Equal("Apple|3/Pear|~", Cells(dt))
+        Assert.Equal(GetType(Integer), dt.Columns("Qty").DataType)
+        Assert.Equal(DLCommonFunctions.LastImportRunStatusEnum.ImportSucceeded, cf.LastImportRunStatus)
+        Clipboard.Clear()
+        Assert.Null(cf.ClipboardToDataTable())
+        Assert.Equal(DLCommonFunctions.LastImportRunStatusEnum.ImportFailed, cf.LastImportRunStatus)
     End Sub
 
     <Fact> Public Sub J4_FileWithHeaderRow()
@@ -112,8 +132,10 @@ Public Class DLCommonFunctionsTests
         Assert.Equal("1|2,5", Cells(Parse(cf, "a;b" & vbCr & "1;2,5")))
         Assert.Equal(vbCr, cf.CurrentDelimiters.Row)
         Assert.Equal("x|y", Cells(Parse(cf, "a|b" & vbLf & "x|y")))
-        cf.OverrideColumnDelimiter = True : cf.OverrideColumnDelimiterString = "#"
-        cf.OverrideRowDelimiter = True : cf.OverrideRowDelimiterString = "~~"
+        cf.OverrideColumnDelimiter = True
+        cf.OverrideColumnDelimiterString = "#"
+        cf.OverrideRowDelimiter = True
+        cf.OverrideRowDelimiterString = "~~"
         Assert.Equal("1,2|3/4|~", Cells(Parse(cf, "a#b~~1,2#3~~4#")))
         cf.OverrideColumnDelimiterString = " "
         Assert.Equal("1|~|2", Cells(Parse(cf, "a b c~~1  2")))
@@ -124,7 +146,8 @@ Public Class DLCommonFunctionsTests
     <Fact> Public Sub FieldNames_HeadersUniqueSpecialCharsQuoted()
         Dim cf = NewCF()
         Assert.Equal("id|ID_2|Column3", Names(Parse(cf, "id,ID," & vbCrLf & "1,2,3")))
-        cf.removeSpecialCharsFromFieldName = True : cf.EliminateQuotedIdentifiers = True
+        cf.removeSpecialCharsFromFieldName = True
+        cf.EliminateQuotedIdentifiers = True
         Dim dt = Parse(cf, """Unit Price ($)"",""b""" & vbCrLf & "5,""x""")
         Assert.Equal("Unit_Price_|b", Names(dt))
         Assert.Equal("5|x", Cells(dt))
@@ -137,7 +160,9 @@ Public Class DLCommonFunctionsTests
         cf.OptimizeColumnDataTypes = False
         Dim text = "a" & vbTab & "b" & vbTab & "c" & vbCrLf & "" & vbTab & "null" & vbTab & "1,234,567.5"
         Assert.Equal("~|~|1,234,567.5", Cells(Parse(cf, text)))
-        cf.treatEmptyStringAsNull = False : cf.treatNullStringAsNull = False : cf.EliminateCommaSeparatorInNumbers = True
+        cf.treatEmptyStringAsNull = False
+        cf.treatNullStringAsNull = False
+        cf.EliminateCommaSeparatorInNumbers = True
         Assert.Equal("|null|1234567.5", Cells(Parse(cf, text)))
     End Sub
 
@@ -154,7 +179,8 @@ Public Class DLCommonFunctionsTests
         cf.FixedColNumberEnabled = True
         Dim text = "t,level,msg" & vbLf & "1,E,disk full, retry" & vbLf & "2,W,ok" & vbLf & "3,I"
         Assert.Equal("1|E|disk full, retry/2|W|ok/3|I|~", Cells(Parse(cf, text)))
-        cf.FixedColNumberAutoCalculate = False : cf.fixedColNumberValue = 2
+        cf.FixedColNumberAutoCalculate = False
+        cf.fixedColNumberValue = 2
         Assert.Equal("1|E,disk full, retry", Cells(Parse(cf, text)).Split("/"c)(0))
     End Sub
 
@@ -185,7 +211,11 @@ Public Class DLCommonFunctionsTests
         Assert.Equal("a|d|b|n", Names(dt))
         Assert.Equal(New DateTime(2024, 1, 5), dt.Rows(0)("d"))
         Assert.Equal({2, DBNull.Value, DBNull.Value, "{""k"":[1]}"}, dt.Rows(1).ItemArray)
-        cf.AutomaticallyDetectXMLString = False : cf.AutomaticallyDetectJsonString = False
+        Dim people = Parse(cf, "{""tags"":[""x""],""people"":[{""n"":""A""},{""n"":""B""}]}")
+        Assert.Equal("n", Names(people))
+        Assert.Equal("A/B", Cells(people))
+        cf.AutomaticallyDetectXMLString = False
+        cf.AutomaticallyDetectJsonString = False
         Assert.StartsWith("[{", Names(Parse(cf, json)))
         cf.IsXMLString = True
         Assert.Equal(2, Parse(cf, xml).Rows.Count)
@@ -196,22 +226,32 @@ Public Class DLCommonFunctionsTests
     <Fact> Public Sub OptimizeTypes_NarrowestTypeOrStringWithMaxLength()
         Dim cf = NewCF()
         Dim dt = Parse(cf, "i,l,m,d,b,zip,s,e" & vbCrLf & "1,5000000000,1.5,2024-02-03 10:00,true,007,abc,NULL" & vbCrLf & "-2,1,2,3/4/2024,False,010,x,")
-        Assert.Equal({GetType(Integer), GetType(Long), GetType(Decimal), GetType(DateTime), GetType(Boolean), GetType(String), GetType(String), GetType(String)},
-                     dt.Columns.Cast(Of DataColumn).Select(Function(c) c.DataType).ToArray)
+        Dim types As New List(Of Type)
+        For Each c As DataColumn In dt.Columns
+            types.Add(c.DataType)
+        Next
+        Assert.Equal({GetType(Integer), GetType(Long), GetType(Decimal), GetType(DateTime), GetType(Boolean), GetType(String), GetType(String), GetType(String)}, types)
         Assert.Equal({3, 3, 1}, {dt.Columns("zip").MaxLength, dt.Columns("s").MaxLength, dt.Columns("e").MaxLength})
     End Sub
 
+    Private CancelledCF As DLCommonFunctions
+    Private Progress As New List(Of Integer)
+
+    ''' <summary>Records each progress step and cancels the parse from 10 % on, as the cancel button does.</summary>
+    Private Sub CancelFromTenPercent(ByVal progText As String, ByVal prComplete As Integer)
+        Progress.Add(prComplete)
+        If prComplete >= 10 Then
+            CancelledCF.stringToDataTableCancel()
+        End If
+    End Sub
+
     <Fact> Public Sub Cancel_StopsParseWithPartialResult()
-        Dim cf = NewCF()
-        Dim progress As New List(Of Integer)
-        AddHandler cf.ProgressChanged, Sub(t, p)
-                                           progress.Add(p)
-                                           If p >= 10 Then cf.stringToDataTableCancel()
-                                       End Sub
-        Dim dt = Parse(cf, "n" & vbCrLf & String.Join(vbCrLf, Enumerable.Range(1, 1000)))
-        Assert.Equal(DLCommonFunctions.LastImportRunStatusEnum.ImportPartial, cf.LastImportRunStatus)
+        CancelledCF = NewCF()
+        AddHandler CancelledCF.ProgressChanged, AddressOf CancelFromTenPercent
+        Dim dt = Parse(CancelledCF, "n" & vbCrLf & String.Join(vbCrLf, Enumerable.Range(1, 1000)))
+        Assert.Equal(DLCommonFunctions.LastImportRunStatusEnum.ImportPartial, CancelledCF.LastImportRunStatus)
         Assert.InRange(dt.Rows.Count, 1, 200)
-        Assert.Equal(100, progress.Last)
+        Assert.Equal(100, Progress(Progress.Count - 1))
     End Sub
 
     <Fact> Public Sub Hex_RoundTripAndValidity()

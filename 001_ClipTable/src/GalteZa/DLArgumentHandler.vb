@@ -16,7 +16,11 @@ Public Class DLArgumentHandler
     Public Property ArgumentSwitch As String = "/"
 
     Public Sub New(ByVal arguments As String())
-        ArgList = If(arguments Is Nothing, New List(Of String), New List(Of String)(arguments))
+        If arguments Is Nothing Then
+            ArgList = New List(Of String)
+        Else
+            ArgList = New List(Of String)(arguments)
+        End If
     End Sub
 
     Public ReadOnly Property Args As String()
@@ -29,7 +33,9 @@ Public Class DLArgumentHandler
     Public Function GetXmlConfigFileFromArgs() As String
         Dim prefix As String = ArgumentSwitch & "ConfigFile" & ArgumentEq
         For Each a In ArgList
-            If a IsNot Nothing AndAlso a.StartsWith(prefix, StringComparison.OrdinalIgnoreCase) Then Return a.Substring(prefix.Length).Trim(""""c)
+            If a IsNot Nothing AndAlso a.StartsWith(prefix, StringComparison.OrdinalIgnoreCase) Then
+                Return a.Substring(prefix.Length).Trim(""""c)
+            End If
         Next
         Return Nothing
     End Function
@@ -43,9 +49,12 @@ Public Class DLArgumentHandler
         doc.Load(fileName)
         For Each node As XmlNode In doc.SelectNodes("/arguments/argument")
             Dim arg As String = node.InnerText.Trim
-            If arg = "" Then Continue For
-            If Not arg.StartsWith(ArgumentSwitch) Then arg = ArgumentSwitch & arg
-            ArgList.Add(arg)
+            If arg <> "" Then
+                If Not arg.StartsWith(ArgumentSwitch) Then
+                    arg = ArgumentSwitch & arg
+                End If
+                ArgList.Add(arg)
+            End If
         Next
     End Sub
 

@@ -76,7 +76,9 @@ Public Class DLCommonFunctions
     Private ReadOnly DelimiterCandidates As String() = {vbTab, ",", ";", "|"}
 
     Private Sub Log(ByVal text As String, ByVal severity As DLLogger.LogSeverity_Enum)
-        If MyLogger IsNot Nothing Then MyLogger.WriteToLog(text, severity, "DLCommonFunctions")
+        If MyLogger IsNot Nothing Then
+            MyLogger.WriteToLog(text, severity, "DLCommonFunctions")
+        End If
     End Sub
 
 #Region "Import"
@@ -84,7 +86,9 @@ Public Class DLCommonFunctions
     ''' <summary>Returns Nothing (ImportFailed) when the clipboard holds no text.</summary>
     Public Function ClipboardToDataTable() As DataTable
         Dim text As String = Nothing
-        If Clipboard.ContainsText() Then text = Clipboard.GetText()
+        If Clipboard.ContainsText() Then
+            text = Clipboard.GetText()
+        End If
         Return stringToDataTable(text, True, True, False, "clipboard")
     End Function
 
@@ -112,13 +116,16 @@ Public Class DLCommonFunctions
         CancelRequested = False
         IsDataTruncated = False
         LastImportRunStatus = LastImportRunStatusEnum.ImportFailed
+        If sourceName Is Nothing Then
+            sourceName = "text"
+        End If
         Dim dt As DataTable = Nothing
         Try
             If String.IsNullOrEmpty(inputString) Then
-                Log("Nothing to import from " & If(sourceName, "text"), DLLogger.LogSeverity_Enum.LogSeverity_Warning)
+                Log("Nothing to import from " & sourceName, DLLogger.LogSeverity_Enum.LogSeverity_Warning)
                 Return Nothing
             End If
-            Log("Importing " & inputString.Length & " characters from " & If(sourceName, "text"), DLLogger.LogSeverity_Enum.LogSeverity_Verbose)
+            Log("Importing " & inputString.Length & " characters from " & sourceName, DLLogger.LogSeverity_Enum.LogSeverity_Verbose)
 
             If applySizeLimit AndAlso LimitInputSizeKb > 0 AndAlso inputString.Length > LimitInputSizeKb * 1024 Then
                 inputString = inputString.Substring(0, CInt(LimitInputSizeKb * 1024))
@@ -130,16 +137,26 @@ Public Class DLCommonFunctions
             If IsXMLString OrElse forceXml Then
                 dt = XmlToDataTable(inputString)
             Else
-                If AutomaticallyDetectXMLString AndAlso trimmed.StartsWith("<") Then dt = TryParse(AddressOf XmlToDataTable, inputString, "XML")
+                If AutomaticallyDetectXMLString AndAlso trimmed.StartsWith("<") Then
+                    dt = TryParse(AddressOf XmlToDataTable, inputString, "XML")
+                End If
                 If dt Is Nothing AndAlso AutomaticallyDetectJsonString AndAlso (trimmed.StartsWith("[") OrElse trimmed.StartsWith("{")) Then
                     dt = TryParse(AddressOf JsonToDataTable, inputString, "JSON")
                 End If
-                If dt Is Nothing Then dt = DelimitedToDataTable(inputString, reportProgress)
+                If dt Is Nothing Then
+                    dt = DelimitedToDataTable(inputString, reportProgress)
+                End If
             End If
 
-            If dt IsNot Nothing AndAlso OptimizeColumnDataTypes Then dt = OptimizeDatatableDataTypes(dt)
+            If dt IsNot Nothing AndAlso OptimizeColumnDataTypes Then
+                dt = OptimizeDatatableDataTypes(dt)
+            End If
             If dt IsNot Nothing Then
-                LastImportRunStatus = If(CancelRequested, LastImportRunStatusEnum.ImportPartial, LastImportRunStatusEnum.ImportSucceeded)
+                If CancelRequested Then
+                    LastImportRunStatus = LastImportRunStatusEnum.ImportPartial
+                Else
+                    LastImportRunStatus = LastImportRunStatusEnum.ImportSucceeded
+                End If
                 Log("Imported " & dt.Rows.Count & " rows, " & dt.Columns.Count & " columns", DLLogger.LogSeverity_Enum.LogSeverity_Verbose)
             End If
         Catch ex As Exception
@@ -148,7 +165,9 @@ Public Class DLCommonFunctions
             dt = Nothing
         Finally
             ' 100 ends the progress display, whatever the outcome.
-            If reportProgress Then RaiseEvent ProgressChanged("Import done", 100)
+            If reportProgress Then
+                RaiseEvent ProgressChanged("Import done", 100)
+            End If
         End Try
         Return dt
     End Function
@@ -169,23 +188,63 @@ Public Class DLCommonFunctions
         ds.ReadXml(New StringReader(text), XmlReadMode.InferSchema)
         Dim src As DataTable = Nothing
         For Each t As DataTable In ds.Tables
-            If src Is Nothing OrElse t.Rows.Count > src.Rows.Count Then src = t
+            If src Is Nothing OrElse t.Rows.Count > src.Rows.Count Then
+                src = t
+            End If
         Next
-        If src Is Nothing Then Throw New InvalidDataException("The XML holds no rows")
+        If src Is Nothing Then
+            Throw New InvalidDataException("The XML holds no rows")
+        End If
         ' Hidden columns are the keys DataSet adds to link nested elements.
-        Dim cols = src.Columns.Cast(Of DataColumn).Where(Function(c) c.ColumnMapping <> MappingType.Hidden).ToList
+        Dim cols As New List(Of DataColumn)
+        Dim names As New List(Of String)
+        For Each c As DataColumn In src.Columns
+            If c.ColumnMapping <> MappingType.Hidden Then
+                cols.Add(c)
+                names.Add(c.ColumnName)
+            End If
+        Next
         Dim records As New List(Of List(Of String))
         For Each r As DataRow In src.Rows
-            records.Add(cols.Select(Function(c) If(r.IsNull(c), Nothing, r(c).ToString)).ToList)
+            Dim rec As New List(Of String)
+            For Each c In cols
+                If r.IsNull(c) Then
+                    rec.Add(Nothing)
+                Else
+                    rec.Add(r(c).ToString)
+                End If
+            Next
+            records.Add(rec)
         Next
-        Return BuildTable(cols.Select(Function(c) c.ColumnName).ToList, records, ",")
+        Return BuildTable(names, records, ",")
     End Function
 
-    ''' <summary>A JSON array of objects becomes rows, one column per property name; a single object becomes one row.</summary>
+    ''' <summary>
+    ''' A JSON array becomes rows, one column per property name of its objects. When the root is an
+    ''' object, its property holding the array with the most items is that table; an object holding
+    ''' no array becomes one row.
+    ''' </summary>
     Private Function JsonToDataTable(ByVal text As String) As DataTable
         Dim reader As New JsonTextReader(New StringReader(text)) With {.DateParseHandling = DateParseHandling.None, .FloatParseHandling = FloatParseHandling.Decimal}
         Dim root As JToken = JToken.ReadFrom(reader)
-        Dim items As List(Of JToken) = If(root.Type = JTokenType.Array, root.Children.ToList, New List(Of JToken) From {root})
+        Dim table As JToken = root
+        If root.Type = JTokenType.Object Then
+            Dim largest As Integer = 0
+            For Each p As JProperty In CType(root, JObject).Properties
+                If p.Value.Type = JTokenType.Array AndAlso CType(p.Value, JArray).Count > largest Then
+                    table = p.Value
+                    largest = CType(p.Value, JArray).Count
+                End If
+            Next
+        End If
+        Dim items As New List(Of JToken)
+        If table.Type = JTokenType.Array Then
+            For Each item As JToken In table.Children
+                items.Add(item)
+            Next
+        Else
+            items.Add(table)
+        End If
         Dim names As New List(Of String)
         Dim objects As New List(Of Dictionary(Of String, JToken))
         For Each item In items
@@ -198,7 +257,9 @@ Public Class DLCommonFunctions
                 values("Value") = item
             End If
             For Each k In values.Keys
-                If Not names.Contains(k, StringComparer.OrdinalIgnoreCase) Then names.Add(k)
+                If Not names.Contains(k, StringComparer.OrdinalIgnoreCase) Then
+                    names.Add(k)
+                End If
             Next
             objects.Add(values)
         Next
@@ -225,10 +286,15 @@ Public Class DLCommonFunctions
     End Function
 
     Private Function DetectRowDelimiter(ByVal text As String) As String
-        If OverrideRowDelimiter AndAlso Not String.IsNullOrEmpty(OverrideRowDelimiterString) Then Return OverrideRowDelimiterString
-        If text.Contains(vbCrLf) Then Return vbCrLf
-        If text.Contains(vbLf) Then Return vbLf
-        If text.Contains(vbCr) Then Return vbCr
+        If OverrideRowDelimiter AndAlso Not String.IsNullOrEmpty(OverrideRowDelimiterString) Then
+            Return OverrideRowDelimiterString
+        ElseIf text.Contains(vbCrLf) Then
+            Return vbCrLf
+        ElseIf text.Contains(vbLf) Then
+            Return vbLf
+        ElseIf text.Contains(vbCr) Then
+            Return vbCr
+        End If
         Return vbCrLf
     End Function
 
@@ -237,18 +303,44 @@ Public Class DLCommonFunctions
     ''' times on every line wins (the most per line first); otherwise the one found most often.
     ''' </summary>
     Private Function DetectColumnDelimiter(ByVal text As String, ByVal rowDelimiter As String) As String
-        If OverrideColumnDelimiter AndAlso Not String.IsNullOrEmpty(OverrideColumnDelimiterString) Then Return OverrideColumnDelimiterString
-        Dim q As String = If(UseTextQualifier AndAlso TextQualifier <> "", TextQualifier, """")
+        If OverrideColumnDelimiter AndAlso Not String.IsNullOrEmpty(OverrideColumnDelimiterString) Then
+            Return OverrideColumnDelimiterString
+        End If
+        Dim q As String = """"
+        If UseTextQualifier AndAlso TextQualifier <> "" Then
+            q = TextQualifier
+        End If
         Dim unquoted As New Regex(Regex.Escape(q) & ".*?" & Regex.Escape(q), RegexOptions.Singleline)
-        Dim lines = unquoted.Replace(text.Substring(0, Math.Min(text.Length, 65536)), "").Split({rowDelimiter}, StringSplitOptions.RemoveEmptyEntries).Take(50).ToList
-        Dim best As String = vbTab, bestConsistent As Boolean = False, bestScore As Integer = 0
+        Dim lines As String() = unquoted.Replace(text.Substring(0, Math.Min(text.Length, 65536)), "").Split({rowDelimiter}, StringSplitOptions.RemoveEmptyEntries)
+        Dim lineCount As Integer = Math.Min(lines.Length, 50)
+        Dim best As String = vbTab
+        Dim bestConsistent As Boolean = False
+        Dim bestScore As Integer = 0
         For Each c In DelimiterCandidates
-            Dim counts = lines.Select(Function(l) (l.Length - l.Replace(c, "").Length) \ c.Length).ToList
-            If counts.Count = 0 OrElse counts.Sum() = 0 Then Continue For
-            Dim consistent As Boolean = counts.Min() > 0 AndAlso counts.Min() = counts.Max()
-            Dim score As Integer = If(consistent, counts(0), counts.Sum())
-            If (consistent AndAlso Not bestConsistent) OrElse (consistent = bestConsistent AndAlso score > bestScore) Then
-                best = c : bestConsistent = consistent : bestScore = score
+            Dim first As Integer = 0
+            Dim fewest As Integer = Integer.MaxValue
+            Dim most As Integer = 0
+            Dim total As Integer = 0
+            For i = 0 To lineCount - 1
+                Dim count As Integer = (lines(i).Length - lines(i).Replace(c, "").Length) \ c.Length
+                If i = 0 Then
+                    first = count
+                End If
+                fewest = Math.Min(fewest, count)
+                most = Math.Max(most, count)
+                total = total + count
+            Next
+            If total > 0 Then
+                Dim consistent As Boolean = fewest > 0 AndAlso fewest = most
+                Dim score As Integer = total
+                If consistent Then
+                    score = first
+                End If
+                If (consistent AndAlso Not bestConsistent) OrElse (consistent = bestConsistent AndAlso score > bestScore) Then
+                    best = c
+                    bestConsistent = consistent
+                    bestScore = score
+                End If
             End If
         Next
         Return best
@@ -259,61 +351,87 @@ Public Class DLCommonFunctions
         If IsDataTruncated AndAlso RemovePartialLine Then
             ' The cut most likely ended inside a line: everything after the last row delimiter goes.
             Dim lastRow As Integer = text.LastIndexOf(rowDelim, StringComparison.Ordinal)
-            text = If(lastRow >= 0, text.Substring(0, lastRow), "")
+            If lastRow >= 0 Then
+                text = text.Substring(0, lastRow)
+            Else
+                text = ""
+            End If
         End If
         Dim colDelim As String = DetectColumnDelimiter(text, rowDelim)
         CurrentDelimiters = New DelimitersStruct With {.Field = colDelim, .Row = rowDelim}
 
-        Dim q As String = If(UseTextQualifier, TextQualifier, "")
+        Dim q As String = ""
+        If UseTextQualifier Then
+            q = TextQualifier
+        End If
         Dim records As New List(Of List(Of String))
         Dim fields As New List(Of String)
         Dim sb As New StringBuilder
-        Dim inQualifier As Boolean = False, fieldStart As Boolean = True
-        Dim pos As Integer = 0, n As Integer = text.Length, lastPercent As Integer = 0
+        Dim inQualifier As Boolean = False
+        Dim fieldStart As Boolean = True
+        Dim pos As Integer = 0
+        Dim n As Integer = text.Length
+        Dim lastPercent As Integer = 0
         While pos < n
             If CancelRequested Then
-                fields.Clear() : sb.Clear()
+                fields.Clear()
+                sb.Clear()
                 Exit While
             End If
             If inQualifier Then
                 ' Inside a qualified field delimiters and line breaks are data; a doubled qualifier is one literal.
                 If TextAt(text, pos, q) Then
                     If TextAt(text, pos + q.Length, q) Then
-                        sb.Append(q) : pos += 2 * q.Length
+                        sb.Append(q)
+                        pos += 2 * q.Length
                     Else
-                        inQualifier = False : pos += q.Length
+                        inQualifier = False
+                        pos += q.Length
                     End If
                 Else
-                    sb.Append(text(pos)) : pos += 1
+                    sb.Append(text(pos))
+                    pos += 1
                 End If
             ElseIf fieldStart AndAlso TextAt(text, pos, q) Then
-                inQualifier = True : fieldStart = False : pos += q.Length
+                inQualifier = True
+                fieldStart = False
+                pos += q.Length
             ElseIf TextAt(text, pos, colDelim) Then
-                fields.Add(sb.ToString) : sb.Clear()
-                pos += colDelim.Length : fieldStart = True
+                fields.Add(sb.ToString)
+                sb.Clear()
+                pos += colDelim.Length
+                fieldStart = True
                 If IgnoreSerialDelimiterAppearance Then
                     While TextAt(text, pos, colDelim)
                         pos += colDelim.Length
                     End While
                 End If
             ElseIf TextAt(text, pos, rowDelim) Then
-                fields.Add(sb.ToString) : sb.Clear()
-                If fields.Count > 1 OrElse fields(0) <> "" Then records.Add(fields)
+                fields.Add(sb.ToString)
+                sb.Clear()
+                If fields.Count > 1 OrElse fields(0) <> "" Then
+                    records.Add(fields)
+                End If
                 fields = New List(Of String)
-                pos += rowDelim.Length : fieldStart = True
+                pos += rowDelim.Length
+                fieldStart = True
                 If reportProgress AndAlso CInt(CLng(pos) * 100 \ n) > lastPercent Then
                     lastPercent = CInt(CLng(pos) * 100 \ n)
                     RaiseEvent ProgressChanged("Parsing row " & records.Count, Math.Min(lastPercent, 99))
                 End If
             Else
-                sb.Append(text(pos)) : pos += 1 : fieldStart = False
+                sb.Append(text(pos))
+                pos += 1
+                fieldStart = False
             End If
         End While
         If sb.Length > 0 OrElse fields.Count > 0 Then
             fields.Add(sb.ToString)
             records.Add(fields)
         End If
-        If records.Count = 0 Then Return Nothing
+        If records.Count = 0 Then
+            Return Nothing
+        End If
 
         Dim header As List(Of String) = Nothing
         If headersIncluded Then
@@ -324,11 +442,21 @@ Public Class DLCommonFunctions
     End Function
 
     Private Function CleanValue(ByVal s As String) As String
-        If s Is Nothing Then Return Nothing
-        If EliminateQuotedIdentifiers AndAlso s.Length >= 2 AndAlso s.StartsWith("""") AndAlso s.EndsWith("""") Then s = s.Substring(1, s.Length - 2)
-        If EliminateCommaSeparatorInNumbers AndAlso Regex.IsMatch(s, "^\s*[-+]?\d{1,3}(,\d{3})+(\.\d+)?\s*$") Then s = s.Replace(",", "")
-        If treatNullStringAsNull AndAlso s.Trim.Equals("NULL", StringComparison.OrdinalIgnoreCase) Then Return Nothing
-        If treatEmptyStringAsNull AndAlso s = "" Then Return Nothing
+        If s Is Nothing Then
+            Return Nothing
+        End If
+        If EliminateQuotedIdentifiers AndAlso s.Length >= 2 AndAlso s.StartsWith("""") AndAlso s.EndsWith("""") Then
+            s = s.Substring(1, s.Length - 2)
+        End If
+        If EliminateCommaSeparatorInNumbers AndAlso Regex.IsMatch(s, "^\s*[-+]?\d{1,3}(,\d{3})+(\.\d+)?\s*$") Then
+            s = s.Replace(",", "")
+        End If
+        If treatNullStringAsNull AndAlso s.Trim.Equals("NULL", StringComparison.OrdinalIgnoreCase) Then
+            Return Nothing
+        End If
+        If treatEmptyStringAsNull AndAlso s = "" Then
+            Return Nothing
+        End If
         Return s
     End Function
 
@@ -340,25 +468,65 @@ Public Class DLCommonFunctions
     Private Function BuildTable(ByVal header As List(Of String), ByVal records As List(Of List(Of String)), ByVal colDelim As String) As DataTable
         Dim colCount As Integer = 0
         If FixedColNumberEnabled Then
-            Dim widths = records.Select(Function(r) r.Count).Concat(If(header Is Nothing, New List(Of Integer), New List(Of Integer) From {header.Count}))
             If FixedColNumberAutoCalculate Then
-                colCount = widths.GroupBy(Function(w) w).OrderByDescending(Function(g) g.Count).ThenBy(Function(g) g.Key).Select(Function(g) g.Key).FirstOrDefault
+                ' The most common width of the records and the header; on a tie the smaller one.
+                Dim widthCounts As New Dictionary(Of Integer, Integer)
+                Dim widths As New List(Of Integer)
+                For Each rec In records
+                    widths.Add(rec.Count)
+                Next
+                If header IsNot Nothing Then
+                    widths.Add(header.Count)
+                End If
+                For Each w In widths
+                    If widthCounts.ContainsKey(w) Then
+                        widthCounts(w) += 1
+                    Else
+                        widthCounts(w) = 1
+                    End If
+                Next
+                Dim bestCount As Integer = 0
+                For Each w In widthCounts.Keys
+                    If widthCounts(w) > bestCount OrElse (widthCounts(w) = bestCount AndAlso w < colCount) Then
+                        colCount = w
+                        bestCount = widthCounts(w)
+                    End If
+                Next
             Else
                 colCount = fixedColNumberValue
             End If
         End If
-        If colCount < 1 Then colCount = Math.Max(If(header Is Nothing, 0, header.Count), If(records.Count = 0, 0, records.Max(Function(r) r.Count)))
+        If colCount < 1 Then
+            colCount = 0
+            If header IsNot Nothing Then
+                colCount = header.Count
+            End If
+            For Each rec In records
+                colCount = Math.Max(colCount, rec.Count)
+            Next
+        End If
 
         Dim dt As New DataTable("ImportedData")
         For i = 0 To colCount - 1
-            Dim name As String = If(header IsNot Nothing AndAlso i < header.Count, header(i), "")
-            If EliminateQuotedIdentifiers AndAlso name.Length >= 2 AndAlso name.StartsWith("""") AndAlso name.EndsWith("""") Then name = name.Substring(1, name.Length - 2)
-            If removeSpecialCharsFromFieldName Then name = Regex.Replace(Regex.Replace(name.Trim, "\s+", "_"), "[^\w]", "")
+            Dim name As String = ""
+            If header IsNot Nothing AndAlso i < header.Count Then
+                name = header(i)
+            End If
+            If EliminateQuotedIdentifiers AndAlso name.Length >= 2 AndAlso name.StartsWith("""") AndAlso name.EndsWith("""") Then
+                name = name.Substring(1, name.Length - 2)
+            End If
+            If removeSpecialCharsFromFieldName Then
+                name = Regex.Replace(Regex.Replace(name.Trim, "\s+", "_"), "[^\w]", "")
+            End If
             name = name.Trim
-            If name = "" Then name = "Column" & (i + 1)
-            Dim unique As String = name, k As Integer = 2
+            If name = "" Then
+                name = "Column" & (i + 1)
+            End If
+            Dim unique As String = name
+            Dim k As Integer = 2
             While dt.Columns.Contains(unique)
-                unique = name & "_" & k : k += 1
+                unique = name & "_" & k
+                k += 1
             End While
             dt.Columns.Add(unique, GetType(String))
         Next
@@ -367,15 +535,23 @@ Public Class DLCommonFunctions
         Dim maxLen(colCount - 1) As Integer
         For Each rec In records
             If rec.Count > colCount Then
-                Dim rest = String.Join(colDelim, rec.Skip(colCount - 1))
-                rec = rec.Take(colCount - 1).ToList
+                Dim rest As String = String.Join(colDelim, rec.GetRange(colCount - 1, rec.Count - colCount + 1))
+                rec = rec.GetRange(0, colCount - 1)
                 rec.Add(rest)
             End If
             Dim values(colCount - 1) As Object
             For i = 0 To colCount - 1
-                Dim v As String = CleanValue(If(i < rec.Count, rec(i), ""))
-                values(i) = If(v Is Nothing, DBNull.Value, CObj(v))
-                If v IsNot Nothing AndAlso v.Length > maxLen(i) Then maxLen(i) = v.Length
+                Dim v As String = ""
+                If i < rec.Count Then
+                    v = rec(i)
+                End If
+                v = CleanValue(v)
+                If v Is Nothing Then
+                    values(i) = DBNull.Value
+                Else
+                    values(i) = v
+                    maxLen(i) = Math.Max(maxLen(i), v.Length)
+                End If
             Next
             rows.Add(values)
         Next
@@ -397,10 +573,15 @@ Public Class DLCommonFunctions
     Private Const NumberStyle As NumberStyles = NumberStyles.AllowLeadingWhite Or NumberStyles.AllowTrailingWhite Or NumberStyles.AllowLeadingSign
 
     Private Shared Function AsDate(ByVal v As Object, ByRef d As DateTime) As Boolean
-        If TypeOf v Is DateTime Then d = v : Return True
+        If TypeOf v Is DateTime Then
+            d = v
+            Return True
+        End If
         Dim s As String = v.ToString
         ' A date needs a separator or a month name, so plain numbers are never taken for dates.
-        If Not Regex.IsMatch(s, "[-/:]|[A-Za-z]{3}") Then Return False
+        If Not Regex.IsMatch(s, "[-/:]|[A-Za-z]{3}") Then
+            Return False
+        End If
         Return DateTime.TryParse(s, CultureInfo.CurrentCulture, DateTimeStyles.None, d) OrElse DateTime.TryParse(s, CultureInfo.InvariantCulture, DateTimeStyles.None, d)
     End Function
 
@@ -411,20 +592,44 @@ Public Class DLCommonFunctions
     Private Function NarrowestType(ByVal dt As DataTable, ByVal col As DataColumn) As Type
         Dim fits As New List(Of Type) From {GetType(Int32), GetType(Int64), GetType(Decimal), GetType(DateTime), GetType(Boolean)}
         Dim anyValue As Boolean = False
-        Dim i32 As Integer, i64 As Long, dec As Decimal, d As DateTime, b As Boolean
+        Dim i32 As Integer
+        Dim i64 As Long
+        Dim dec As Decimal
+        Dim d As DateTime
+        Dim b As Boolean
         For Each r As DataRow In dt.Rows
-            If r.IsNull(col) Then Continue For
-            anyValue = True
-            Dim s As String = Convert.ToString(r(col), CultureInfo.InvariantCulture)
-            If Regex.IsMatch(s, "^\s*[-+]?0\d") Then fits.Remove(GetType(Int32)) : fits.Remove(GetType(Int64)) : fits.Remove(GetType(Decimal))
-            If fits.Contains(GetType(Int32)) AndAlso Not Int32.TryParse(s, NumberStyle, CultureInfo.InvariantCulture, i32) Then fits.Remove(GetType(Int32))
-            If fits.Contains(GetType(Int64)) AndAlso Not Int64.TryParse(s, NumberStyle, CultureInfo.InvariantCulture, i64) Then fits.Remove(GetType(Int64))
-            If fits.Contains(GetType(Decimal)) AndAlso Not Decimal.TryParse(s, NumberStyle Or NumberStyles.AllowDecimalPoint, CultureInfo.InvariantCulture, dec) Then fits.Remove(GetType(Decimal))
-            If fits.Contains(GetType(DateTime)) AndAlso Not AsDate(r(col), d) Then fits.Remove(GetType(DateTime))
-            If fits.Contains(GetType(Boolean)) AndAlso Not Boolean.TryParse(s, b) Then fits.Remove(GetType(Boolean))
-            If fits.Count = 0 Then Exit For
+            If Not r.IsNull(col) Then
+                anyValue = True
+                Dim s As String = Convert.ToString(r(col), CultureInfo.InvariantCulture)
+                If Regex.IsMatch(s, "^\s*[-+]?0\d") Then
+                    fits.Remove(GetType(Int32))
+                    fits.Remove(GetType(Int64))
+                    fits.Remove(GetType(Decimal))
+                End If
+                If fits.Contains(GetType(Int32)) AndAlso Not Int32.TryParse(s, NumberStyle, CultureInfo.InvariantCulture, i32) Then
+                    fits.Remove(GetType(Int32))
+                End If
+                If fits.Contains(GetType(Int64)) AndAlso Not Int64.TryParse(s, NumberStyle, CultureInfo.InvariantCulture, i64) Then
+                    fits.Remove(GetType(Int64))
+                End If
+                If fits.Contains(GetType(Decimal)) AndAlso Not Decimal.TryParse(s, NumberStyle Or NumberStyles.AllowDecimalPoint, CultureInfo.InvariantCulture, dec) Then
+                    fits.Remove(GetType(Decimal))
+                End If
+                If fits.Contains(GetType(DateTime)) AndAlso Not AsDate(r(col), d) Then
+                    fits.Remove(GetType(DateTime))
+                End If
+                If fits.Contains(GetType(Boolean)) AndAlso Not Boolean.TryParse(s, b) Then
+                    fits.Remove(GetType(Boolean))
+                End If
+                If fits.Count = 0 Then
+                    Exit For
+                End If
+            End If
         Next
-        Return If(anyValue AndAlso fits.Count > 0, fits(0), GetType(String))
+        If anyValue AndAlso fits.Count > 0 Then
+            Return fits(0)
+        End If
+        Return GetType(String)
     End Function
 
     ''' <summary>
@@ -433,7 +638,9 @@ Public Class DLCommonFunctions
     ''' ImportSucceeded, which re-analyzing the grid reports through.
     ''' </summary>
     Public Function OptimizeDatatableDataTypes(ByVal dt As DataTable) As DataTable
-        If dt Is Nothing Then Return Nothing
+        If dt Is Nothing Then
+            Return Nothing
+        End If
         Dim result As DataTable = dt.Clone()
         For Each col As DataColumn In dt.Columns
             Dim target As DataColumn = result.Columns(col.Ordinal)
@@ -450,13 +657,21 @@ Public Class DLCommonFunctions
                     Dim s As String = Convert.ToString(v, CultureInfo.InvariantCulture)
                     Dim d As DateTime
                     Select Case result.Columns(i).DataType
-                        Case GetType(Int32) : v = Int32.Parse(s, NumberStyle, CultureInfo.InvariantCulture)
-                        Case GetType(Int64) : v = Int64.Parse(s, NumberStyle, CultureInfo.InvariantCulture)
-                        Case GetType(Decimal) : v = Decimal.Parse(s, NumberStyle Or NumberStyles.AllowDecimalPoint, CultureInfo.InvariantCulture)
-                        Case GetType(DateTime) : AsDate(v, d) : v = d
-                        Case GetType(Boolean) : v = Boolean.Parse(s.Trim)
+                        Case GetType(Int32)
+                            v = Int32.Parse(s, NumberStyle, CultureInfo.InvariantCulture)
+                        Case GetType(Int64)
+                            v = Int64.Parse(s, NumberStyle, CultureInfo.InvariantCulture)
+                        Case GetType(Decimal)
+                            v = Decimal.Parse(s, NumberStyle Or NumberStyles.AllowDecimalPoint, CultureInfo.InvariantCulture)
+                        Case GetType(DateTime)
+                            AsDate(v, d)
+                            v = d
+                        Case GetType(Boolean)
+                            v = Boolean.Parse(s.Trim)
                         Case Else
-                            v = If(TypeOf v Is String, v, Convert.ToString(v, CultureInfo.CurrentCulture))
+                            If Not TypeOf v Is String Then
+                                v = Convert.ToString(v, CultureInfo.CurrentCulture)
+                            End If
                             maxLen(i) = Math.Max(maxLen(i), CStr(v).Length)
                     End Select
                 End If
@@ -466,7 +681,9 @@ Public Class DLCommonFunctions
         Next
         result.EndLoadData()
         For i = 0 To result.Columns.Count - 1
-            If result.Columns(i).DataType Is GetType(String) Then result.Columns(i).MaxLength = Math.Max(1, maxLen(i))
+            If result.Columns(i).DataType Is GetType(String) Then
+                result.Columns(i).MaxLength = Math.Max(1, maxLen(i))
+            End If
         Next
         LastImportRunStatus = LastImportRunStatusEnum.ImportSucceeded
         Return result
@@ -478,18 +695,24 @@ Public Class DLCommonFunctions
 
     ''' <summary>UTF-8 bytes of the text as hex digits, two per byte: "," gives "2C", CR LF gives "0D0A".</summary>
     Public Function StringToHex(ByVal text As String) As String
-        If text Is Nothing Then Return ""
+        If text Is Nothing Then
+            Return ""
+        End If
         Return BitConverter.ToString(Encoding.UTF8.GetBytes(text)).Replace("-", "")
     End Function
 
     ''' <summary>Valid hex: an even number of hex digits, at least two; spaces and a 0x prefix are allowed.</summary>
     Public Function isValidHexString(ByVal hex As String) As Boolean
-        If hex Is Nothing Then Return False
+        If hex Is Nothing Then
+            Return False
+        End If
         Return Regex.IsMatch(hex.Replace(" ", ""), "^(0x)?([0-9A-Fa-f]{2})+$")
     End Function
 
     Public Function HexToString(ByVal hex As String) As String
-        If Not isValidHexString(hex) Then Return ""
+        If Not isValidHexString(hex) Then
+            Return ""
+        End If
         hex = Regex.Replace(hex.Replace(" ", ""), "^0x", "")
         Dim bytes(hex.Length \ 2 - 1) As Byte
         For i = 0 To bytes.Length - 1
@@ -503,7 +726,9 @@ Public Class DLCommonFunctions
     ''' \r, LF as \n, NUL as \0; other characters unchanged.
     ''' </summary>
     Public Function ConvertStringToValidEscapeSequences(ByVal text As String) As String
-        If text Is Nothing Then Return ""
+        If text Is Nothing Then
+            Return ""
+        End If
         Return text.Replace("\", "\\").Replace(vbTab, "\t").Replace(vbCr, "\r").Replace(vbLf, "\n").Replace(vbNullChar, "\0")
     End Function
 
@@ -512,11 +737,13 @@ Public Class DLCommonFunctions
     ''' case. Nothing when absent.
     ''' </summary>
     Public Function ParseCommandLineArgs(ByVal args As IEnumerable(Of String), ByVal switchName As String) As String
-        If args Is Nothing Then Return Nothing
+        If args Is Nothing Then
+            Return Nothing
+        End If
         For Each a In args
-            If a Is Nothing Then Continue For
-            If a.Equals(switchName, StringComparison.OrdinalIgnoreCase) Then Return a
-            If a.StartsWith(switchName, StringComparison.OrdinalIgnoreCase) AndAlso a.Length > switchName.Length AndAlso ":=".Contains(a(switchName.Length)) Then Return a
+            If a IsNot Nothing AndAlso a.StartsWith(switchName, StringComparison.OrdinalIgnoreCase) AndAlso (a.Length = switchName.Length OrElse ":=".Contains(a(switchName.Length))) Then
+                Return a
+            End If
         Next
         Return Nothing
     End Function
@@ -527,12 +754,20 @@ Public Class DLCommonFunctions
     ''' caseSensitive: the switch name must match in case too.
     ''' </summary>
     Public Function ParseCommandLineValues(ByVal args As IEnumerable(Of String), ByVal switchName As String, ByVal separator As String, Optional ByVal caseSensitive As Boolean = False) As String
-        If args Is Nothing Then Return Nothing
-        Dim cmp As StringComparison = If(caseSensitive, StringComparison.Ordinal, StringComparison.OrdinalIgnoreCase)
+        If args Is Nothing Then
+            Return Nothing
+        End If
+        Dim cmp As StringComparison = StringComparison.OrdinalIgnoreCase
+        If caseSensitive Then
+            cmp = StringComparison.Ordinal
+        End If
         For Each a In args
             If a IsNot Nothing AndAlso a.StartsWith(switchName & separator, cmp) Then
                 Dim value As String = a.Substring(switchName.Length + separator.Length)
-                Return If(value = "", Nothing, value)
+                If value = "" Then
+                    Return Nothing
+                End If
+                Return value
             End If
         Next
         Return Nothing
@@ -541,14 +776,19 @@ Public Class DLCommonFunctions
     ''' <summary>strictFormat: only the 36-character form 8-4-4-4-12; otherwise any form Guid accepts.</summary>
     Public Function IsGuid(ByVal value As String, Optional ByVal strictFormat As Boolean = False) As Boolean
         Dim g As Guid
-        If value Is Nothing Then Return False
-        If strictFormat Then Return Guid.TryParseExact(value.Trim, "D", g)
+        If value Is Nothing Then
+            Return False
+        ElseIf strictFormat Then
+            Return Guid.TryParseExact(value.Trim, "D", g)
+        End If
         Return Guid.TryParse(value, g)
     End Function
 
     ''' <summary>True when the array holds the value, ignoring case.</summary>
     Public Function inArray(ByVal arr As String(), ByVal value As String) As Boolean
-        If arr Is Nothing Then Return False
+        If arr Is Nothing Then
+            Return False
+        End If
         Return arr.Contains(value, StringComparer.OrdinalIgnoreCase)
     End Function
 
