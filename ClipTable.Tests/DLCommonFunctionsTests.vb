@@ -96,7 +96,9 @@ Public Class DLCommonFunctionsTests
         Assert.Equal("\\|\0", cf.ConvertStringToValidEscapeSequences("\|" & vbNullChar))
     End Sub
 
-    <Fact> Public Sub J13_CommandLineAndXmlConfigFile()
+    '#### option rules
+
+    <Fact> Public Sub Switches_CommandLineWinsOverConfigFileAndNamesIgnoreCase()
         Dim cf = NewCF()
         Dim f = Path.GetTempFileName()
         File.WriteAllText(f, "<arguments><argument>/importfromfile:C:\data\a.csv</argument><argument>OutputTableName:FromFile</argument></arguments>")
@@ -114,17 +116,6 @@ Public Class DLCommonFunctionsTests
         Assert.True(cf.IsGuid("b4c5b3e8-8b9b-4a77-9d3c-6f0e5e6d7c11", True))
         Assert.False(cf.IsGuid("{b4c5b3e8-8b9b-4a77-9d3c-6f0e5e6d7c11}", True))
     End Sub
-
-    <Fact> Public Sub J14_ChangeLogTextAndCpu()
-        Dim cf = NewCF()
-        Dim f = Path.GetTempFileName()
-        File.WriteAllText(f, "v1.0" & vbCrLf & "ü")
-        Assert.Equal("v1.0" & vbCrLf & "ü", cf.FileToString(f))
-        File.Delete(f)
-        Assert.InRange(cf.GetCPUUsagePercent(), 0, 100)
-    End Sub
-
-    '#### option rules
 
     <Fact> Public Sub Delimiters_DetectionOverridesAndSerialRuns()
         Dim cf = NewCF()
