@@ -84,40 +84,51 @@ Public Class ControlsTests
         File.Delete(fileName) : File.Delete(fileName & ".old")
     End Sub
 
-    <Fact>
-    Public Sub QuestionPopupReturnsTheChosenButton()
-        InSta(Sub()
-                  Dim q As New DLPopup(DLPopup.MessageStyle_Enum.DialogQuestion, "Would you like to proceed?") With {.PopupTitle = "Data size warning"}
-                  AddHandler q.Shown, Sub() CType(q.CancelButton, Button).PerformClick()
-                  Assert.Equal(DialogResult.No, q.ShowDialog())
-                  Assert.Equal("Yes", CType(q.AcceptButton, Button).Text)
-              End Sub)
+    ' What the popup test saw: each shown popup's button captions, then the result it returned.
+    Private PopupSeen As String = ""
+
+    ''' <summary>Notes the shown popup's buttons and clicks the rightmost one, as a user does.</summary>
+    Private Sub ClickRightmostPopupButton(ByVal sender As Object, ByVal e As EventArgs)
+        Dim buttons As Control.ControlCollection = CType(sender, DLPopup).pnlButtons.Controls
+        For Each b As Button In buttons
+            PopupSeen = PopupSeen & b.Text & " "
+        Next
+        CType(buttons(0), Button).PerformClick()
     End Sub
 
+    ' A question offers No and Yes, every other style only OK; ShowDialog returns the clicked button.
     <Fact>
-    Public Sub MessagePopupOffersOnlyOk()
-        InSta(Sub()
-                  Dim p As New DLPopup(DLPopup.MessageStyle_Enum.Warning, "Clipboard is either empty or contains invalid data") With {.PopupColorStyle = DLPopup.ColorStyle_Enum.Warning}
-                  AddHandler p.Shown, Sub() CType(p.AcceptButton, Button).PerformClick()
-                  Assert.Equal(DialogResult.OK, p.ShowDialog())
-                  Assert.Same(p.AcceptButton, p.CancelButton)
-              End Sub)
+    Public Sub PopupOffersTheButtonsOfItsStyleAndReturnsTheClickedOne()
+        InSta(AddressOf AnswerQuestionAndWarningPopups)
+        Assert.Equal("No Yes => No | OK => OK | ", PopupSeen)
+    End Sub
+
+    Private Sub AnswerQuestionAndWarningPopups()
+        For Each style As DLPopup.MessageStyle_Enum In {DLPopup.MessageStyle_Enum.DialogQuestion, DLPopup.MessageStyle_Enum.Warning}
+            Dim p As New DLPopup(style, "Would you like to proceed?")
+            AddHandler p.Shown, AddressOf ClickRightmostPopupButton
+            Dim result As DialogResult = p.ShowDialog()
+            PopupSeen = PopupSeen & "=> " & result.ToString & " | "
+        Next
     End Sub
 
     <Fact>
     Public Sub CornerPopupClosesItselfAfterItsTimer()
-        InSta(Sub()
-                  Dim p As New DLPopup With {.PopupMethod = DLPopup.PopupMethod_Enum.InCorner, .PopupMessage = "New version", .PopupAutoCloseTimer = 1}
-                  Dim sw = Diagnostics.Stopwatch.StartNew()
-                  p.Show()
-                  Dim wa = Screen.PrimaryScreen.WorkingArea
-                  Assert.True(p.Right > wa.Right - 20 AndAlso p.Bottom > wa.Bottom - 20)
-                  While p.Visible AndAlso sw.ElapsedMilliseconds < 5000
-                      Application.DoEvents() : Thread.Sleep(10)
-                  End While
-                  Assert.False(p.Visible)
-                  Assert.InRange(sw.ElapsedMilliseconds, 900, 4000)
-              End Sub)
+        InSta(AddressOf ShowCornerPopup)
+    End Sub
+
+    Private Sub ShowCornerPopup()
+        Dim p As New DLPopup With {.PopupMethod = DLPopup.PopupMethod_Enum.InCorner, .PopupMessage = "New version", .PopupAutoCloseTimer = 1}
+        Dim sw As Diagnostics.Stopwatch = Diagnostics.Stopwatch.StartNew()
+        p.Show()
+        Dim wa As Rectangle = Screen.PrimaryScreen.WorkingArea
+        Assert.True(p.Right > wa.Right - 20 AndAlso p.Bottom > wa.Bottom - 20)
+        While p.Visible AndAlso sw.ElapsedMilliseconds < 5000
+            Application.DoEvents()
+            Thread.Sleep(10)
+        End While
+        Assert.False(p.Visible)
+        Assert.InRange(sw.ElapsedMilliseconds, 900, 4000)
     End Sub
 
     <Fact>

@@ -53,22 +53,29 @@ Public Class RepositoryTests
         Assert.Null(OpenStore().serverLoad(Guid.NewGuid).serverAddress)
     End Sub
 
+    Private PickedType As RepositoryType_Enum
+    Private Picked As IRepositoryServer
+    Private PickedGroup As IRepositoryGroup
+
+    Private Sub Repository_ItemSelected(ByVal itemType As RepositoryType_Enum, ByVal server As IRepositoryServer, ByVal group As IRepositoryGroup)
+        PickedType = itemType
+        Picked = server
+        PickedGroup = group
+    End Sub
+
     <Fact>
     Public Sub PickingServerRaisesSelectionWithSavedValues()
         Dim id As Guid = SaveSample(OpenStore(), "Local")
-        Dim picked As IRepositoryServer = Nothing, pickedGroup As IRepositoryGroup = Nothing
         Using f As New frmRepositoryMain(Nothing)
-            AddHandler f.RepositoryItemSelected, Sub(t, s, g)
-                                                     Assert.Equal(RepositoryType_Enum.Server, t)
-                                                     picked = s : pickedGroup = g
-                                                 End Sub
+            AddHandler f.RepositoryItemSelected, AddressOf Repository_ItemSelected
             f.Show()
             Dim tv As TreeView = f.Controls.Find("tvRepository", True).Single
             tv.SelectedNode = tv.Nodes(0).Nodes(0)
             CType(f.Controls.Find("btnSelect", True).Single, Button).PerformClick()
         End Using
-        Assert.Equal({id.ToString, "127.0.0.1", "ct", "cliptable"}, {picked.serverGuid.ToString, picked.serverAddress, picked.username, picked.defaultDatabase})
-        Assert.Equal(3, picked.serverType)
+        Assert.Equal(RepositoryType_Enum.Server, PickedType)
+        Assert.Equal({id.ToString, "127.0.0.1", "ct", "cliptable"}, {Picked.serverGuid.ToString, Picked.serverAddress, Picked.username, Picked.defaultDatabase})
+        Assert.Equal(3, Picked.serverType)
         Assert.Equal("Local", pickedGroup.groupName)
     End Sub
 

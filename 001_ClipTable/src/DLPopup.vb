@@ -7,7 +7,6 @@
 ''' MessageClick and closes it.
 ''' </summary>
 Public Class DLPopup
-    Inherits Form
 
     Public Enum MessageStyle_Enum
         NotDefined = 0
@@ -44,20 +43,8 @@ Public Class DLPopup
     ''' <summary>Seconds before an InCorner popup closes itself; 0 keeps it open.</summary>
     Public Property PopupAutoCloseTimer As Integer = 5
 
-    Friend ReadOnly lblTitle As New Label With {.Dock = DockStyle.Top, .Height = 28, .ForeColor = Color.White, .TextAlign = ContentAlignment.MiddleLeft, .Padding = New Padding(8, 0, 0, 0), .Font = New Font("Calibri", 11.0!, FontStyle.Bold)}
-    Friend ReadOnly picIcon As New PictureBox With {.Size = New Size(32, 32), .Location = New Point(12, 40), .SizeMode = PictureBoxSizeMode.StretchImage}
-    Friend ReadOnly lblMessage As New Label With {.Location = New Point(56, 40), .Font = New Font("Calibri", 10.0!), .AutoSize = False}
-    Friend ReadOnly pnlButtons As New FlowLayoutPanel With {.Dock = DockStyle.Bottom, .Height = 40, .FlowDirection = FlowDirection.RightToLeft, .Padding = New Padding(6)}
-    Private WithEvents CloseTimer As New Timer
-
     Public Sub New()
-        FormBorderStyle = FormBorderStyle.None
-        StartPosition = FormStartPosition.CenterScreen
-        ShowInTaskbar = False
-        KeyPreview = True
-        BackColor = Color.WhiteSmoke
-        Controls.AddRange(New Control() {lblMessage, picIcon, pnlButtons, lblTitle})
-        AddHandler lblMessage.MouseClick, AddressOf Message_Click
+        InitializeComponent()
     End Sub
 
     Public Sub New(ByVal style As MessageStyle_Enum, ByVal message As String)
@@ -66,28 +53,37 @@ Public Class DLPopup
         PopupMessage = message
     End Sub
 
-    Public ReadOnly Property IsQuestion As Boolean
+    Private ReadOnly Property IsQuestion As Boolean
         Get
             Return PopupMessageStyle = MessageStyle_Enum.Question
         End Get
     End Property
 
-    Public Shared Function StyleColor(ByVal style As ColorStyle_Enum) As Color
+    Private Shared Function StyleColor(ByVal style As ColorStyle_Enum) As Color
         Select Case style
-            Case ColorStyle_Enum.Green : Return Color.SeaGreen
-            Case ColorStyle_Enum.Yellow : Return Color.Goldenrod
-            Case ColorStyle_Enum.Orange : Return Color.DarkOrange
-            Case ColorStyle_Enum.Red : Return Color.Firebrick
-            Case Else : Return Color.SteelBlue
+            Case ColorStyle_Enum.Green
+                Return Color.SeaGreen
+            Case ColorStyle_Enum.Yellow
+                Return Color.Goldenrod
+            Case ColorStyle_Enum.Orange
+                Return Color.DarkOrange
+            Case ColorStyle_Enum.Red
+                Return Color.Firebrick
+            Case Else
+                Return Color.SteelBlue
         End Select
     End Function
 
     Private Function StyleIcon() As Icon
         Select Case PopupMessageStyle
-            Case MessageStyle_Enum.Warning : Return SystemIcons.Warning
-            Case MessageStyle_Enum.Critical : Return SystemIcons.Error
-            Case MessageStyle_Enum.Question : Return SystemIcons.Question
-            Case Else : Return SystemIcons.Information
+            Case MessageStyle_Enum.Warning
+                Return SystemIcons.Warning
+            Case MessageStyle_Enum.Critical
+                Return SystemIcons.Error
+            Case MessageStyle_Enum.Question
+                Return SystemIcons.Question
+            Case Else
+                Return SystemIcons.Information
         End Select
     End Function
 
@@ -98,7 +94,7 @@ Public Class DLPopup
         lblTitle.BackColor = StyleColor(PopupColorStyle)
         picIcon.Image = StyleIcon().ToBitmap()
         lblMessage.Text = PopupMessage
-        Dim textSize As Size = TextRenderer.MeasureText(If(PopupMessage, ""), lblMessage.Font, New Size(320, 0), TextFormatFlags.WordBreak)
+        Dim textSize As Size = TextRenderer.MeasureText(PopupMessage & "", lblMessage.Font, New Size(320, 0), TextFormatFlags.WordBreak)
         lblMessage.Size = New Size(330, Math.Max(32, textSize.Height + 4))
         ClientSize = New Size(400, lblMessage.Bottom + 12 + pnlButtons.Height)
         pnlButtons.Controls.Clear()
@@ -122,10 +118,18 @@ Public Class DLPopup
 
     Private Function AddButton(ByVal caption As String, ByVal result As DialogResult) As Button
         Dim b As New Button With {.Text = caption, .DialogResult = result, .Width = 80}
-        AddHandler b.Click, Sub() If Not Modal Then DialogResult = result : Close()
+        AddHandler b.Click, AddressOf PopupButton_Click
         pnlButtons.Controls.Add(b)
         Return b
     End Function
+
+    ' A modal popup is closed by the button's DialogResult; a modeless one closes itself.
+    Private Sub PopupButton_Click(ByVal sender As Object, ByVal e As EventArgs)
+        If Not Modal Then
+            DialogResult = CType(sender, Button).DialogResult
+            Close()
+        End If
+    End Sub
 
     ' Built on every showing, because callers reuse one popup with new properties.
     Protected Overrides Sub OnVisibleChanged(ByVal e As EventArgs)
@@ -140,7 +144,7 @@ Public Class DLPopup
         End Using
     End Sub
 
-    Private Sub Message_Click(ByVal sender As Object, ByVal e As MouseEventArgs)
+    Private Sub Message_Click(ByVal sender As Object, ByVal e As MouseEventArgs) Handles lblMessage.MouseClick
         RaiseEvent MessageClick(Me, e)
         If Not Modal Then Close()
     End Sub

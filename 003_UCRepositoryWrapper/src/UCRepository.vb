@@ -71,7 +71,11 @@ Namespace Global.UCRepository
         End Sub
 
         Public Function serverLoadAll() As List(Of IRepositoryServer)
-            Return _ds.Tables("Servers").Rows.Cast(Of DataRow).Select(Function(r) ToServer(r)).ToList
+            Dim servers As New List(Of IRepositoryServer)
+            For Each r As DataRow In _ds.Tables("Servers").Rows
+                servers.Add(ToServer(r))
+            Next
+            Return servers
         End Function
 
         ''' <summary>
@@ -88,7 +92,11 @@ Namespace Global.UCRepository
         End Function
 
         Public Function serverLoadAllForGroup(ByVal groupGuid As Guid) As List(Of IRepositoryServer)
-            Return _ds.Tables("ServersInGroup").Select("groupGuid = '" & groupGuid.ToString & "'").Select(Function(m) serverLoad(m("serverGuid"))).ToList
+            Dim servers As New List(Of IRepositoryServer)
+            For Each m As DataRow In _ds.Tables("ServersInGroup").Select("groupGuid = '" & groupGuid.ToString & "'")
+                servers.Add(serverLoad(m("serverGuid")))
+            Next
+            Return servers
         End Function
 
         ''' <summary>Adds the server (giving it a guid when it has none) or overwrites it.</summary>
@@ -118,7 +126,11 @@ Namespace Global.UCRepository
         End Sub
 
         Public Function groupsLoadAll() As List(Of IRepositoryGroup)
-            Return _ds.Tables("Groups").Rows.Cast(Of DataRow).Select(Function(r) groupLoad(r("groupGuid"))).ToList
+            Dim groups As New List(Of IRepositoryGroup)
+            For Each r As DataRow In _ds.Tables("Groups").Rows
+                groups.Add(groupLoad(r("groupGuid")))
+            Next
+            Return groups
         End Function
 
         ''' <summary>An unknown guid gives Nothing.</summary>
@@ -153,7 +165,14 @@ Namespace Global.UCRepository
 
         ''' <summary>The groups the server is assigned to.</summary>
         Public Function serverGroups(ByVal serverGuid As Guid) As List(Of IRepositoryGroup)
-            Return _ds.Tables("ServersInGroup").Select("serverGuid = '" & serverGuid.ToString & "'").Select(Function(m) groupLoad(m("groupGuid"))).Where(Function(g) g IsNot Nothing).ToList
+            Dim groups As New List(Of IRepositoryGroup)
+            For Each m As DataRow In _ds.Tables("ServersInGroup").Select("serverGuid = '" & serverGuid.ToString & "'")
+                Dim g As IRepositoryGroup = groupLoad(m("groupGuid"))
+                If g IsNot Nothing Then
+                    groups.Add(g)
+                End If
+            Next
+            Return groups
         End Function
 
         Private Function ToServer(ByVal r As DataRow) As IRepositoryServer

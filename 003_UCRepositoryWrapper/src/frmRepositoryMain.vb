@@ -8,39 +8,18 @@ Namespace Global.UCRepository
     ''' double-click or the Use button picks the selected server.
     ''' </summary>
     Public Class frmRepositoryMain
-        Inherits Form
 
         Public Event RepositoryItemSelected(ByVal ItemType As RepositoryType_Enum, ByVal ServerDetails As IRepositoryServer, ByVal GroupDetails As IRepositoryGroup)
         ''' <summary>Raised for every context menu click, before the window acts on it.</summary>
         Public Event RepositoryContextItemClicked(ByVal sender As Object, ByVal e As ToolStripItemClickedEventArgs)
 
         Private ReadOnly Items As RepositoryItems
-        Private WithEvents tvRepository As New TreeView With {.Name = "tvRepository", .Dock = DockStyle.Fill, .HideSelection = False}
-        Private WithEvents cMenuRepository As New ContextMenuStrip
-        Private ReadOnly mnuAddServer As New ToolStripMenuItem("Add server...") With {.Name = "mnuAddServer"}
-        Private ReadOnly mnuEditServer As New ToolStripMenuItem("Edit server...") With {.Name = "mnuEditServer"}
-        Private ReadOnly mnuDeleteServer As New ToolStripMenuItem("Delete server") With {.Name = "mnuDeleteServer"}
-        Private WithEvents btnSelect As New Button With {.Name = "btnSelect", .Text = "Use server", .AutoSize = True}
 
         Public Sub New(ByVal logger As Object)
+            InitializeComponent()
             Dim repository As New UCRepository(logger, Nothing)
             Items = repository.RepositoryItems
             Items.InitStandaloneConnection()
-
-            Text = "Server Repository"
-            ClientSize = New Size(420, 460)
-            cMenuRepository.Items.AddRange({mnuAddServer, mnuEditServer, mnuDeleteServer})
-            tvRepository.ContextMenuStrip = cMenuRepository
-
-            Dim btnClose As New Button With {.Text = "Close", .AutoSize = True}
-            AddHandler btnClose.Click, Sub() Close()
-            Dim buttons As New FlowLayoutPanel With {.Dock = DockStyle.Bottom, .FlowDirection = FlowDirection.RightToLeft, .Height = 36}
-            buttons.Controls.AddRange({btnClose, btnSelect})
-            Dim hint As New Label With {.Dock = DockStyle.Top, .Height = 24, .TextAlign = ContentAlignment.MiddleLeft,
-                .Text = "Double-click a server to use it. Right-click to add, edit or delete."}
-            Controls.Add(tvRepository)
-            Controls.Add(hint)
-            Controls.Add(buttons)
             LoadTree()
         End Sub
 
@@ -57,17 +36,25 @@ Namespace Global.UCRepository
                     grouped.Add(s.serverGuid)
                 Next
             Next
-            Dim ungrouped = Items.serverLoadAll.Where(Function(s) Not grouped.Contains(s.serverGuid)).ToList
-            If ungrouped.Count > 0 Then
-                Dim uNode As TreeNode = tvRepository.Nodes.Add("(no group)")
-                ungrouped.ForEach(Sub(s) AddServerNode(uNode.Nodes, s))
-            End If
+            Dim uNode As TreeNode = Nothing
+            For Each s As IRepositoryServer In Items.serverLoadAll
+                If Not grouped.Contains(s.serverGuid) Then
+                    If uNode Is Nothing Then
+                        uNode = tvRepository.Nodes.Add("(no group)")
+                    End If
+                    AddServerNode(uNode.Nodes, s)
+                End If
+            Next
             tvRepository.ExpandAll()
             tvRepository.EndUpdate()
         End Sub
 
         Private Sub AddServerNode(ByVal nodes As TreeNodeCollection, ByVal s As IRepositoryServer)
-            nodes.Add(s.serverAddress & "  [" & dlgRepositoryServer.ServerTypeName(s.serverType) & If(s.defaultDatabase Is Nothing, "", ", " & s.defaultDatabase) & "]").Tag = s
+            Dim nodeText As String = s.serverAddress & "  [" & dlgRepositoryServer.ServerTypeName(s.serverType)
+            If s.defaultDatabase IsNot Nothing Then
+                nodeText = nodeText & ", " & s.defaultDatabase
+            End If
+            nodes.Add(nodeText & "]").Tag = s
         End Sub
 
         Private ReadOnly Property SelectedServer As IRepositoryServer
@@ -94,6 +81,10 @@ Namespace Global.UCRepository
 
         Private Sub btnSelect_Click(sender As Object, e As EventArgs) Handles btnSelect.Click
             PickSelectedServer()
+        End Sub
+
+        Private Sub btnClose_Click(sender As Object, e As EventArgs) Handles btnClose.Click
+            Close()
         End Sub
 
         Private Sub tvRepository_NodeMouseDoubleClick(sender As Object, e As TreeNodeMouseClickEventArgs) Handles tvRepository.NodeMouseDoubleClick
@@ -133,15 +124,25 @@ Namespace Global.UCRepository
         ''' new group, an empty one leaves the server in no group.
         ''' </summary>
         Private Sub EditServer(ByVal server As IRepositoryServer, ByVal group As IRepositoryGroup)
-            Using dlg As New dlgRepositoryServer(server, Items.groupsLoadAll.Select(Function(g) g.groupName), If(group Is Nothing, "", group.groupName))
+            Using dlg As New dlgRepositoryServer(server, Items.groupsLoadAll, group)
                 If dlg.ShowDialog(Me) <> DialogResult.OK Then Exit Sub
                 Items.serverSave(server)
                 For Each g As IRepositoryGroup In Items.serverGroups(server.serverGuid)
                     Items.serverGroupUnassign(server.serverGuid, g.groupGuid)
                 Next
                 If dlg.GroupName <> "" Then
-                    Dim target As IRepositoryGroup = Items.groupsLoadAll.FirstOrDefault(Function(g) g.groupName = dlg.GroupName)
-                    Items.serverGroupAssign(server.serverGuid, If(target Is Nothing, Items.groupSave(New RepositoryGroup With {.groupName = dlg.GroupName}), target.groupGuid))
+                    ' A group of that name is reused; otherwise groupSave gives the new one its guid.
+                    Dim target As IRepositoryGroup = New RepositoryGroup With {.groupName = dlg.GroupName}
+                    For Each g As IRepositoryGroup In Items.groupsLoadAll
+                        If g.groupName = dlg.GroupName Then
+                            target = g
+                            Exit For
+                        End If
+                    Next
+                    If target.groupGuid = Guid.Empty Then
+                        Items.groupSave(target)
+                    End If
+                    Items.serverGroupAssign(server.serverGuid, target.groupGuid)
                 End If
             End Using
             LoadTree()
