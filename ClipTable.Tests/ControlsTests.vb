@@ -1,7 +1,6 @@
 Imports System.IO
 Imports System.Threading
 Imports ClipTable.GalteZa
-Imports ICSharpCode.TextEditor
 Imports Xunit
 
 ''' <summary>The GalteZa controls and windows: logger and debug console, popups, SQL editor, alpha button, docking panel, registry, effects.</summary>
@@ -120,34 +119,85 @@ Public Class ControlsTests
               End Sub)
     End Sub
 
+    Private Const WM_CONTEXTMENU As Integer = &H7B
+    Private Const WM_LBUTTONDOWN As Integer = &H201
+    Private Const WM_LBUTTONUP As Integer = &H202
+    Private Const WM_MOUSEWHEEL As Integer = &H20A
+
+    ''' <summary>Hands a window message to the control as Mono's message loop does.</summary>
+    Private Shared Sub SendMessage(ByVal c As Control, ByVal msg As Integer, ByVal wParam As Integer, ByVal lParam As Integer)
+        Dim m As Message = Message.Create(c.Handle, msg, New IntPtr(wParam), New IntPtr(lParam))
+        GetType(Control).GetMethod("WndProc", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, New Object() {m})
+    End Sub
+
+    ''' <summary>Right-clicks the editor's text and clicks the item with this text in the menu shown.</summary>
+    Private Shared Sub ClickEditorMenu(ByVal ed As DLSQLEditor, ByVal itemText As String)
+        Dim box As Control = ed.SQLText.Controls(0)
+        ' Mono's TextBox has a menu of its own that would open (modally) instead of the editor's.
+        Assert.Null(GetType(Control).GetField("context_menu", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(box))
+        Dim p As Point = box.PointToScreen(New Point(10, 10))
+        SendMessage(box, WM_CONTEXTMENU, box.Handle.ToInt32(), p.Y * 65536 + p.X)
+        Dim menu As ContextMenuStrip = ed.SQLText.ContextMenuStrip
+        Assert.True(menu.Visible)
+        For Each item As ToolStripItem In menu.Items
+            If item.Text = itemText Then
+                item.PerformClick()
+            End If
+        Next
+        menu.Close()
+    End Sub
+
+    Private Shared Function ShownEditor(ByVal text As String) As DLSQLEditor
+        Dim ed As DLSQLEditor = Shown(New DLSQLEditor)
+        ed.ShowContexMenu = True
+        ed.Text = text
+        Return ed
+    End Function
+
     <Fact>
-    Public Sub EditorSearchSelectsNextMatchAndWraps()
-        InSta(Sub()
-                  Dim viewer As New frmSQLViewer
-                  viewer.Show()
-                  Dim ed = viewer.Controls.OfType(Of DLSQLEditor).First()
-                  ed.Text = "insert into t values (1)" & vbCrLf & "INSERT into t values (2)"
-                  Dim area = ed.Controls.OfType(Of TextEditorControl).First().ActiveTextAreaControl.TextArea
-                  Assert.Equal(26, ed._SearchText("insert"))
-                  Assert.Equal("INSERT", area.SelectedText)
-                  Assert.Equal(0, ed._SearchText("insert"))
-                  Assert.Equal(26, ed._SearchText("INSERT", True))
-                  Assert.Equal(-1, ed._SearchText("delete"))
-                  viewer.Close()
-              End Sub)
+    Public Sub EditorNextButtonSelectsTheMatch()
+        InSta(AddressOf EditorNextButtonSelectsTheMatchOnSta)
+    End Sub
+
+    Private Shared Sub EditorNextButtonSelectsTheMatchOnSta()
+        Dim ed As DLSQLEditor = ShownEditor("insert into t values (1)" & vbCrLf & "INSERT into t values (2)")
+        ed.txtSearch.Text = "INSERT"
+        For Each c As Control In ed.txtSearch.Parent.Controls
+            If c.Text = ">" Then
+                SendMessage(c, WM_LBUTTONDOWN, 1, 5 * 65536 + 5)
+                SendMessage(c, WM_LBUTTONUP, 0, 5 * 65536 + 5)
+            End If
+        Next
+        ClickEditorMenu(ed, "Copy")
+        Assert.Equal("INSERT", Clipboard.GetText())
+        ClickEditorMenu(ed, "Cut")
+        Assert.Equal("insert into t values (1)" & vbCrLf & " into t values (2)", ed.Text)
     End Sub
 
     <Fact>
-    Public Sub EditorZoomsWithCtrlF11AndF12()
-        InSta(Sub()
-                  Dim ed = Shown(New DLSQLEditor)
-                  Dim box = ed.Controls.OfType(Of TextEditorControl).First()
-                  Dim size0 = box.Font.Size
-                  ed.DLSQLEditor_Keyup(box, New KeyEventArgs(Keys.Control Or Keys.F11))
-                  Assert.Equal(size0 + 1, box.Font.Size, 2)
-                  ed.DLSQLEditor_Keyup(box, New KeyEventArgs(Keys.Control Or Keys.F12))
-                  Assert.Equal(size0, box.Font.Size, 2)
-              End Sub)
+    Public Sub EditorMenuZoomsAndEditsAndOneWheelNotchZoomsOneStep()
+        InSta(AddressOf EditorMenuZoomsAndEditsOnSta)
+    End Sub
+
+    Private Shared Sub EditorMenuZoomsAndEditsOnSta()
+        Dim ed As DLSQLEditor = ShownEditor("select 1")
+        Dim size0 As Single = ed.SQLText.Font.Size
+        ClickEditorMenu(ed, "Zoom in")
+        Assert.Equal(size0 + 1, ed.SQLText.Font.Size, 2)
+        ClickEditorMenu(ed, "Zoom out")
+        Assert.Equal(size0, ed.SQLText.Font.Size, 2)
+        ClickEditorMenu(ed, "Zoom on Mouse Scroll")
+        SendMessage(ed.SQLText.Controls(0), WM_MOUSEWHEEL, 120 * 65536, 0)
+        Assert.Equal(size0 + 1, ed.SQLText.Font.Size, 2)
+        ClickEditorMenu(ed, "Select All")
+        ClickEditorMenu(ed, "Cut")
+        Assert.Equal("", ed.Text)
+        ClickEditorMenu(ed, "Paste")
+        ClickEditorMenu(ed, "Paste")
+        Assert.Equal("select 1select 1", ed.Text)
+        ClickEditorMenu(ed, "Select All")
+        ClickEditorMenu(ed, "Delete")
+        Assert.Equal("", ed.Text)
     End Sub
 
     ''' <summary>Raises the button's mouse events as a user's press and release do.</summary>

@@ -1,6 +1,5 @@
 ' Stand-in for TheArtOfDev.HtmlRenderer.WinForms.HtmlPanel (HTML Renderer), which no package registry serves for
 ' this build: no HTML is rendered; the panel shows the text of the HTML it is given (tags stripped) in a scrolling label.
-Imports System.ComponentModel
 Imports System.Text.RegularExpressions
 
 Namespace TheArtOfDev.HtmlRenderer.WinForms
@@ -9,8 +8,6 @@ Namespace TheArtOfDev.HtmlRenderer.WinForms
         Inherits Panel
 
         Private ReadOnly _label As Label
-        Private _html As String = ""
-        Private _baseStylesheet As String
 
         Public Sub New()
             AutoScroll = True
@@ -25,49 +22,38 @@ Namespace TheArtOfDev.HtmlRenderer.WinForms
         End Sub
 
         ''' <summary>The HTML shown; reading it gives back what was set.</summary>
-        <Browsable(True), EditorBrowsable(EditorBrowsableState.Always), DesignerSerializationVisibility(DesignerSerializationVisibility.Visible)>
         Public Overrides Property Text() As String
             Get
-                Return _html
+                Return MyBase.Text
             End Get
             Set(ByVal value As String)
-                _html = If(value, "")
-                _label.Text = HtmlToPlainText(_html)
-                OnTextChanged(EventArgs.Empty)
+                MyBase.Text = value
+                _label.Text = HtmlToPlainText(value)
             End Set
         End Property
 
         ''' <summary>Kept for callers; the stand-in applies no style sheet.</summary>
-        <DefaultValue(CStr(Nothing))>
         Public Property BaseStylesheet() As String
-            Get
-                Return _baseStylesheet
-            End Get
-            Set(ByVal value As String)
-                _baseStylesheet = value
-            End Set
-        End Property
 
         Protected Overrides Sub OnResize(ByVal eventargs As EventArgs)
             MyBase.OnResize(eventargs)
             FitLabelWidth()
         End Sub
 
-        Protected Overrides Sub OnFontChanged(ByVal e As EventArgs)
-            MyBase.OnFontChanged(e)
-            FitLabelWidth()
-        End Sub
-
         Private Sub FitLabelWidth()
-            If _label Is Nothing Then Return
+            If _label Is Nothing Then
+                Return
+            End If
             ' Wrap lines at the panel's width (less room for the vertical scroll bar).
             Dim w As Integer = ClientSize.Width - _label.Left - SystemInformation.VerticalScrollBarWidth - 4
             _label.MaximumSize = New Size(Math.Max(50, w), 0)
         End Sub
 
         ''' <summary>Plain text of an HTML page: script/style dropped, block ends as line breaks, tags removed, entities decoded.</summary>
-        Public Shared Function HtmlToPlainText(ByVal html As String) As String
-            If String.IsNullOrEmpty(html) Then Return ""
+        Private Shared Function HtmlToPlainText(ByVal html As String) As String
+            If String.IsNullOrEmpty(html) Then
+                Return ""
+            End If
             Dim s As String = html
             s = Regex.Replace(s, "<(script|style|head)\b[^>]*>.*?</\1\s*>", "", RegexOptions.IgnoreCase Or RegexOptions.Singleline)
             s = Regex.Replace(s, "<!--.*?-->", "", RegexOptions.Singleline)

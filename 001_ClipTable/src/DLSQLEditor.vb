@@ -12,7 +12,6 @@ Public Class DLSQLEditor
     End Sub
 
     ''' <summary>The editor's text.</summary>
-    <System.ComponentModel.Browsable(True), System.ComponentModel.DesignerSerializationVisibility(System.ComponentModel.DesignerSerializationVisibility.Visible)>
     Public Overrides Property Text() As String
         Get
             Return SQLText.Text
@@ -318,40 +317,27 @@ Public Class DLSQLEditor
 
 
 #End Region
-    ''' <summary>
-    ''' Finds sText (ignoring case) after the caret, or before it when bBackward, wrapping round the
-    ''' end; selects and shows the match and returns its offset, or -1 when the text has none.
-    ''' </summary>
-    Public Function _SearchText(ByVal sText As String, Optional ByVal bBackward As Boolean = False) As Integer
-        Dim sAllText As String = SQLText.Document.TextContent
-        If sText = "" OrElse sAllText = "" Then Return -1
-        Dim iCaret As Integer = SQLText.ActiveTextAreaControl.Caret.Offset
+    Private Function _SearchText(ByVal sText As String) As Integer
         Dim iFound As Integer
-        If bBackward Then
-            iFound = If(iCaret > 0, sAllText.LastIndexOf(sText, iCaret - 1, StringComparison.OrdinalIgnoreCase), -1)
-            If iFound < 0 Then iFound = sAllText.LastIndexOf(sText, StringComparison.OrdinalIgnoreCase)
-        Else
-            iFound = sAllText.IndexOf(sText, Math.Min(iCaret + 1, sAllText.Length), StringComparison.OrdinalIgnoreCase)
-            If iFound < 0 Then iFound = sAllText.IndexOf(sText, StringComparison.OrdinalIgnoreCase)
-        End If
-        If iFound >= 0 Then
-            With SQLText.ActiveTextAreaControl
-                .Caret.Offset = iFound
-                .Caret.UpdateCaretPosition()
-                .SelectionManager.SetSelection(SQLText.Document.OffsetToPosition(iFound), SQLText.Document.OffsetToPosition(iFound + sText.Length))
-            End With
-        End If
+        Dim iLength As Integer = 0
+        iFound = 0
+        Dim sAllText As String
+        With SQLText
+            sAllText = .Document.TextContent
+            iLength = InStr(sAllText, sText)
+            If iLength > 0 Then
+                iFound = iFound + 1
+                ' Show the match: select the found text (InStr counts from 1).
+                .ActiveTextAreaControl.SelectionManager.SetSelection(.Document.OffsetToPosition(iLength - 1), .Document.OffsetToPosition(iLength - 1 + Len(sText)))
+            End If
+        End With
         Return iFound
     End Function
 
-    Private Sub btnNavNext_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnNavNext.Click, btnNavPrev.Click
+    Private Sub btnNavNext_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnNavNext.Click
         If txtSearch.Text <> "" Then
-            _SearchText(txtSearch.Text, sender Is btnNavPrev)
+            _SearchText(txtSearch.Text)
         End If
-    End Sub
-
-    Private Sub txtSearch_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles txtSearch.KeyDown
-        If e.KeyCode = Keys.Enter Then btnNavNext_Click(btnNavNext, e)
     End Sub
 
     Private Sub DoEditAction(ByVal txtControl As ICSharpCode.TextEditor.TextEditorControl, _
