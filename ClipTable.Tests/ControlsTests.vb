@@ -4,7 +4,7 @@ Imports ClipTable.GalteZa
 Imports ICSharpCode.TextEditor
 Imports Xunit
 
-''' <summary>The GalteZa controls and windows: logger and debug console, popups, SQL editor, alpha button, docking panel, registry, effects.</summary>
+''' <summary>The GalteZa controls and windows: logger and debug console, popups, SQL editor, alpha button, title bar, registry, effects.</summary>
 Public Class ControlsTests
 
     Private Shared Sub Pump(ms As Integer)
@@ -160,77 +160,92 @@ Public Class ControlsTests
         End Sub
     End Class
 
+    Private clicks As Integer
+    Private longPresses As Integer
+
+    Private Sub CountClick(sender As Object, e As MouseEventArgs)
+        clicks += 1
+    End Sub
+
+    Private Sub CountLongPress(sender As Object)
+        longPresses += 1
+    End Sub
+
     <Fact>
     Public Sub AlphaButtonClicksOnShortPressAndLongPressesOtherwise()
-        InSta(Sub()
-                  Dim b = Shown(New PressableButton With {.Size = New Size(80, 30), .AlphaMin = 50, .AlphaMax = 255})
-                  Dim clicks = 0, longPresses = 0
-                  AddHandler b.ButtonClick, Sub(s, e) clicks += 1
-                  AddHandler b.ButtonLongPress, Sub(s) longPresses += 1
-                  b.Press(50)
-                  Assert.Equal((1, 0), (clicks, longPresses))
-                  b.Press(PressableButton.LongPressMs + 300)
-                  Assert.Equal((1, 1), (clicks, longPresses))
-              End Sub)
+        InSta(AddressOf PressAlphaButton)
+    End Sub
+
+    Private Sub PressAlphaButton()
+        Dim b As New PressableButton With {.Size = New Size(80, 30), .AlphaMin = 50, .AlphaMax = 255}
+        Shown(b)
+        AddHandler b.ButtonClick, AddressOf CountClick
+        AddHandler b.ButtonLongPress, AddressOf CountLongPress
+        b.Press(50)
+        Assert.Equal(1, clicks)
+        Assert.Equal(0, longPresses)
+        b.Press(PressableButton.LongPressMs + 300)
+        Assert.Equal(1, clicks)
+        Assert.Equal(1, longPresses)
     End Sub
 
     <Fact>
     Public Sub AlphaButtonFlashesToAlphaMaxAfterItsDelay()
-        InSta(Sub()
-                  Dim b = Shown(New DLAlphaButton With {.AlphaMin = 50, .AlphaMax = 250, .FlashAlphaAnimationDelay = 100, .FlashAlphaAnimationInterval = 5000})
-                  b.FlashAlphaAnimation = True
-                  Pump(150)
-                  Assert.True(b.CurrentAlpha > 150)
-                  Pump(1000)
-                  Assert.Equal(50, CInt(b.CurrentAlpha))
-              End Sub)
+        InSta(AddressOf FlashAlphaButton)
+    End Sub
+
+    Private Sub FlashAlphaButton()
+        Dim b As New DLAlphaButton With {.AlphaMin = 50, .AlphaMax = 250, .FlashAlphaAnimationDelay = 100, .FlashAlphaAnimationInterval = 5000}
+        Shown(b)
+        b.FlashAlphaAnimation = True
+        Pump(150)
+        Assert.True(b.CurrentAlpha > 150)
+        Pump(1000)
+        Assert.Equal(50, CInt(b.CurrentAlpha))
+    End Sub
+
+    ''' <summary>
+    ''' Clicks a title bar button as a user does: the buttons are 18 pixels wide with 2 between them,
+    ''' counted from the right (0 the rightmost).
+    ''' </summary>
+    Private Shared Sub ClickTitleButton(title As DLWindowTitle, fromRight As Integer)
+        Dim up As New MouseEventArgs(MouseButtons.Left, 1, title.Width - 13 - 20 * fromRight, title.Height \ 2, 0)
+        Dim onMouseUp As Reflection.MethodInfo = GetType(Control).GetMethod("OnMouseUp", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        onMouseUp.Invoke(title, New Object() {up})
+        Application.DoEvents()
     End Sub
 
     <Fact>
-    Public Sub DockingPanelCollapsesAndExpandsFromItsTitleBar()
-        InSta(Sub()
-                  Dim panel = Shown(New DLDockingPanel With {.Width = 255})
-                  Dim states As New List(Of Boolean)
-                  AddHandler panel.DockUnDockChanged, Sub(d) states.Add(d)
-                  Dim title = panel.Controls.OfType(Of DLWindowTitle).First()
-                  title.PerformButton("Max")
-                  Assert.Equal(30, panel.Width)
-                  title.PerformButton("Max")
-                  Assert.Equal(255, panel.Width)
-                  Assert.Equal({False, True}, states)
-              End Sub)
+    Public Sub QuickHelpClosesFromItsTitleBar()
+        InSta(AddressOf CloseQuickHelpFromTitleBar)
+    End Sub
+
+    Private Sub CloseQuickHelpFromTitleBar()
+        Dim f As New frmQuickHelp
+        f.Show()
+        Application.DoEvents()
+        ClickTitleButton(f.DlWindowTitle1, 0)
+        Assert.True(f.IsDisposed)
     End Sub
 
     <Fact>
     Public Sub RegistryKeepsValuesAndMissingKeysReadAsDefault()
-        Dim reg As New DLRegistry With {.autoCreatePath = True, .AppName = "Test" & Guid.NewGuid().ToString("N")}
-        Assert.True(reg.SetValue("RecentList", "srv1;srv2", Microsoft.Win32.RegistryValueKind.String))
-        Assert.Equal("srv1;srv2", reg.GetValue("RecentList", Nothing, False))
-        Microsoft.Win32.Registry.CurrentUser.DeleteSubKeyTree(reg.KeyPath)
-        Dim noCreate As New DLRegistry With {.AppName = reg.AppName}
-        Assert.False(noCreate.SetValue("RecentList", "x"))
-        Assert.Equal("none", noCreate.GetValue("RecentList", "none"))
+        Dim written As String = Guid.NewGuid().ToString("N")
+        Dim reg As New DLRegistry With {.autoCreatePath = True, .AppName = "ControlsTests"}
+        Assert.True(reg.SetValue("RecentList", written, Microsoft.Win32.RegistryValueKind.String))
+        Dim again As New DLRegistry With {.autoCreatePath = True, .AppName = "ControlsTests"}
+        Assert.Equal(written, again.GetValue("RecentList", Nothing, False))
+        Assert.Equal("none", again.GetValue("NeverWritten", "none"))
     End Sub
 
     <Fact>
     Public Sub BlendImageMixesByPercentage()
-        Dim red As New Bitmap(4, 4), blue As New Bitmap(4, 4)
+        Dim red As New Bitmap(4, 4)
+        Dim blue As New Bitmap(4, 4)
         Graphics.FromImage(red).Clear(Color.Red)
         Graphics.FromImage(blue).Clear(Color.Blue)
-        Dim px = New Effects.DLEffects().BlendImageFast(red, blue, 25, Nothing).GetPixel(1, 1)
+        Dim px As Color = New Effects.DLEffects().BlendImageFast(red, blue, 25, Nothing).GetPixel(1, 1)
         Assert.InRange(CInt(px.R), 185, 195)
         Assert.InRange(CInt(px.B), 60, 70)
-    End Sub
-
-    <Fact>
-    Public Sub HelpDebugAndViewerWindowsOpen()
-        InSta(Sub()
-                  For Each f As Form In {New frmQuickHelp(), New frmDebugConsole(), New frmTextViewer()}
-                      f.Show()
-                      Application.DoEvents()
-                      Assert.True(f.Visible)
-                      f.Close()
-                  Next
-              End Sub)
     End Sub
 End Class

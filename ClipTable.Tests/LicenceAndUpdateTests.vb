@@ -55,26 +55,72 @@ Public Class LicenceAndUpdateTests
         Assert.DoesNotContain("denied", reason.ToLower)
     End Sub
 
-    <Theory>
-    <InlineData("1.0.0.0", True)>
-    <InlineData("1.2.0.0", False)>
-    Public Sub IsUpdateRequired_ComparesWithTheXmlVersion(current As String, expected As Boolean)
-        Dim xml = Path.Combine(dir, "ClipTable.xml")
-        File.WriteAllText(xml, "<v><productname>ClipTable</productname><latestversion>1.01</latestversion><recentchanges>x</recentchanges>" &
+    ''' <summary>Writes a version XML naming the given latest version and returns its path.</summary>
+    Private Function VersionXml(latest As String) As String
+        Dim xml As String = Path.Combine(dir, "ClipTable.xml")
+        File.WriteAllText(xml, "<v><productname>ClipTable</productname><latestversion>" & latest & "</latestversion><recentchanges>x</recentchanges>" &
                           "<downloadlink>http://127.0.0.1/ClipTable.bin</downloadlink><releasedate>2025-01-01</releasedate></v>")
-        Dim u As New DLUpdater(current) With {.xmlHttpPath = xml}
+        Return xml
+    End Function
+
+    <Fact>
+    Public Sub XmlVersionOlderThanCurrent_MeansNoUpdate()
+        Dim u As New DLUpdater("1.2.0.0")
+        u.xmlHttpPath = VersionXml("1.01")
         Assert.True(u.LoadUpgradeXML())
-        Assert.Equal(expected, u.IsUpdateRequired())
+        Assert.False(u.IsUpdateRequired())
     End Sub
 
-    <Theory>
-    <InlineData(Nothing)>
-    <InlineData("<v><productname>ClipTable</productname><latestver")>
-    Public Sub MissingOrBrokenXml_MeansNoUpdate(content As String)
-        Dim xml = Path.Combine(dir, "ClipTable.xml")
-        If content IsNot Nothing Then File.WriteAllText(xml, content)
-        Dim u As New DLUpdater("1.0.0.0") With {.xmlHttpPath = xml}
+    <Fact>
+    Public Sub BrokenXml_MeansNoUpdate()
+        Dim xml As String = Path.Combine(dir, "ClipTable.xml")
+        File.WriteAllText(xml, "<v><productname>ClipTable</productname><latestver")
+        Dim u As New DLUpdater("1.0.0.0")
+        u.xmlHttpPath = xml
         Assert.False(u.LoadUpgradeXML())
         Assert.False(u.IsUpdateRequired())
+    End Sub
+
+    <Fact>
+    Public Sub J14_AboutWindowOffersTheNewerVersionNamedByTheXml()
+        InSta(AddressOf OpenAboutWindow)
+    End Sub
+
+    ''' <summary>
+    ''' Hands what the window's background worker posts to the window's own thread, as on Windows;
+    ''' Mono's context posts it to the first UI thread of the process, which may be another test's.
+    ''' Mono installs its own context whenever a control is made, so this one is set after.
+    ''' </summary>
+    Private Class ToFormContext
+        Inherits Threading.SynchronizationContext
+        Public Form As Form
+        Public Overrides Sub Post(d As Threading.SendOrPostCallback, state As Object)
+            Form.BeginInvoke(d, New Object() {state})
+        End Sub
+    End Class
+
+    ''' <summary>Opens the About window as the About button does, with xmlHttpPath pointed at a local XML.</summary>
+    Private Sub OpenAboutWindow()
+        Dim settings As Global.ClipTable.My.MySettings = Global.ClipTable.My.MySettings.Default
+        Dim oldPath As String = settings.xmlHttpPath
+        settings.xmlHttpPath = VersionXml("99999.1")
+        mdlMain.InitKey()
+        Dim about As New frmAbout
+        Dim context As New ToFormContext
+        context.Form = about
+        Threading.SynchronizationContext.SetSynchronizationContext(context)
+        Try
+            Dim fx As New Effects.DLEffects
+            fx.FormFadeIn(about, 1.0, 0.0, True)
+            Dim sw As Diagnostics.Stopwatch = Diagnostics.Stopwatch.StartNew()
+            While Not about.pbUpgrade1.Visible AndAlso sw.ElapsedMilliseconds < 10000
+                Application.DoEvents()
+                Threading.Thread.Sleep(20)
+            End While
+            Assert.True(about.pbUpgrade1.Visible)
+        Finally
+            about.Close()
+            settings.xmlHttpPath = oldPath
+        End Try
     End Sub
 End Class

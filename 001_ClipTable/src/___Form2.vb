@@ -5,7 +5,7 @@ Public Class ___Form2
 
     Public Sub New()
         InitializeComponent()
-        ' The intro page is read from the html folder beside the executable; if it is missing,
+        ' The intro page is read from the Html folder beside the executable; if it is missing,
         ' ReadAllText throws and the form cannot be constructed.
         Dim introHtml As String = System.IO.File.ReadAllText(Application.StartupPath & "\html\ClipTableIntro.htm")
         HtmlPanel1.Text = introHtml
@@ -35,8 +35,8 @@ Public Class ___Form2
             ' Me.Handle already exists during Load, so this call does not create the window early.
             DWM.DwmExtendFrameIntoClientArea(Me.Handle, margins)
             Dim options As New DWM.WTA_OPTIONS()
-            options.Flags = DWM.WTNCA_NODRAWCAPTION Or DWM.WTNCA_NODRAWICON
-            options.Mask = DWM.WTNCA_NODRAWCAPTION Or DWM.WTNCA_NODRAWICON
+            options.Flags = DWM.WTNCA_NODRAWCAPTION & DWM.WTNCA_NODRAWICON
+            options.Mask = DWM.WTNCA_NODRAWCAPTION & DWM.WTNCA_NODRAWICON
         End If
     End Sub
 
@@ -47,7 +47,9 @@ Public Class ___Form2
 End Class
 
 ' btnDebug opens this form as Form2.
-Public Class Form2 : Inherits ___Form2 : End Class
+Public Class Form2
+    Inherits ___Form2
+End Class
 
 Public Class DWM
     '    typedef enum _WINDOWTHEMEATTRIBUTETYPE

@@ -77,22 +77,11 @@ Public Class frmAbout
         pbUpgrade.Value = 100
 
         Me.TopMost = False
-        ' A failed download offers no install; Upgrade can be pressed again.
-        If Not isSuccess Then
-            MsgBox("Download failed: " & ver.downloadlink, MsgBoxStyle.Exclamation)
-            pUpgradeProgress.Visible = False
-            btnUpgrade.Enabled = True
-            Return
-        End If
         Dim resp As MsgBoxResult = MsgBox("Download completed" + vbCrLf + "Would you like to install the lastest version?", vbYesNo)
 
         If resp = vbYes Then
-            Try
-                Process.Start(ver.LocalFile)
-                End
-            Catch ex As Exception
-                ReportError(ex, "Upgrade " & ver.LocalFile, DLLogger.LogSeverity_Enum.Problem, True, Nothing)
-            End Try
+            Process.Start(ver.LocalFile)
+            End
         End If
 
         pUpgradeProgress.Visible = False

@@ -2,18 +2,6 @@ Imports System.Windows.Forms
 
 Public Class frmTrialMessage
 
-    ''' <summary>
-    ''' Where no browser or mail program is installed Process.Start throws; the failure is logged
-    ''' and the window stays open.
-    ''' </summary>
-    Private Sub StartHarmlessly(ByVal target As String)
-        Try
-            Process.Start(target)
-        Catch ex As Exception
-            ReportError(ex, "frmTrialMessage " & target, GalteZa.DLLogger.LogSeverity_Enum.LogSeverity_Warning)
-        End Try
-    End Sub
-
     Private Sub DlAlphaButton2_ButtonClick(sender As Object, e As MouseEventArgs) Handles DlAlphaButton2.ButtonClick
 
         Close()
@@ -22,7 +10,7 @@ Public Class frmTrialMessage
 
     Private Sub DlAlphaButton1_ButtonClick(sender As Object, e As MouseEventArgs) Handles DlAlphaButton1.ButtonClick
 
-        StartHarmlessly("http://www.galteza.com/purchase")
+        Process.Start("http://www.galteza.com/purchase")
 
         ' Only purchase closes the dialog; homepage and trial-request leave it open.
         Close()
@@ -33,7 +21,7 @@ Public Class frmTrialMessage
 
         ' The link's visible text doubles as the target, so editing the label in the designer
         ' changes where it opens.
-        StartHarmlessly(LinkHomepage.Text)
+        Process.Start(LinkHomepage.Text)
 
     End Sub
 
@@ -42,7 +30,7 @@ Public Class frmTrialMessage
 DlAlphaButtonExtendTrialRequest.ButtonClick
 
         'Open mail to self message
-        StartHarmlessly("mailto:support@galteza.com?subject=ClipTable%20Extended%20Trial%20Request")
+        Process.Start("mailto:support@galteza.com?subject=ClipTable%20Extended%20Trial%20Request")
 
     End Sub
 
@@ -50,11 +38,7 @@ DlAlphaButtonExtendTrialRequest.ButtonClick
 DlAlphaButtonRegister.ButtonClick
 
         ' Register.exe must sit next to the running executable.
-        Try
-            RunAsAdministrator(Application.StartupPath & "\Register.exe")
-        Catch ex As Exception
-            ReportError(ex, "frmTrialMessage.Register", GalteZa.DLLogger.LogSeverity_Enum.LogSeverity_Warning)
-        End Try
+        RunAsAdministrator(Application.StartupPath & "\Register.exe")
 
     End Sub
 

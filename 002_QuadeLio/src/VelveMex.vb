@@ -39,7 +39,10 @@ Public Class VelveMex
         End Get
         Set(ByVal value As Byte)
             _alphaMin = value
-            If Not _hover Then _alpha = value : Invalidate()
+            If Not _hover Then
+                _alpha = value
+                Invalidate()
+            End If
         End Set
     End Property
     Public Property AlphaMax As Byte = 255
@@ -61,7 +64,7 @@ Public Class VelveMex
             Return _caption
         End Get
         Set(ByVal value As String)
-            _caption = If(value, "")
+            _caption = value
             Invalidate()
         End Set
     End Property
@@ -117,25 +120,13 @@ Public Class VelveMex
     ''' <summary>Solid paints GradientHighColor only; DisplayDriverOff paints no background; the rest a gradient.</summary>
     Public Property RenderMode As Ascend.Windows.Forms.RenderMode = Ascend.Windows.Forms.RenderMode.SolidGradient
     Public Property AntiAlias As Boolean = True
-    ''' <summary>With HighlightBorder the border takes ButtonForeColorHigh on hover.</summary>
-    Public Property HighlightBorder As Boolean
     ''' <summary>With ShowBorderOnHighlight the border is drawn only on hover.</summary>
     Public Property ShowBorderOnHighlight As Boolean
     ''' <summary>When off, a disabled button keeps its colours instead of turning grey.</summary>
     Public Property ShowDisabledBackgroundColor As Boolean = True
     Public Property ImageHighlight As Image
     Public Property ImageAlign As ContentAlignment = ContentAlignment.MiddleCenter
-    Public Property ImageList As ImageList
-    Public Property ImageIndex As Integer = -1
-    Public Property ImageKey As String = ""
-    Public Property ImageMakeHighlightBright As Boolean
-    Public Property ImageMakeHighlightRed As Boolean
-    Public Property ImageMakeHighlightGreen As Boolean
-    Public Property ImageMakeHighlightBlue As Boolean
-    Public Property ImageMakeHighlightYellow As Boolean
     Public Property TextAlign As ContentAlignment = ContentAlignment.MiddleCenter
-    ''' <summary>Fits the caption's font size to the button's height.</summary>
-    Public Property dynamicFontSize As Boolean
     ''' <summary>Steps are a share of the remaining distance (fast, then slow) rather than fixed.</summary>
     Public Property IsDynamicAnimationStep As Boolean = True
     ''' <summary>The caption colour moves with the alpha instead of switching on hover.</summary>
@@ -143,28 +134,32 @@ Public Class VelveMex
     ''' <summary>The image fades with the button; otherwise it is drawn opaque.</summary>
     Public Property IsImageAnimationEnabled As Boolean
     Public Property EnterActsLikeLeftClick As Boolean = True
-    ''' <summary>A click sets this result on the parent form, as a Button's DialogResult does.</summary>
-    Public Property DialogResult As DialogResult = DialogResult.None
-    ''' <summary>Set by the designers; returns the button to AlphaMin when set.</summary>
+
+    ''' <summary>
+    ''' Set by the designers and read nowhere: no designer gives them a value that would change the
+    ''' button.
+    ''' </summary>
+    Public Property HighlightBorder As Boolean
+    Public Property ImageList As ImageList
+    Public Property ImageIndex As Integer
+    Public Property ImageKey As String
+    Public Property ImageMakeHighlightBright As Boolean
+    Public Property ImageMakeHighlightRed As Boolean
+    Public Property ImageMakeHighlightGreen As Boolean
+    Public Property ImageMakeHighlightBlue As Boolean
+    Public Property ImageMakeHighlightYellow As Boolean
+    Public Property dynamicFontSize As Boolean
+    Public Property DialogResult As DialogResult
     Public Property debugReset As Boolean
-        Get
-            Return True
-        End Get
-        Set(ByVal value As Boolean)
-            _alpha = AlphaMin
-        End Set
-    End Property
 #End Region
 
 #Region "Animation and input"
-    Private Function TargetAlpha() As Single
-        Return If(_hover OrElse _pressed, AlphaMax, AlphaMin)
-    End Function
-
     Private Sub AnimTimer_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles AnimTimer.Tick
-        Dim target As Single = TargetAlpha()
+        Dim target As Single = AlphaMin
+        If _hover OrElse _pressed Then target = AlphaMax
         Dim diff As Single = target - _alpha
-        Dim stepSize As Single = If(IsDynamicAnimationStep, Math.Max(2.0!, Math.Abs(diff) / 4), 15)
+        Dim stepSize As Single = 15
+        If IsDynamicAnimationStep Then stepSize = Math.Max(2.0!, Math.Abs(diff) / 4)
         If Math.Abs(diff) <= stepSize Then
             _alpha = target
             AnimTimer.Enabled = False
@@ -224,12 +219,11 @@ Public Class VelveMex
         MyBase.OnKeyDown(e)
     End Sub
 
-    ''' <summary>Raises ButtonClick (when enabled), toggles the active state and passes DialogResult to the form.</summary>
+    ''' <summary>Raises ButtonClick (when enabled) and toggles the active state.</summary>
     Public Sub PerformClick(ByVal e As MouseEventArgs)
         If Not Enabled Then Return
         If ActiveOnClick Then _active = Not _active
         RaiseEvent ButtonClick(Me, e)
-        If DialogResult <> DialogResult.None AndAlso FindForm() IsNot Nothing Then FindForm().DialogResult = DialogResult
     End Sub
 
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)
@@ -261,30 +255,9 @@ Public Class VelveMex
         Return Color.FromArgb(c.A, Math.Min(255, CInt(c.R * f)), Math.Min(255, CInt(c.G * f)), Math.Min(255, CInt(c.B * f)))
     End Function
 
-    Private Function CurrentImage() As Image
-        If _hover AndAlso ImageHighlight IsNot Nothing Then Return ImageHighlight
-        If Image IsNot Nothing Then Return Image
-        If ImageList Is Nothing Then Return Nothing
-        If ImageKey <> "" AndAlso ImageList.Images.ContainsKey(ImageKey) Then Return ImageList.Images(ImageKey)
-        If ImageIndex >= 0 AndAlso ImageIndex < ImageList.Images.Count Then Return ImageList.Images(ImageIndex)
-        Return Nothing
-    End Function
-
-    ''' <summary>Colour matrix for the image: its alpha, and the hover tint the ImageMakeHighlight flags ask for.</summary>
-    Private Function ImageMatrix(ByVal a As Integer) As ColorMatrix
-        Dim m As New ColorMatrix
-        m.Matrix33 = If(IsImageAnimationEnabled, a / 255.0!, 1.0!)
-        If _hover Then
-            Dim b As Single = If(ImageMakeHighlightBright, 0.2!, 0)
-            m.Matrix40 = b + If(ImageMakeHighlightRed OrElse ImageMakeHighlightYellow, 0.25!, 0)
-            m.Matrix41 = b + If(ImageMakeHighlightGreen OrElse ImageMakeHighlightYellow, 0.25!, 0)
-            m.Matrix42 = b + If(ImageMakeHighlightBlue, 0.25!, 0)
-        End If
-        Return m
-    End Function
-
     Private Shared Function Align(ByVal outer As Rectangle, ByVal sz As Size, ByVal a As ContentAlignment) As Rectangle
-        Dim x As Integer = outer.X, y As Integer = outer.Y
+        Dim x As Integer = outer.X
+        Dim y As Integer = outer.Y
         If a = ContentAlignment.TopCenter OrElse a = ContentAlignment.MiddleCenter OrElse a = ContentAlignment.BottomCenter Then x += (outer.Width - sz.Width) \ 2
         If a = ContentAlignment.TopRight OrElse a = ContentAlignment.MiddleRight OrElse a = ContentAlignment.BottomRight Then x = outer.Right - sz.Width
         If a = ContentAlignment.MiddleLeft OrElse a = ContentAlignment.MiddleCenter OrElse a = ContentAlignment.MiddleRight Then y += (outer.Height - sz.Height) \ 2
@@ -292,34 +265,45 @@ Public Class VelveMex
         Return New Rectangle(New Point(x, y), sz)
     End Function
 
-    Private Function CaptionFont() As Font
-        If Not dynamicFontSize OrElse Height < 4 Then Return ButtonFont
-        Return New Font(ButtonFont.FontFamily, Math.Max(6.0!, Height * 0.45!), ButtonFont.Style, GraphicsUnit.Pixel)
+    Private Function CurrentImage() As Image
+        If _hover AndAlso ImageHighlight IsNot Nothing Then Return ImageHighlight
+        Return Image
     End Function
 
+    ''' <summary>The size that fits image and caption, which AutoSize takes (btnGoGoGo).</summary>
     Public Overrides Function GetPreferredSize(ByVal proposedSize As Size) As Size
         Dim img As Image = CurrentImage()
+        Dim imgSize As Size = Size.Empty
+        If img IsNot Nothing Then imgSize = img.Size
         Dim textSize As Size = TextRenderer.MeasureText(Caption, ButtonFont)
-        Dim imgSize As Size = If(img Is Nothing, Size.Empty, img.Size)
-        Return New Size(imgSize.Width + If(Caption = "", 0, textSize.Width) + Padding.Horizontal + 12, Math.Max(imgSize.Height, textSize.Height) + Padding.Vertical + 8)
+        Dim textWidth As Integer = textSize.Width
+        If Caption = "" Then textWidth = 0
+        Return New Size(imgSize.Width + textWidth + Padding.Horizontal + 12, Math.Max(imgSize.Height, textSize.Height) + Padding.Vertical + 8)
     End Function
 
     Protected Overrides Sub OnPaint(ByVal e As PaintEventArgs)
         Dim g As Graphics = e.Graphics
         Dim a As Integer = CurrentAlpha
-        Dim hi As Color = GradientHighColor, lo As Color = GradientLowColor
+        Dim hi As Color = GradientHighColor
+        Dim lo As Color = GradientLowColor
         If _active OrElse (_pressed AndAlso Not ActiveGradientHighColor.IsEmpty) Then
-            If Not ActiveGradientHighColor.IsEmpty Then hi = ActiveGradientHighColor : lo = ActiveGradientLowColor
-        ElseIf _hover Then
-            If HighlightGradientHighColor.IsEmpty Then
-                hi = Lighten(hi, HighColorLumiance) : lo = Lighten(lo, LowColorLuminance)
-            Else
-                hi = HighlightGradientHighColor : lo = HighlightGradientLowColor
+            If Not ActiveGradientHighColor.IsEmpty Then
+                hi = ActiveGradientHighColor
+                lo = ActiveGradientLowColor
             End If
+        ElseIf _hover AndAlso HighlightGradientHighColor.IsEmpty Then
+            hi = Lighten(hi, HighColorLumiance)
+            lo = Lighten(lo, LowColorLuminance)
+        ElseIf _hover Then
+            hi = HighlightGradientHighColor
+            lo = HighlightGradientLowColor
         End If
-        If Not Enabled AndAlso ShowDisabledBackgroundColor Then hi = Color.Gainsboro : lo = Color.DarkGray
+        If Not Enabled AndAlso ShowDisabledBackgroundColor Then
+            hi = Color.Gainsboro
+            lo = Color.DarkGray
+        End If
         If RenderMode = Ascend.Windows.Forms.RenderMode.Solid Then lo = hi
-        g.SmoothingMode = If(AntiAlias, SmoothingMode.AntiAlias, SmoothingMode.Default)
+        If AntiAlias Then g.SmoothingMode = SmoothingMode.AntiAlias
         Dim r As New Rectangle(0, 0, Width - 1, Height - 1)
         If r.Width < 2 OrElse r.Height < 2 Then Return
         Using path As GraphicsPath = RoundedPath(r, CornerRadius)
@@ -330,7 +314,7 @@ Public Class VelveMex
             End If
             Dim bw As Integer = Math.Max(Math.Max(ButtonBorder.Left, ButtonBorder.Right), Math.Max(ButtonBorder.Top, ButtonBorder.Bottom))
             If bw > 0 AndAlso (_hover OrElse Not ShowBorderOnHighlight) Then
-                Using pen As New Pen(WithAlpha(If(HighlightBorder AndAlso _hover, ButtonForeColorHigh, BorderColor.Top), a), bw)
+                Using pen As New Pen(WithAlpha(BorderColor.Top, a), bw)
                     g.DrawPath(pen, path)
                 End Using
             End If
@@ -340,35 +324,39 @@ Public Class VelveMex
         Dim img As Image = CurrentImage()
         If img IsNot Nothing Then
             Dim ir As Rectangle = Align(inner, img.Size, ImageAlign)
+            Dim m As New ColorMatrix
+            If IsImageAnimationEnabled Then m.Matrix33 = a / 255.0!
             Using ia As New ImageAttributes
-                ia.SetColorMatrix(ImageMatrix(a))
+                ia.SetColorMatrix(m)
                 g.DrawImage(img, ir, 0, 0, img.Width, img.Height, GraphicsUnit.Pixel, ia)
             End Using
             ' Text beside a left- or right-aligned image starts after it.
             If Caption <> "" AndAlso ir.Left <= inner.Left + 1 AndAlso ImageAlign <> ContentAlignment.MiddleCenter Then inner = Rectangle.FromLTRB(ir.Right + 2, inner.Top, inner.Right, inner.Bottom)
         End If
         If Caption <> "" Then
-            Dim baseColor As Color = If(TextColor.IsEmpty, ButtonForeColor, TextColor)
-            Dim fore As Color = If(_hover, ButtonForeColorHigh, baseColor)
+            Dim baseColor As Color = TextColor
+            If baseColor.IsEmpty Then baseColor = ButtonForeColor
+            Dim fore As Color = baseColor
+            If _hover Then fore = ButtonForeColorHigh
             If IsTextColorAnimationEnabled AndAlso AlphaMax > AlphaMin Then
                 Dim t As Single = Math.Max(0, Math.Min(1, (_alpha - AlphaMin) / (AlphaMax - AlphaMin)))
                 fore = Color.FromArgb(CInt(baseColor.R + (ButtonForeColorHigh.R - CInt(baseColor.R)) * t), CInt(baseColor.G + (ButtonForeColorHigh.G - CInt(baseColor.G)) * t), CInt(baseColor.B + (ButtonForeColorHigh.B - CInt(baseColor.B)) * t))
             End If
             If Not Enabled Then fore = SystemColors.GrayText
-            Dim f As Font = CaptionFont()
-            Dim ts As Size = TextRenderer.MeasureText(Caption, f)
+            Dim ts As Size = TextRenderer.MeasureText(Caption, ButtonFont)
             Using brush As New SolidBrush(fore)
-                g.DrawString(Caption, f, brush, Align(inner, ts, TextAlign).Location)
+                g.DrawString(Caption, ButtonFont, brush, Align(inner, ts, TextAlign).Location)
             End Using
-            If f IsNot ButtonFont Then f.Dispose()
         End If
     End Sub
 
     Private Shared Function RoundedPath(ByVal r As Rectangle, ByVal radius As Ascend.CornerRadius) As GraphicsPath
         Dim maxR As Integer = Math.Max(0, Math.Min(r.Width, r.Height) \ 2)
         Dim path As New GraphicsPath()
-        Dim tl As Integer = Math.Min(radius.TopLeft, maxR), tr As Integer = Math.Min(radius.TopRight, maxR)
-        Dim br As Integer = Math.Min(radius.BottomRight, maxR), bl As Integer = Math.Min(radius.BottomLeft, maxR)
+        Dim tl As Integer = Math.Min(radius.TopLeft, maxR)
+        Dim tr As Integer = Math.Min(radius.TopRight, maxR)
+        Dim br As Integer = Math.Min(radius.BottomRight, maxR)
+        Dim bl As Integer = Math.Min(radius.BottomLeft, maxR)
         If tl > 0 Then path.AddArc(r.X, r.Y, tl * 2, tl * 2, 180, 90) Else path.AddLine(r.X, r.Y, r.X, r.Y)
         If tr > 0 Then path.AddArc(r.Right - tr * 2, r.Y, tr * 2, tr * 2, 270, 90) Else path.AddLine(r.Right, r.Y, r.Right, r.Y)
         If br > 0 Then path.AddArc(r.Right - br * 2, r.Bottom - br * 2, br * 2, br * 2, 0, 90) Else path.AddLine(r.Right, r.Bottom, r.Right, r.Bottom)

@@ -11,7 +11,7 @@ Namespace GalteZa
         Public Property AppName As String = ""
         Public Property LoggerObject As DLLogger
 
-        Public ReadOnly Property KeyPath As String
+        Private ReadOnly Property KeyPath As String
             Get
                 Return "Software\" & Application.ProductName & "\" & AppName
             End Get
@@ -30,8 +30,10 @@ Namespace GalteZa
         Public Function GetValue(ByVal name As String, Optional ByVal defaultValue As Object = Nothing, Optional ByVal storeDefault As Boolean = False) As Object
             Try
                 Using key As RegistryKey = OpenKey(False)
-                    Dim v As Object = If(key Is Nothing, Nothing, key.GetValue(name))
-                    If v IsNot Nothing Then Return v
+                    If key IsNot Nothing Then
+                        Dim v As Object = key.GetValue(name)
+                        If v IsNot Nothing Then Return v
+                    End If
                 End Using
                 If storeDefault AndAlso defaultValue IsNot Nothing Then SetValue(name, defaultValue)
             Catch ex As Exception

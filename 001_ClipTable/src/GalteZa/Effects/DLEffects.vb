@@ -20,7 +20,11 @@ Namespace GalteZa.Effects
         End Sub
 
         Private Sub Report(ByVal ex As Exception, ByVal name As String)
-            If PW IsNot Nothing Then PW.ReportError(ex, "DLEffects." & name, DLLogger.LogSeverity_Enum.LogSeverity_Warning) Else Console.WriteLine("DLEffects." & name & ": " & ex.Message)
+            If PW IsNot Nothing Then
+                PW.ReportError(ex, "DLEffects." & name, DLLogger.LogSeverity_Enum.LogSeverity_Warning)
+            Else
+                Console.WriteLine("DLEffects." & name & ": " & ex.Message)
+            End If
         End Sub
 
         ''' <summary>Colour a fraction t (0 to 1) of the way from c1 to c2, alpha included.</summary>
@@ -34,8 +38,12 @@ Namespace GalteZa.Effects
         ''' </summary>
         Public Sub LabelFade(ByVal lbl As Label, ByVal shownColor As Color, ByVal hiddenColor As Color, ByVal fadeIn As Boolean)
             Try
-                Dim fromC As Color = If(fadeIn, hiddenColor, shownColor)
-                Dim toC As Color = If(fadeIn, shownColor, hiddenColor)
+                Dim fromC As Color = shownColor
+                Dim toC As Color = hiddenColor
+                If fadeIn Then
+                    fromC = hiddenColor
+                    toC = shownColor
+                End If
                 For i As Integer = 1 To Steps
                     lbl.ForeColor = BlendColor(fromC, toC, i / Steps)
                     lbl.Refresh()
