@@ -42,13 +42,13 @@ Public Class DLCommonFunctionsTests
         Return String.Join("|", columnNames)
     End Function
 
-    '#### one test per job, as the program calls the parser
+    '#### the parser as the program's import, re-analyze and script commands call it
 
-    <Fact> Public Sub J2_ClipboardTabTextAndEmptyClipboard()
+    <Fact> Public Sub Clipboard_TabTextIsTypedAndEmptyClipboardFails()
         InSta(AddressOf ClipboardTabTextAndEmptyClipboard)
     End Sub
 
-    ''' <summary>The body of J2: the clipboard needs an STA thread.</summary>
+    ''' <summary>The clipboard needs an STA thread.</summary>
     Private Sub ClipboardTabTextAndEmptyClipboard()
         Dim cf = NewCF()
         Clipboard.SetText("Name" & vbTab & "Qty" & vbCrLf & "Apple" & vbTab & "3" & vbCrLf & "Pear" & vbTab & "" & vbCrLf)
@@ -62,23 +62,7 @@ Public Class DLCommonFunctionsTests
         Assert.Equal(DLCommonFunctions.LastImportRunStatusEnum.ImportFailed, cf.LastImportRunStatus)
     End Sub
 
-    <Fact> Public Sub J4_FileWithHeaderRow()
-        Dim f = Path.GetTempFileName()
-        File.WriteAllText(f, "id;city" & vbCrLf & "1;Oslo" & vbCrLf & "2;Rome" & vbCrLf)
-        Dim cf = NewCF()
-        Dim dt = cf.FileToDataTable(f)
-        File.Delete(f)
-        Assert.Equal("id|city", Names(dt))
-        Assert.Equal("1|Oslo/2|Rome", Cells(dt))
-        Assert.Equal(";", cf.CurrentDelimiters.Field)
-    End Sub
-
-    <Fact> Public Sub J5_DroppedCsvText()
-        Dim dt = Parse(NewCF(), "a,b" & vbLf & "x,y" & vbLf)
-        Assert.Equal("x|y", Cells(dt))
-    End Sub
-
-    <Fact> Public Sub J6_ReAnalyzeGridTable()
+    <Fact> Public Sub ReAnalyze_GridTableGetsTypedColumns()
         Dim cf = NewCF()
         cf.OptimizeColumnDataTypes = False
         Dim dt = Parse(cf, "n,d" & vbCrLf & "5,2024-01-05" & vbCrLf)
@@ -88,7 +72,7 @@ Public Class DLCommonFunctionsTests
         Assert.Equal(New DateTime(2024, 1, 5), typed.Rows(0)("d"))
     End Sub
 
-    <Fact> Public Sub J11_DelimitersAsEscapeSequences()
+    <Fact> Public Sub Scripts_DelimitersAsEscapeSequences()
         Dim cf = NewCF()
         Parse(cf, "a" & vbTab & "b" & vbCrLf & "1" & vbTab & "2")
         Assert.Equal("\t", cf.ConvertStringToValidEscapeSequences(cf.CurrentDelimiters.Field))

@@ -15,6 +15,7 @@ Public Class MainScreenTests
     Private Shared GivenType As SQLLibConnectionSettings.Server_Type_Enum
     Private Shared GivenHead As String
     Private Shared ReadOnly ChildOutput As New StringBuilder
+    Private Shared ReadOnly ClosedModals As New List(Of String)
 
     ''' <summary>Runs the steps on an STA thread with a new main window; a timer closes this thread's modal windows (trial message, MsgBox).</summary>
     Private Shared Sub WithForm(action As Action(Of frmMainScreen))
@@ -26,6 +27,7 @@ Public Class MainScreenTests
         ' A UI thread's context, as Application.Run installs it.
         SynchronizationContext.SetSynchronizationContext(New WindowsFormsSynchronizationContext())
         AutoStartParameters = New AutoStartParametersStruct
+        ClosedModals.Clear()
         Using f As New frmMainScreen, closer As New System.Windows.Forms.Timer
             closer.Interval = 300
             AddHandler closer.Tick, AddressOf CloseModalWindows
@@ -42,6 +44,7 @@ Public Class MainScreenTests
             End If
         Next
         For Each o As Form In modals
+            ClosedModals.Add(o.GetType.Name)
             o.Close()
         Next
     End Sub
@@ -86,6 +89,15 @@ Public Class MainScreenTests
         Return text
     End Function
 
+    ''' <summary>
+    ''' Mono posts a worker's completion to the first UI thread of the process (another test's), so
+    ''' the start check's completion is unhooked and only its work is awaited.
+    ''' </summary>
+    Private Shared Sub UnhookCheckCompletion(f As frmMainScreen)
+        Dim done = GetType(frmMainScreen).GetMethod("bgBetaChecker_RunWorkerCompleted", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        RemoveHandler f.bgBetaChecker.RunWorkerCompleted, CType([Delegate].CreateDelegate(GetType(ComponentModel.RunWorkerCompletedEventHandler), f, done), ComponentModel.RunWorkerCompletedEventHandler)
+    End Sub
+
     <Fact>
     Public Sub J1_StartRunsStartupParametersPastTheBrowserAndStartsTheTrialCheck()
         WithForm(AddressOf J1Steps)
@@ -93,10 +105,7 @@ Public Class MainScreenTests
 
     Private Shared Sub J1Steps(f As frmMainScreen)
         AutoStartParameters.OutputTableName = "fromload"
-        ' Mono posts a worker's completion to the first UI thread of the process (another test's), so it is
-        ' unhooked here and only the check's work is awaited.
-        Dim done = GetType(frmMainScreen).GetMethod("bgBetaChecker_RunWorkerCompleted", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-        RemoveHandler f.bgBetaChecker.RunWorkerCompleted, CType([Delegate].CreateDelegate(GetType(ComponentModel.RunWorkerCompletedEventHandler), f, done), ComponentModel.RunWorkerCompletedEventHandler)
+        UnhookCheckCompletion(f)
         f.Show()
         Dim sw = Diagnostics.Stopwatch.StartNew()
         While Not f.IsTrialExpired And sw.ElapsedMilliseconds < 10000
@@ -347,6 +356,58 @@ Public Class MainScreenTests
         Assert.Equal(2, f.TabControl1.SelectedIndex)
         Assert.Equal("t9", f.cboOutputTable.Text)
         Assert.False(f.chkDropTable.Checked)
+    End Sub
+
+    ''' <summary>
+    ''' The start check with no key and a version XML naming a newer version: the trial message,
+    ''' both execute buttons disabled, and the corner popup whose click opens About.
+    ''' </summary>
+    <Fact>
+    Public Sub J15_J16_ExpiredTrialDisablesExecuteAndNewVersionPopupOpensAbout()
+        Dim settings As Global.ClipTable.My.MySettings = Global.ClipTable.My.MySettings.Default
+        Dim oldPath As String = settings.xmlHttpPath
+        GivenFile = Path.GetTempFileName()
+        File.WriteAllText(GivenFile, "<v><productname>ClipTable</productname><latestversion>99999.1</latestversion><recentchanges>x</recentchanges>" &
+                          "<downloadlink>http://127.0.0.1/ClipTable.bin</downloadlink><releasedate>2025-01-01</releasedate></v>")
+        settings.xmlHttpPath = GivenFile
+        Try
+            WithForm(AddressOf J15J16Steps)
+        Finally
+            settings.xmlHttpPath = oldPath
+            File.Delete(GivenFile)
+        End Try
+    End Sub
+
+    Private Shared Sub J15J16Steps(f As frmMainScreen)
+        UnhookCheckCompletion(f)
+        f.Show()
+        Dim sw = Diagnostics.Stopwatch.StartNew()
+        While Not f.IsNewVersionAvailable And sw.ElapsedMilliseconds < 10000
+            Application.DoEvents()
+            Thread.Sleep(20)
+        End While
+        Invoke(f, "BetaCheckWorkerDone")
+        Assert.Contains("frmTrialMessage", ClosedModals)
+        Assert.False(f.btnGoGoGo.Enabled)
+        Assert.False(f.btnGoGoGo_Options.Enabled)
+        Dim popup As DLPopup = Nothing
+        For Each o As Form In Application.OpenForms
+            If TypeOf o Is DLPopup And Not o.InvokeRequired Then
+                popup = o
+            End If
+        Next
+        Assert.Equal("New Version Found", popup.PopupTitle)
+        Dim click = GetType(Control).GetMethod("OnMouseClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        click.Invoke(popup.lblMessage, New Object() {New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0)})
+        Dim about As frmAbout = Nothing
+        For Each o As Form In Application.OpenForms
+            If TypeOf o Is frmAbout And Not o.InvokeRequired Then
+                about = o
+            End If
+        Next
+        Assert.NotNull(about)
+        about.Close()
+        f.Hide()
     End Sub
 
     <Fact>
