@@ -91,11 +91,18 @@ Public Class MainScreenTests
 
     ''' <summary>
     ''' Mono posts a worker's completion to the first UI thread of the process (another test's), so
-    ''' the start check's completion is unhooked and only its work is awaited.
+    ''' the start check's completion is unhooked and only its work is awaited, after the window is shown.
     ''' </summary>
-    Private Shared Sub UnhookCheckCompletion(f As frmMainScreen)
+    Private Shared Sub ShowAndAwaitCheck(f As frmMainScreen, forVersion As Boolean)
         Dim done = GetType(frmMainScreen).GetMethod("bgBetaChecker_RunWorkerCompleted", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
         RemoveHandler f.bgBetaChecker.RunWorkerCompleted, CType([Delegate].CreateDelegate(GetType(ComponentModel.RunWorkerCompletedEventHandler), f, done), ComponentModel.RunWorkerCompletedEventHandler)
+        f.Show()
+        ' The check sets the trial flag first and the version flag after reading the version XML.
+        Dim sw = Diagnostics.Stopwatch.StartNew()
+        While sw.ElapsedMilliseconds < 10000 And Not (f.IsTrialExpired And (f.IsNewVersionAvailable Or Not forVersion))
+            Application.DoEvents()
+            Thread.Sleep(20)
+        End While
     End Sub
 
     <Fact>
@@ -105,13 +112,7 @@ Public Class MainScreenTests
 
     Private Shared Sub J1Steps(f As frmMainScreen)
         AutoStartParameters.OutputTableName = "fromload"
-        UnhookCheckCompletion(f)
-        f.Show()
-        Dim sw = Diagnostics.Stopwatch.StartNew()
-        While Not f.IsTrialExpired And sw.ElapsedMilliseconds < 10000
-            Application.DoEvents()
-            Thread.Sleep(20)
-        End While
+        ShowAndAwaitCheck(f, False)
         Assert.Equal("fromload", f.cboOutputTable.Text)
         Assert.Equal(4, f.TabControl1.TabCount)
         Assert.Equal(CInt(Screen.PrimaryScreen.Bounds.Width * 0.65), f.Width)
@@ -379,13 +380,7 @@ Public Class MainScreenTests
     End Sub
 
     Private Shared Sub J15J16Steps(f As frmMainScreen)
-        UnhookCheckCompletion(f)
-        f.Show()
-        Dim sw = Diagnostics.Stopwatch.StartNew()
-        While Not f.IsNewVersionAvailable And sw.ElapsedMilliseconds < 10000
-            Application.DoEvents()
-            Thread.Sleep(20)
-        End While
+        ShowAndAwaitCheck(f, True)
         Invoke(f, "BetaCheckWorkerDone")
         Assert.Contains("frmTrialMessage", ClosedModals)
         Assert.False(f.btnGoGoGo.Enabled)
