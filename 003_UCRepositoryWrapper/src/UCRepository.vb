@@ -128,7 +128,7 @@ Namespace Global.UCRepository
         Public Function groupsLoadAll() As List(Of IRepositoryGroup)
             Dim groups As New List(Of IRepositoryGroup)
             For Each r As DataRow In _ds.Tables("Groups").Rows
-                groups.Add(groupLoad(r("groupGuid")))
+                groups.Add(ToGroup(r))
             Next
             Return groups
         End Function
@@ -137,7 +137,7 @@ Namespace Global.UCRepository
         Public Function groupLoad(ByVal groupGuid As Guid) As IRepositoryGroup
             Dim r As DataRow = _ds.Tables("Groups").Rows.Find(groupGuid)
             If r Is Nothing Then Return Nothing
-            Return New RepositoryGroup With {.groupGuid = groupGuid, .groupName = r("groupName")}
+            Return ToGroup(r)
         End Function
 
         Public Function groupSave(ByVal group As IRepositoryGroup) As Guid
@@ -173,6 +173,10 @@ Namespace Global.UCRepository
                 End If
             Next
             Return groups
+        End Function
+
+        Private Function ToGroup(ByVal r As DataRow) As IRepositoryGroup
+            Return New RepositoryGroup With {.groupGuid = r("groupGuid"), .groupName = r("groupName")}
         End Function
 
         Private Function ToServer(ByVal r As DataRow) As IRepositoryServer
