@@ -357,10 +357,26 @@ Public Class VelveMex
         Dim tr As Integer = Math.Min(radius.TopRight, maxR)
         Dim br As Integer = Math.Min(radius.BottomRight, maxR)
         Dim bl As Integer = Math.Min(radius.BottomLeft, maxR)
-        If tl > 0 Then path.AddArc(r.X, r.Y, tl * 2, tl * 2, 180, 90) Else path.AddLine(r.X, r.Y, r.X, r.Y)
-        If tr > 0 Then path.AddArc(r.Right - tr * 2, r.Y, tr * 2, tr * 2, 270, 90) Else path.AddLine(r.Right, r.Y, r.Right, r.Y)
-        If br > 0 Then path.AddArc(r.Right - br * 2, r.Bottom - br * 2, br * 2, br * 2, 0, 90) Else path.AddLine(r.Right, r.Bottom, r.Right, r.Bottom)
-        If bl > 0 Then path.AddArc(r.X, r.Bottom - bl * 2, bl * 2, bl * 2, 90, 90) Else path.AddLine(r.X, r.Bottom, r.X, r.Bottom)
+        If tl > 0 Then
+            path.AddArc(r.X, r.Y, tl * 2, tl * 2, 180, 90)
+        Else
+            path.AddLine(r.X, r.Y, r.X, r.Y)
+        End If
+        If tr > 0 Then
+            path.AddArc(r.Right - tr * 2, r.Y, tr * 2, tr * 2, 270, 90)
+        Else
+            path.AddLine(r.Right, r.Y, r.Right, r.Y)
+        End If
+        If br > 0 Then
+            path.AddArc(r.Right - br * 2, r.Bottom - br * 2, br * 2, br * 2, 0, 90)
+        Else
+            path.AddLine(r.Right, r.Bottom, r.Right, r.Bottom)
+        End If
+        If bl > 0 Then
+            path.AddArc(r.X, r.Bottom - bl * 2, bl * 2, bl * 2, 90, 90)
+        Else
+            path.AddLine(r.X, r.Bottom, r.X, r.Bottom)
+        End If
         path.CloseFigure()
         Return path
     End Function
