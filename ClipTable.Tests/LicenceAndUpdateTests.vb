@@ -58,8 +58,7 @@ Public Class LicenceAndUpdateTests
     ''' <summary>Writes a version XML naming the given latest version and returns its path.</summary>
     Private Function VersionXml(latest As String) As String
         Dim xml As String = Path.Combine(dir, "ClipTable.xml")
-        File.WriteAllText(xml, "<v><productname>ClipTable</productname><latestversion>" & latest & "</latestversion><recentchanges>x</recentchanges>" &
-                          "<downloadlink>http://127.0.0.1/ClipTable.bin</downloadlink><releasedate>2025-01-01</releasedate></v>")
+        WriteVersionXml(xml, latest)
         Return xml
     End Function
 

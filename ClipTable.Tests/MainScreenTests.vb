@@ -368,8 +368,7 @@ Public Class MainScreenTests
         Dim settings As Global.ClipTable.My.MySettings = Global.ClipTable.My.MySettings.Default
         Dim oldPath As String = settings.xmlHttpPath
         GivenFile = Path.GetTempFileName()
-        File.WriteAllText(GivenFile, "<v><productname>ClipTable</productname><latestversion>99999.1</latestversion><recentchanges>x</recentchanges>" &
-                          "<downloadlink>http://127.0.0.1/ClipTable.bin</downloadlink><releasedate>2025-01-01</releasedate></v>")
+        WriteVersionXml(GivenFile, "99999.1")
         settings.xmlHttpPath = GivenFile
         Try
             WithForm(AddressOf J15J16Steps)
