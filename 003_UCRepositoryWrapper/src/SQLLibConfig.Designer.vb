@@ -1045,7 +1045,7 @@ Public NotInheritable Class SQLLibConfig
         "            step.step_name," & vbCrLf & _
         "            t.job_start_time," & vbCrLf & _
         "            DATEDIFF(minute,t.job_start_time,GETDATE()) AS [Running_Minutes]," & vbCrLf & _
-        "            CAST(DATEDIFF(day,GETDATE(),t.job_start_time) AS VARCHAR(5)) + 'd:' + CONVERT(varchar(50),DATEADD(second,DATEDIFF(second,t.job_start_time,GETDATE()),'20100101 0:00:00'),108) AS Running_DayHHMMSS," & vbCrLf & _
+        "            CAST(DATEDIFF(day,t.job_start_time,GETDATE()) AS VARCHAR(5)) + 'd:' + CONVERT(varchar(50),DATEADD(second,DATEDIFF(second,t.job_start_time,GETDATE()),'20100101 0:00:00'),108) AS Running_DayHHMMSS," & vbCrLf & _
         "                  (60*(step.last_run_duration/10000)) + (step.last_run_duration%10000/100) as last_run_duration," & vbCrLf & _
         "                  [database_name]" & vbCrLf & _
         "      from msdb..sysjobs sj" & vbCrLf & _
@@ -1534,7 +1534,7 @@ Public NotInheritable Class SQLLibConfig
         vbTab & vbTab & vbTab & vbTab & "ELSE ''" & vbCrLf & _
         vbTab & vbTab & vbTab & "END +" & vbCrLf & _
         vbTab & vbTab & vbTab & "CASE " & vbCrLf & _
-        vbTab & vbTab & vbTab & vbTab & "WHEN (sc.IS_NULLABLE = 'NO' OR @AllowAllNulls=1) THEN ' NOT NULL ' ELSE ' NULL '" & vbCrLf & _
+        vbTab & vbTab & vbTab & vbTab & "WHEN (sc.IS_NULLABLE = 'NO' AND @AllowAllNulls=0) THEN ' NOT NULL ' ELSE ' NULL '" & vbCrLf & _
         vbTab & vbTab & vbTab & "END + " & vbTab & vbTab & vbCrLf & _
         vbTab & vbTab & vbTab & "CASE " & vbCrLf & _
         vbTab & vbTab & vbTab & vbTab & "WHEN sc.COLUMN_DEFAULT IS NOT NULL THEN ' DEFAULT ' + CAST(sc.COLUMN_DEFAULT AS VARCHAR(100))" & vbCrLf & _
@@ -1562,7 +1562,7 @@ Public NotInheritable Class SQLLibConfig
         vbTab & "----" & vbCrLf & _
         vbTab & vbTab & "IF @scriptPK=1 " & vbCrLf & _
         vbTab & vbTab & "BEGIN" & vbCrLf & _
-        vbTab & vbTab & vbTab & "SELECT @st2 += ' PRIMARY KEY ('" & vbCrLf & _
+        vbTab & vbTab & vbTab & "SELECT @st2 += ', PRIMARY KEY ('" & vbCrLf & _
         vbTab & vbTab & vbTab & vbCrLf & _
         vbTab & vbTab & vbTab & "SELECT @st2 +=  b.COLUMN_NAME + ','" & vbCrLf & _
         vbTab & vbTab & vbTab & "FROM information_schema.table_constraints A" & vbCrLf & _
@@ -1578,7 +1578,7 @@ Public NotInheritable Class SQLLibConfig
         vbTab & vbTab & vbTab & vbCrLf & _
         vbTab & vbTab & vbTab & "SELECT @st2 = REPLACE(@st2,',)',')')" & vbCrLf & _
         vbCrLf & _
-        vbTab & vbTab & vbTab & "IF LTRIM(RTRIM(@st2))<>'PRIMARY KEY ()' SELECT @st += @st2 --> not found, don't report" & vbCrLf & _
+        vbTab & vbTab & vbTab & "IF LTRIM(RTRIM(@st2))<>', PRIMARY KEY ()' SELECT @st += @st2 --> not found, don't report" & vbCrLf & _
         vbCrLf & _
         vbTab & vbTab & "END" & vbCrLf & _
         vbTab & vbTab & "SET @st += '" & vbCrLf & _
