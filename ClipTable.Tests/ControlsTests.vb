@@ -171,23 +171,26 @@ Public Class ControlsTests
     End Function
 
     <Fact>
-    Public Sub EditorNextButtonSelectsTheMatch()
-        InSta(AddressOf EditorNextButtonSelectsTheMatchOnSta)
+    Public Sub EditorNextButtonSelectsEachMatchInTurn()
+        InSta(AddressOf EditorNextButtonSelectsEachMatchInTurnOnSta)
     End Sub
 
-    Private Shared Sub EditorNextButtonSelectsTheMatchOnSta()
-        Dim ed As DLSQLEditor = ShownEditor("insert into t values (1)" & vbCrLf & "INSERT into t values (2)")
+    Private Shared Sub EditorNextButtonSelectsEachMatchInTurnOnSta()
+        Dim ed As DLSQLEditor = ShownEditor("INSERT into t values (1)" & vbCrLf & "INSERT into u values (2)")
         ed.txtSearch.Text = "INSERT"
         For Each c As Control In ed.txtSearch.Parent.Controls
             If c.Text = ">" Then
-                SendMessage(c, WM_LBUTTONDOWN, 1, 5 * 65536 + 5)
-                SendMessage(c, WM_LBUTTONUP, 0, 5 * 65536 + 5)
+                ' The second click moves on to the second match.
+                For clicks As Integer = 1 To 2
+                    SendMessage(c, WM_LBUTTONDOWN, 1, 5 * 65536 + 5)
+                    SendMessage(c, WM_LBUTTONUP, 0, 5 * 65536 + 5)
+                Next
             End If
         Next
         ClickEditorMenu(ed, "Copy")
         Assert.Equal("INSERT", Clipboard.GetText())
         ClickEditorMenu(ed, "Cut")
-        Assert.Equal("insert into t values (1)" & vbCrLf & " into t values (2)", ed.Text)
+        Assert.Equal("INSERT into t values (1)" & vbCrLf & " into u values (2)", ed.Text)
     End Sub
 
     <Fact>
@@ -292,6 +295,21 @@ Public Class ControlsTests
         Application.DoEvents()
         ClickTitleButton(f.DlWindowTitle1, 0)
         Assert.True(f.IsDisposed)
+    End Sub
+
+    ''' <summary>A panel whose minimum width is wider than the strip still ends its collapse.</summary>
+    <Fact>
+    Public Sub DockingPanelCollapseEndsWhenItsWidthIsHeld()
+        Dim t As New Thread(AddressOf CollapseHeldPanel)
+        t.IsBackground = True
+        t.SetApartmentState(ApartmentState.STA)
+        t.Start()
+        Assert.True(t.Join(20000))
+    End Sub
+
+    Private Shared Sub CollapseHeldPanel()
+        Dim panel As DLDockingPanel = Shown(New DLDockingPanel With {.MinimumSize = New Size(120, 0)})
+        ClickTitleButton(panel.DlWindowTitle1, 0)
     End Sub
 
     <Fact>

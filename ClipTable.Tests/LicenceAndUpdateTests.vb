@@ -62,6 +62,20 @@ Public Class LicenceAndUpdateTests
         Return xml
     End Function
 
+    ''' <summary>Register with no Register.exe to start (as when elevation is declined) leaves the trial message open.</summary>
+    <Fact>
+    Public Sub J15_RegisterThatCannotStartKeepsTheTrialMessage()
+        InSta(AddressOf ClickRegister)
+    End Sub
+
+    Private Sub ClickRegister()
+        Dim f As New frmTrialMessage
+        f.Show()
+        f.DlAlphaButtonRegister.PerformClick(New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
+        Assert.False(f.IsDisposed)
+        f.Close()
+    End Sub
+
     <Fact>
     Public Sub XmlVersionOlderThanCurrent_MeansNoUpdate()
         Dim u As New DLUpdater("1.2.0.0")
@@ -98,6 +112,26 @@ Public Class LicenceAndUpdateTests
         End Sub
     End Class
 
+    Private ReadOnly MessageButtons As New List(Of String)
+
+    ''' <summary>Notes the buttons of this thread's modal message boxes and closes them.</summary>
+    Private Sub CloseMessageBoxes(sender As Object, e As EventArgs)
+        Dim modals As New List(Of Form)
+        For Each o As Form In Application.OpenForms
+            If Not o.InvokeRequired And o.Modal Then
+                modals.Add(o)
+            End If
+        Next
+        For Each o As Form In modals
+            For Each c As Control In o.Controls
+                If TypeOf c Is Button Then
+                    MessageButtons.Add(c.Text.Replace("&", ""))
+                End If
+            Next
+            o.Close()
+        Next
+    End Sub
+
     ''' <summary>Opens the About window as the About button does, with xmlHttpPath pointed at a local XML.</summary>
     Private Sub OpenAboutWindow()
         Dim settings As Global.ClipTable.My.MySettings = Global.ClipTable.My.MySettings.Default
@@ -117,6 +151,20 @@ Public Class LicenceAndUpdateTests
                 Threading.Thread.Sleep(20)
             End While
             Assert.True(about.pbUpgrade1.Visible)
+            ' Nothing listens at the link: the failed download is told as such, not offered to install.
+            Dim closer As New System.Windows.Forms.Timer With {.Interval = 200}
+            AddHandler closer.Tick, AddressOf CloseMessageBoxes
+            closer.Start()
+            about.btnUpgrade.PerformClick()
+            sw.Restart()
+            While MessageButtons.Count = 0 AndAlso sw.ElapsedMilliseconds < 10000
+                Application.DoEvents()
+                Threading.Thread.Sleep(20)
+            End While
+            closer.Stop()
+            Assert.Equal("OK", String.Join(",", MessageButtons))
+            Dim ver As DLUpdater = GetType(frmAbout).GetProperty("ver", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(about)
+            Assert.Equal(Path.GetTempPath() & "ClipTable.bin", ver.LocalFile)
         Finally
             about.Close()
             settings.xmlHttpPath = oldPath

@@ -155,7 +155,7 @@ Public Class MainScreenTests
 
     <Fact>
     Public Sub J4_ImportFromFileSwitchFillsGridAndKeepsFileForBcp()
-        GivenFile = Path.GetTempFileName()
+        GivenFile = Path.Combine(Path.GetTempPath(), "clip table " & Guid.NewGuid().ToString("N") & ".csv")
         File.WriteAllText(GivenFile, Csv)
         WithForm(AddressOf J4Steps)
         File.Delete(GivenFile)
@@ -170,7 +170,7 @@ Public Class MainScreenTests
         f.DlsqlAuthDialog1.ConnectionSettings = LiveSettings(SQLLibConnectionSettings.Server_Type_Enum.Server_Type_SQLServer)
         f.cboOutputTable.Text = "fruit"
         f.GenerateBCPINCommandToolStripMenuItem.PerformClick()
-        Assert.Contains("bcp cliptable_test.dbo.fruit IN " & GivenFile & " -c -t , ", Viewer())
+        Assert.Contains("bcp cliptable_test.dbo.fruit IN """ & GivenFile & """ -c -t , ", Viewer())
     End Sub
 
     <Fact>

@@ -23,7 +23,7 @@ Friend Module TestSupport
     ''' <summary>Writes a version XML, as the update check reads it, naming the given latest version.</summary>
     Friend Sub WriteVersionXml(file As String, latest As String)
         IO.File.WriteAllText(file, "<v><productname>ClipTable</productname><latestversion>" & latest & "</latestversion><recentchanges>x</recentchanges>" &
-                             "<downloadlink>http://127.0.0.1/ClipTable.bin</downloadlink><releasedate>2025-01-01</releasedate></v>")
+                             "<downloadlink>http://127.0.0.1/downloads\ClipTable.bin</downloadlink><releasedate>2025-01-01</releasedate></v>")
     End Sub
 
     Private Class StaRunner

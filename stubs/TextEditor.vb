@@ -319,6 +319,20 @@ Namespace ICSharpCode.TextEditor
             _box = box
         End Sub
 
+        ''' <summary>Where the caret stands, counted in characters from the start of the text.</summary>
+        Public ReadOnly Property Offset() As Integer
+            Get
+                Return _box.SelectionStart + _box.SelectionLength
+            End Get
+        End Property
+
+        ''' <summary>Puts the caret at a column of a line, with nothing selected.</summary>
+        Public WriteOnly Property Position() As TextLocation
+            Set(ByVal value As TextLocation)
+                _box.Select(_box.GetFirstCharIndexFromLine(value.Line) + value.Column, 0)
+            End Set
+        End Property
+
         ''' <summary>Scrolls the text box so that the caret is visible.</summary>
         Public Sub UpdateCaretPosition()
             _box.ScrollToCaret()

@@ -56,7 +56,7 @@ Public Class ClipTableCore
             retStr = retStr & "Note: local server with trusted auth is assumed. */ " & vbCrLf
             ' -c means character data, -t and -r set the terminators, -T uses a trusted
             ' connection, and -F 2 skips the header.
-            retStr = retStr & "bcp " & ConnectionSettings.Database & ".dbo." & OutputTableName & " IN " & LastInputFile & " -c -t " & CFObject.ConvertStringToValidEscapeSequences(CFObject.CurrentDelimiters.Field) &
+            retStr = retStr & "bcp " & ConnectionSettings.Database & ".dbo." & OutputTableName & " IN """ & LastInputFile & """ -c -t " & CFObject.ConvertStringToValidEscapeSequences(CFObject.CurrentDelimiters.Field) &
                              " -r " & CFObject.ConvertStringToValidEscapeSequences(CFObject.CurrentDelimiters.Row) & " -T"
             If FileContainsHeaders = True Then
                 retStr = retStr & " -F 2" & vbCrLf

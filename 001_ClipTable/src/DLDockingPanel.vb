@@ -147,8 +147,11 @@ Public Class DLDockingPanel
         If EndValue > StartValue Then Direction = True Else Direction = False
 
         If StartValue <> EndValue Then
+            ' The steps count from StartValue, not from Width, so the loop ends even when docking or
+            ' a minimum size keeps Width from changing.
+            CurValue = StartValue
             Do While (CurValue <> EndValue)
-                CurValue = CInt(Width + ItterationStep)
+                CurValue = CInt(CurValue + ItterationStep)
                 ' Clamp any overshoot to EndValue so the loop's exact-equality test can end.
                 If CurValue > EndValue And Direction = True Then CurValue = EndValue
                 If CurValue < EndValue And Direction = False Then CurValue = EndValue

@@ -128,11 +128,12 @@ Public Class DLSQLEditor
             If Not FileIO.FileSystem.DirectoryExists(sFolder) Then
                 FileIO.FileSystem.CreateDirectory(sFolder)
             End If
-            If Not FileIO.FileSystem.FileExists(sFolder & "SyntaxModes.xml") Then
-                Dim wbThing As New System.Net.WebClient
+            If Not FileIO.FileSystem.FileExists(sFolder & "SyntaxModes.xml") Or Not FileIO.FileSystem.FileExists(sFolder & "OSQL.xshd") Then
+                Using wbThing As New System.Net.WebClient
 
-                wbThing.DownloadFile("http://addons.example/AppAddOns/SyntaxModes.xml", My.Application.Info.DirectoryPath & "\AppAddOns\SyntaxModes.xml")
-                wbThing.DownloadFile("http://addons.example/AppAddOns/OSQL.txt", My.Application.Info.DirectoryPath & "\AppAddOns\OSQL.xshd")
+                    wbThing.DownloadFile("http://addons.example/AppAddOns/SyntaxModes.xml", My.Application.Info.DirectoryPath & "\AppAddOns\SyntaxModes.xml")
+                    wbThing.DownloadFile("http://addons.example/AppAddOns/OSQL.txt", My.Application.Info.DirectoryPath & "\AppAddOns\OSQL.xshd")
+                End Using
 
             End If
         Catch ex As Exception
@@ -324,10 +325,17 @@ Public Class DLSQLEditor
         Dim sAllText As String
         With SQLText
             sAllText = .Document.TextContent
-            iLength = InStr(sAllText, sText)
+            ' The search starts at the caret, so each Next moves on to the following match; after the
+            ' last one it starts again from the top.
+            iLength = InStr(.ActiveTextAreaControl.TextArea.Caret.Offset + 1, sAllText, sText)
+            If iLength = 0 Then
+                iLength = InStr(sAllText, sText)
+            End If
             If iLength > 0 Then
                 iFound = iFound + 1
-                ' Show the match: select the found text (InStr counts from 1).
+                ' Show the match: put the caret after it and select the found text (InStr counts
+                ' from 1).
+                .ActiveTextAreaControl.TextArea.Caret.Position = .Document.OffsetToPosition(iLength - 1 + Len(sText))
                 .ActiveTextAreaControl.SelectionManager.SetSelection(.Document.OffsetToPosition(iLength - 1), .Document.OffsetToPosition(iLength - 1 + Len(sText)))
             End If
         End With

@@ -35,8 +35,9 @@ Public Class ___Form2
             ' Me.Handle already exists during Load, so this call does not create the window early.
             DWM.DwmExtendFrameIntoClientArea(Me.Handle, margins)
             Dim options As New DWM.WTA_OPTIONS()
-            options.Flags = DWM.WTNCA_NODRAWCAPTION & DWM.WTNCA_NODRAWICON
-            options.Mask = DWM.WTNCA_NODRAWCAPTION & DWM.WTNCA_NODRAWICON
+            options.Flags = DWM.WTNCA_NODRAWCAPTION Or DWM.WTNCA_NODRAWICON
+            options.Mask = DWM.WTNCA_NODRAWCAPTION Or DWM.WTNCA_NODRAWICON
+            DWM.SetWindowThemeAttribute(Me.Handle, DWM.WindowThemeAttributeType.WTA_NONCLIENT, options, CUInt(Runtime.InteropServices.Marshal.SizeOf(options)))
         End If
     End Sub
 

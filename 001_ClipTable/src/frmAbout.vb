@@ -73,6 +73,11 @@ Public Class frmAbout
     End Sub
 
     Private Sub ver_DownloadCompleted(ByVal isSuccess As Boolean) Handles ver.DownloadCompleted
+        If isSuccess = False Then
+            pUpgradeProgress.Visible = False
+            MsgBox("The download of the latest version failed.", vbExclamation)
+            Return
+        End If
 
         pbUpgrade.Value = 100
 
@@ -93,13 +98,13 @@ Public Class frmAbout
     End Sub
 
     Private Sub BackgroundWorker1_DoWork(sender As Object, e As DoWorkEventArgs) Handles BackgroundWorker1.DoWork
-        cVersionCheck.Active = True
         IsUpgradeAvailable = BackgroundCheckForUpgrade()
     End Sub
 
     Private Sub frmAbout_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         If Not BackgroundWorker1.IsBusy Then
+            cVersionCheck.Active = True
             BackgroundWorker1.RunWorkerAsync()
         End If
 

@@ -62,14 +62,21 @@ Module mdlMain
 
     ''' <summary>
     ''' Starts a new copy with the "runas" verb and then ends this process with exit code 1.
-    ''' Execution never continues past Environment.Exit, so callers never get control back.
+    ''' Execution never continues past Environment.Exit, so callers never get control back. When the
+    ''' start fails or the user declines the elevation prompt, the error is reported and the caller
+    ''' goes on.
     ''' </summary>
     Public Sub RunAsAdministrator(ByVal appName As String)
         Dim proc As ProcessStartInfo = New ProcessStartInfo(appName)
         proc.UseShellExecute = True
         proc.Verb = "runas"
 
-        Process.Start(proc)
+        Try
+            Process.Start(proc)
+        Catch ex As System.ComponentModel.Win32Exception
+            ReportError(ex, "RunAsAdministrator", GalteZa.DLLogger.LogSeverity_Enum.LogSeverity_Warning)
+            Return
+        End Try
         Environment.Exit(1)
 
         Return
@@ -152,6 +159,7 @@ Module mdlMain
             .PopupTitle = title
             .PopupColorStyle = DLPopup.ColorStyle_Enum.Yellow
             .ShowDialog()
+            .Dispose()
         End With
     End Sub
 
@@ -161,6 +169,7 @@ Module mdlMain
             .PopupTitle = title
             .PopupColorStyle = DLPopup.ColorStyle_Enum.Red
             .ShowDialog()
+            .Dispose()
         End With
     End Sub
 
@@ -172,6 +181,7 @@ Module mdlMain
             .PopupMessageStyle = DLPopup.MessageStyle_Enum.PopupNoAutoClose
             .PopupColorStyle = DLPopup.ColorStyle_Enum.Blue
             .ShowDialog()
+            .Dispose()
         End With
     End Sub
 
@@ -182,6 +192,7 @@ Module mdlMain
             .PopupTitle = title
             .PopupColorStyle = DLPopup.ColorStyle_Enum.Green
             .ShowDialog()
+            .Dispose()
         End With
         ' Read after ShowDialog returns, so it holds the button the user closed the popup with.
         Return q.DialogResult

@@ -174,6 +174,11 @@ Public Class DLUpdater
 
         Dim oindex As Integer
         oindex = InStrRev(downloadlink, "/")
+        ' A backslash also parts folders on Windows, so the file name starts after the last of either
+        ' and the file stays in the temp folder.
+        If InStrRev(downloadlink, "\") > oindex Then
+            oindex = InStrRev(downloadlink, "\")
+        End If
 
         LocalFile &= Right(downloadlink, Len(downloadlink) - oindex)
 
@@ -206,6 +211,7 @@ Public Class DLUpdater
 
     End Sub
     Private Sub DownloadCompletedCallback(ByVal ender As Object, ByVal e As System.ComponentModel.AsyncCompletedEventArgs)
+        CType(ender, System.Net.WebClient).Dispose()
         RaiseEvent DownloadCompleted(e.Error Is Nothing AndAlso Not e.Cancelled)
 
     End Sub
