@@ -116,13 +116,7 @@ Public Class LicenceAndUpdateTests
 
     ''' <summary>Notes the buttons of this thread's modal message boxes and closes them.</summary>
     Private Sub CloseMessageBoxes(sender As Object, e As EventArgs)
-        Dim modals As New List(Of Form)
-        For Each o As Form In Application.OpenForms
-            If Not o.InvokeRequired And o.Modal Then
-                modals.Add(o)
-            End If
-        Next
-        For Each o As Form In modals
+        For Each o As Form In ModalsOfThisThread()
             For Each c As Control In o.Controls
                 If TypeOf c Is Button Then
                     MessageButtons.Add(c.Text.Replace("&", ""))

@@ -37,13 +37,7 @@ Public Class MainScreenTests
     End Sub
 
     Private Shared Sub CloseModalWindows(sender As Object, e As EventArgs)
-        Dim modals As New List(Of Form)
-        For Each o As Form In Application.OpenForms
-            If Not o.InvokeRequired And o.Modal Then
-                modals.Add(o)
-            End If
-        Next
-        For Each o As Form In modals
+        For Each o As Form In ModalsOfThisThread()
             ClosedModals.Add(o.GetType.Name)
             o.Close()
         Next

@@ -26,6 +26,17 @@ Friend Module TestSupport
                              "<downloadlink>http://127.0.0.1/downloads\ClipTable.bin</downloadlink><releasedate>2025-01-01</releasedate></v>")
     End Sub
 
+    ''' <summary>The modal windows open on the calling thread (trial message, MsgBox).</summary>
+    Friend Function ModalsOfThisThread() As List(Of Form)
+        Dim modals As New List(Of Form)
+        For Each o As Form In Application.OpenForms
+            If Not o.InvokeRequired And o.Modal Then
+                modals.Add(o)
+            End If
+        Next
+        Return modals
+    End Function
+
     Private Class StaRunner
         Private ReadOnly Work As Action
         Public Failure As Exception
