@@ -2,10 +2,13 @@
 Partial Class DLDebugConsole
     Inherits System.Windows.Forms.UserControl
 
-    'UserControl overrides dispose to clean up the component list.
+    'UserControl overrides dispose to clean up the component list and unhook the logger.
     <System.Diagnostics.DebuggerNonUserCode()> _
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)
         Try
+            If disposing Then
+                Me.MyLoggerObject = Nothing
+            End If
             If disposing AndAlso components IsNot Nothing Then
                 components.Dispose()
             End If

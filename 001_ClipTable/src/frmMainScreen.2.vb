@@ -294,11 +294,15 @@ Partial Public Class frmMainScreen
                     .Database = ServerDetails.defaultDatabase
                 End If
 
-                ' The server browser is only ever switched off here, never back on. A later SQL
-                ' Server entry keeps it disabled.
+                ' The server browser is switched off for other server types and back on for a SQL
+                ' Server entry.
                 If ServerDetails.serverType <> GalteZa.SQLLibConnectionSettings.Server_Type_Enum.SQLServer Then
 
                     DlsqlAuthDialog1.ServerBrowserEnabled = False
+
+                Else
+
+                    DlsqlAuthDialog1.ServerBrowserEnabled = True
 
                 End If
 
@@ -546,6 +550,7 @@ Partial Public Class frmMainScreen
                     chosenFile = forceFilename
                 End If
             End If
+            ofd.Dispose()
 
             If Not chosenFile = "" Then
 

@@ -194,6 +194,9 @@ Partial Public Class frmMainScreen
                 End With
             Catch ex As Exception
                 ReportError(ex, "Oops", DLLogger.LogSeverity_Enum.All, False, Nothing)
+                GoLoadingCircle.Visible = False
+                GoLoadingCircle.Active = False
+                Me.Cursor = Cursors.Default
             End Try
             ToolStripProgressBar1.Visible = False
         Else
@@ -308,11 +311,12 @@ Partial Public Class frmMainScreen
     Private Sub dataGridView1_RowPostPaint(sender As Object, e As DataGridViewRowPostPaintEventArgs) Handles DataGridView1.RowPostPaint
         Try
             Dim rowFontFamily As FontFamily = DataGridView1.Font.FontFamily
-            Dim rowFont As New Font(rowFontFamily, DataGridView1.Font.Size - 1, FontStyle.Regular)
-            Using textBrush As New SolidBrush(DataGridView1.RowHeadersDefaultCellStyle.ForeColor)
-                ' Row numbers are 1-based and follow the display index.
-                Dim rowNumber As Integer = e.RowIndex + 1
-                e.Graphics.DrawString(rowNumber.ToString(Globalization.CultureInfo.CurrentUICulture), rowFont, textBrush, e.RowBounds.Location.X + 2, e.RowBounds.Location.Y + 4)
+            Using rowFont As New Font(rowFontFamily, DataGridView1.Font.Size - 1, FontStyle.Regular)
+                Using textBrush As New SolidBrush(DataGridView1.RowHeadersDefaultCellStyle.ForeColor)
+                    ' Row numbers are 1-based and follow the display index.
+                    Dim rowNumber As Integer = e.RowIndex + 1
+                    e.Graphics.DrawString(rowNumber.ToString(Globalization.CultureInfo.CurrentUICulture), rowFont, textBrush, e.RowBounds.Location.X + 2, e.RowBounds.Location.Y + 4)
+                End Using
             End Using
         Catch ex As Exception
             ReportError(ex, "", DLLogger.LogSeverity_Enum.CriticalError, False, Nothing)
@@ -666,6 +670,7 @@ Partial Public Class frmMainScreen
             sw.Stop()
             MyLogger.WriteToLog("TOA: Render complete after " & sw.ElapsedMilliseconds & "ms", DLLogger.LogSeverity_Enum.Information, "LoadOnlineResources")
 
+            webClient.Dispose()
             webClient = Nothing
         Catch ex As Exception
             ReportError(ex, "", DLLogger.LogSeverity_Enum.CriticalError, False, Nothing)

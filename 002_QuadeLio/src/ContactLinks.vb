@@ -6,11 +6,20 @@ Public Class ContactLinks
 
     Public Sub New()
         InitializeComponent()
-        ' Runs once, so later changes to wwwLink leave the tooltip unchanged.
+        ' Shows the default link; the wwwLink setter shows each later one.
         setTooltips()
     End Sub
     Public Property twitterLink As String = "https://twitter.com/#!/example_product"
-    Public Property wwwLink As String = "http://www.vendor.example"
+    Private _wwwLink As String = "http://www.vendor.example"
+    Public Property wwwLink As String
+        Get
+            Return _wwwLink
+        End Get
+        Set(ByVal value As String)
+            _wwwLink = value
+            setTooltips()
+        End Set
+    End Property
     Public Property emailLink As String = "mailto:support@vendor.example"
     Public Property googlePlusLink As String = "https://plus.google.com/u/0/000000000000000000000/posts"
 

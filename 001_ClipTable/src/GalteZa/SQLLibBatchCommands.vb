@@ -232,8 +232,8 @@ Public Class SQLLibBatchCommands
         Dim bcount As Integer = 0
         Dim index2 As Integer = 0
 
-        ' Starts with one slot so ReDim Preserve can grow it one element per pending statement.
-        ReDim SQLTextArray(0)
+        ' Starts empty so ReDim Preserve can grow it one element per pending statement.
+        ReDim SQLTextArray(-1)
         ' The keys are copied out first because assigning a dictionary item while iterating it
         ' with For Each throws.
         ReDim SubKeyArray(BatchStatements.Count - 1)

@@ -77,20 +77,25 @@ Public Class DLDataTablesHandler
             Dim gZipStream As System.IO.Compression.GZipStream
             ' FileMode.Create overwrites an existing file.
             fStream = New FileStream(filename, FileMode.Create)
-            gZipStream = New System.IO.Compression.GZipStream(fStream, System.IO.Compression.CompressionMode.Compress)
+            Try
+                gZipStream = New System.IO.Compression.GZipStream(fStream, System.IO.Compression.CompressionMode.Compress)
 
-            writer = New StreamWriter(gZipStream)
+                writer = New StreamWriter(gZipStream)
 
-            writer.WriteLine(xmlText.xmlSchema)
-            ' The loader splits on the first occurrence of this 8-character marker, so the schema
-            ' text must not contain it.
-            writer.WriteLine("<!data!>")
+                writer.WriteLine(xmlText.xmlSchema)
+                ' The loader splits on the first occurrence of this 8-character marker, so the schema
+                ' text must not contain it.
+                writer.WriteLine("<!data!>")
 
-            writer.WriteLine(xmlText.xmlData)
+                writer.WriteLine(xmlText.xmlData)
 
-            ' Closing the writer also closes the GZip and file streams, which writes the
-            ' compressed tail the loader needs.
-            writer.Close()
+                ' Closing the writer also closes the GZip and file streams, which writes the
+                ' compressed tail the loader needs.
+                writer.Close()
+            Finally
+                ' After a write error the file is still released; after success this is a no-op.
+                fStream.Close()
+            End Try
             SaveXMLDataToDataTableFile = True
         Catch ex As Exception
             ReportError(ex, "", DLLogger.LogSeverity_Enum.LogSeverity_Error, False, Nothing)
@@ -117,19 +122,23 @@ Public Class DLDataTablesHandler
 
         LoadXmlDataFromDataTableFile = Nothing
 
-        ' This method has no Try, so file and decompression errors reach the caller.
+        ' This method has no Catch, so file and decompression errors reach the caller; the file
+        ' is closed either way.
         fStream = New FileStream(filename, FileMode.Open)
-        gZipStream = New System.IO.Compression.GZipStream(fStream, System.IO.Compression.CompressionMode.Decompress)
+        Try
+            gZipStream = New System.IO.Compression.GZipStream(fStream, System.IO.Compression.CompressionMode.Decompress)
 
-        reader = New StreamReader(gZipStream)
-        xmlSchema = reader.ReadToEnd
-        Dim dataPos As Long
-        dataPos = xmlSchema.IndexOf("<!data!>")
-        LoadXmlDataFromDataTableFile.xmlSchema = Left(xmlSchema, CInt(dataPos))
-        ' Takes everything after the marker, including the line break WriteLine put there. For 100
-        ' characters with the marker at index 40, this keeps the last 100 - 48 = 52.
-        LoadXmlDataFromDataTableFile.xmlData = Right(xmlSchema, CInt(Len(xmlSchema) - (dataPos + 8)))
-        fStream.Close()
+            reader = New StreamReader(gZipStream)
+            xmlSchema = reader.ReadToEnd
+            Dim dataPos As Long
+            dataPos = xmlSchema.IndexOf("<!data!>")
+            LoadXmlDataFromDataTableFile.xmlSchema = Left(xmlSchema, CInt(dataPos))
+            ' Takes everything after the marker, including the line break WriteLine put there. For 100
+            ' characters with the marker at index 40, this keeps the last 100 - 48 = 52.
+            LoadXmlDataFromDataTableFile.xmlData = Right(xmlSchema, CInt(Len(xmlSchema) - (dataPos + 8)))
+        Finally
+            fStream.Close()
+        End Try
     End Function
 
     Public Function LoadDataTableFromDataTableFile(filename As String) As DataTable
