@@ -119,7 +119,7 @@ Public Class DLSQLAuthDialogClass
         sWorkString = stIn
 
         If StartPoint > 1 Then
-            sWorkString = sWorkString.Remove(0, StartPoint - 1)
+            sWorkString = Mid(sWorkString, StartPoint)
         End If
 
         Try
@@ -153,8 +153,8 @@ Public Class DLSQLAuthDialogClass
         Try
             For iLoop = 0 To Machines.Length - 1 ' At this time the default port should be set
 
-                If Machines(iLoop).Status = 0 Then
-                    Machines(iLoop).Status = -1 ' And we need to test. Set it so we don't test this machine again.
+                ' Claims an untested machine (0 to -1) in one atomic step, so no other thread tests it again.
+                If System.Threading.Interlocked.CompareExchange(Machines(iLoop).Status, -1, 0) = 0 Then
                     bTestResult = objBL.CheckServerPort(Machines(iLoop).Name _
                                                         , Machines(iLoop).TestedPort _
                                                         , stOutTest)        ' Test the port.
@@ -392,7 +392,7 @@ Public Class DLSQLAuthDialogClass
             MyWatch.Start()
             _ConnectionStatus = oConnection.ValidateConnectionStatusAsync() 'Validate Settings
             If _ConnectionStatus = SqlLib.Connection_Status_Enum.Connection_Status_Unknown And MyWatch.Elapsed.Seconds < 2 Then
-                MyLogger.WriteToLog("[SQLAuthDialog]: Retrying Server Connection", DLLogger.LogSeverity_Enum.LogSeverity_Warning, "")
+                _WriteToLog("[SQLAuthDialog]: Retrying Server Connection", DLLogger.LogSeverity_Enum.LogSeverity_Warning)
                 _ConnectionStatus = oConnection.ValidateConnectionStatusAsync() 'Validate Setting
             End If
 

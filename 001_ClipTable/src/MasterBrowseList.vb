@@ -186,7 +186,7 @@ Public Class MasterBrowseList
                 For lr = 0 To entriesread - 1
                     ' Record i starts i * SizeOf(SERVER_INFO_101) bytes in. In a 32-bit process
                     ' the size is 24, so record 2 starts 48 bytes in.
-                    lpBuff = New IntPtr(CType(bufptr.ToInt32 + (iIncrement * lr), Integer))
+                    lpBuff = New IntPtr(bufptr.ToInt64 + (iIncrement * lr))
                     buffer = CType(System.Runtime.InteropServices.Marshal.PtrToStructure(lpBuff, GetType(SERVER_INFO_101)), SERVER_INFO_101)
                     Dim oMachine As MasterBrowseList.MACHINE
 
@@ -284,6 +284,9 @@ Public Class MasterBrowseList
             CheckServerPort = False
             Exit Function
         Finally
+            If s IsNot Nothing Then
+                s.Close()
+            End If
             s = Nothing
         End Try
 

@@ -348,11 +348,14 @@ Public Class DLSQLAuthDialog
                         ' assign other versions
                         If Not stVersion = "" Then
                             ' Versions not mapped above get a group named after their key, so "5"
-                            ' is shown under "Other Version: 5".
-                            Dim lvGroup As New ListViewGroup
-                            lvGroup.Name = "grp_Others_" & stVersion
-                            lvGroup.Header = "Other Version: " & stVersion
-                            If Not lvServers.Groups.Contains(lvGroup) Then lvServers.Groups.Add(lvGroup)
+                            ' is shown under "Other Version: 5"; servers with the same key share it.
+                            Dim lvGroup As ListViewGroup = lvServers.Groups("grp_Others_" & stVersion)
+                            If lvGroup Is Nothing Then
+                                lvGroup = New ListViewGroup
+                                lvGroup.Name = "grp_Others_" & stVersion
+                                lvGroup.Header = "Other Version: " & stVersion
+                                lvServers.Groups.Add(lvGroup)
+                            End If
                             LI.Group = lvGroup
                             lvGroup = Nothing
 
@@ -450,11 +453,12 @@ Public Class DLSQLAuthDialog
     ''' <summary>
     ''' Returns the first run of readable characters: digits, letters matched in lowercase, space
     ''' and some punctuation. A StartPoint above 1 first drops StartPoint - 1 leading characters, so
-    ''' 8 skips 7. With no readable character the input comes back unchanged.
+    ''' 8 skips 7, and a shorter string becomes "". With no readable character the input comes back
+    ''' unchanged.
     ''' </summary>
     Friend Function StripReadableString(ByVal stIn As String, Optional ByVal StartPoint As Integer = 1) As String
         Dim retStr As String = stIn
-        If StartPoint > 1 Then retStr = retStr.Remove(0, StartPoint - 1)
+        If StartPoint > 1 Then retStr = Mid(retStr, StartPoint)
         Try
             Dim retStart As Integer
             Dim arrChars() As Char = "`'1234567890-=_+qwertyuiopasdfghjklzxcvbnm,. ".ToCharArray
@@ -480,11 +484,10 @@ Public Class DLSQLAuthDialog
         Dim MBVal As Boolean
         Try
             ' Every probe thread walks the whole array and claims each entry still at status 0 by
-            ' setting it to -1 before probing. Status 1 means the port answered with a non-empty
-            ' banner; 2 means no answer or an empty one.
+            ' setting it to -1 in one atomic step before probing. Status 1 means the port answered
+            ' with a non-empty banner; 2 means no answer or an empty one.
             Do While i < Machines.Length
-                If Machines(i).Status = 0 Then
-                    Machines(i).Status = -1
+                If Interlocked.CompareExchange(Machines(i).Status, -1, 0) = 0 Then
                     With Machines(i)
                         MBVal = MB.CheckServerPort(.Name, .TestedPort, stComment)
                         If MBVal And Not stComment = "" Then
@@ -898,7 +901,7 @@ Public Class DLSQLAuthDialog
             ' that used up the timeout is not repeated.
             If (_ConnectionStatus = GalteZa.SqlLib.Connection_Status_Enum.Connection_Status_Unknown) And sw.Elapsed.Seconds < 2 Then
                 ' in case the connection resulted in exception, retry connecting
-                MyLogger.WriteToLog("[SQLAuthDialog]: Retrying Server Connection", GalteZa.DLLogger.LogSeverity_Enum.LogSeverity_Warning, "")
+                _WriteToLog("[SQLAuthDialog]: Retrying Server Connection", GalteZa.DLLogger.LogSeverity_Enum.LogSeverity_Warning)
                 _ConnectionStatus = instance.ValidateConnectionStatusAsync
             End If
 
@@ -1125,7 +1128,7 @@ Public Class DLSQLAuthDialog
         Me.cboAuthentication.AutoCompleteSource = System.Windows.Forms.AutoCompleteSource.ListItems
         Me.cboAuthentication.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cboAuthentication.FormattingEnabled = True
-        Me.cboAuthentication.Items.AddRange(New Object() {"Windows Authentication", "SQL Server Authentication"})
+        Me.cboAuthentication.Items.AddRange(New Object() {"Windows Authentication", "SQL Authentication"})
         Me.cboAuthentication.Location = New System.Drawing.Point(116, 29)
         Me.cboAuthentication.Name = "cboAuthentication"
         Me.cboAuthentication.Size = New System.Drawing.Size(166, 22)
