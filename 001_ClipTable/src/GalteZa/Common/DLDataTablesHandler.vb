@@ -73,11 +73,10 @@ Public Class DLDataTablesHandler
 
         Try
             Dim writer As StreamWriter
-            Dim fStream As FileStream
             Dim gZipStream As System.IO.Compression.GZipStream
-            ' FileMode.Create overwrites an existing file.
-            fStream = New FileStream(filename, FileMode.Create)
-            Try
+            ' FileMode.Create overwrites an existing file. Using releases the file after a write
+            ' error too.
+            Using fStream As New FileStream(filename, FileMode.Create)
                 gZipStream = New System.IO.Compression.GZipStream(fStream, System.IO.Compression.CompressionMode.Compress)
 
                 writer = New StreamWriter(gZipStream)
@@ -92,10 +91,7 @@ Public Class DLDataTablesHandler
                 ' Closing the writer also closes the GZip and file streams, which writes the
                 ' compressed tail the loader needs.
                 writer.Close()
-            Finally
-                ' After a write error the file is still released; after success this is a no-op.
-                fStream.Close()
-            End Try
+            End Using
             SaveXMLDataToDataTableFile = True
         Catch ex As Exception
             ReportError(ex, "", DLLogger.LogSeverity_Enum.LogSeverity_Error, False, Nothing)
@@ -116,7 +112,6 @@ Public Class DLDataTablesHandler
 
     Public Function LoadXmlDataFromDataTableFile(filename As String) As structXmlSchemaData
         Dim reader As System.IO.StreamReader
-        Dim fStream As FileStream
         Dim gZipStream As System.IO.Compression.GZipStream
         Dim xmlSchema As String = ""
 
@@ -124,8 +119,7 @@ Public Class DLDataTablesHandler
 
         ' This method has no Catch, so file and decompression errors reach the caller; the file
         ' is closed either way.
-        fStream = New FileStream(filename, FileMode.Open)
-        Try
+        Using fStream As New FileStream(filename, FileMode.Open)
             gZipStream = New System.IO.Compression.GZipStream(fStream, System.IO.Compression.CompressionMode.Decompress)
 
             reader = New StreamReader(gZipStream)
@@ -136,9 +130,7 @@ Public Class DLDataTablesHandler
             ' Takes everything after the marker, including the line break WriteLine put there. For 100
             ' characters with the marker at index 40, this keeps the last 100 - 48 = 52.
             LoadXmlDataFromDataTableFile.xmlData = Right(xmlSchema, CInt(Len(xmlSchema) - (dataPos + 8)))
-        Finally
-            fStream.Close()
-        End Try
+        End Using
     End Function
 
     Public Function LoadDataTableFromDataTableFile(filename As String) As DataTable
