@@ -1,6 +1,6 @@
 ' Stand-in for the Ascend.NET value types (Ascend.Border, Ascend.BorderColor, Ascend.CornerRadius) and the
 ' Ascend.Windows.Forms.RenderMode enum, which no package registry serves: plain values that ClipTable's designers
-' assign to GradientPanel, GradientNavigationButton and the VelveMex/DLAlphaButton.
+' assign to GradientPanel, GradientNavigationButton and the DLAlphaButton.
 Imports System.Drawing.Drawing2D
 
 Namespace Ascend

@@ -1,4 +1,4 @@
-' ClipTable's designers name the alpha button DLAlphaButton; it is 002's VelveMex.
+' ClipTable's designers name the alpha button ClipTable.DLAlphaButton; it is 002's DLAlphaButton.
 Public Class DLAlphaButton
-    Inherits Global.QuadeLio.VelveMex
+    Inherits Global.QuadeLio.DLAlphaButton
 End Class

@@ -22,10 +22,10 @@ Partial Class ContactLinks
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
-        Me.btnGooglePlus = New QuadeLio.VelveMex()
-        Me.btnEmail = New QuadeLio.VelveMex()
-        Me.btnTwitter = New QuadeLio.VelveMex()
-        Me.btnWWW = New QuadeLio.VelveMex()
+        Me.btnGooglePlus = New QuadeLio.DLAlphaButton()
+        Me.btnEmail = New QuadeLio.DLAlphaButton()
+        Me.btnTwitter = New QuadeLio.DLAlphaButton()
+        Me.btnWWW = New QuadeLio.DLAlphaButton()
         Me.SuspendLayout()
         '
         'btnGooglePlus
@@ -163,9 +163,9 @@ Partial Class ContactLinks
         Me.ResumeLayout(False)
 
     End Sub
-    Friend WithEvents btnWWW As VelveMex
-    Friend WithEvents btnTwitter As VelveMex
-    Friend WithEvents btnEmail As VelveMex
-    Friend WithEvents btnGooglePlus As VelveMex
+    Friend WithEvents btnWWW As DLAlphaButton
+    Friend WithEvents btnTwitter As DLAlphaButton
+    Friend WithEvents btnEmail As DLAlphaButton
+    Friend WithEvents btnGooglePlus As DLAlphaButton
 
 End Class

@@ -7,9 +7,9 @@ Imports System.Drawing.Imaging
 ''' while the mouse is over it and falls back when it leaves. With FlashAlphaAnimation on it flashes
 ''' to AlphaMax every FlashAlphaAnimationInterval ms after a first wait of FlashAlphaAnimationDelay ms.
 ''' A left click raises ButtonClick; holding a button down for LongPressMs raises ButtonLongPress
-''' instead. ClipTable's designers use it under the name DLAlphaButton.
+''' instead.
 ''' </summary>
-Public Class VelveMex
+Public Class DLAlphaButton
     Inherits UserControl
 
     Public Event ButtonClick(ByVal sender As Object, ByVal e As MouseEventArgs)
