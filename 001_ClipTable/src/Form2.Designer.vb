@@ -1,5 +1,5 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
-Partial Class ___Form2
+Partial Class Form2
     Inherits System.Windows.Forms.Form
 
     'Form overrides dispose to clean up the component list.
@@ -261,7 +261,7 @@ Partial Class ___Form2
         Me.HtmlPanel1.TabIndex = 8
         Me.HtmlPanel1.Text = "HtmlPanel1"
         '
-        '___Form2
+        'Form2
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
@@ -273,7 +273,7 @@ Partial Class ___Form2
         Me.Controls.Add(Me.DlAlphaButton1)
         Me.Controls.Add(Me.Button1)
         Me.Controls.Add(Me.DlDataTypeSelector1)
-        Me.Name = "___Form2"
+        Me.Name = "Form2"
         Me.Text = "__Form2"
         Me.ResumeLayout(False)
 

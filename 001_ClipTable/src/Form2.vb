@@ -1,7 +1,7 @@
 Imports DLCoreEngine
 Imports ClipTable.GalteZa.SQLLibConnectionSettings
 
-Public Class ___Form2
+Public Class Form2
 
     Public Sub New()
         InitializeComponent()
@@ -41,15 +41,10 @@ Public Class ___Form2
         End If
     End Sub
 
-    Private Sub ___Form2_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub Form2_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         _DWMHandleLoad()
     End Sub
 
-End Class
-
-' btnDebug opens this form as Form2.
-Public Class Form2
-    Inherits ___Form2
 End Class
 
 Public Class DWM
