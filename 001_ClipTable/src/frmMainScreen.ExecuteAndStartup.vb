@@ -181,7 +181,7 @@ Partial Public Class frmMainScreen
                         End If
                     Catch ex As Exception
                         ReportError(ex, "Failed to create table: " & vbCrLf & vbCrLf & ex.Message, DLLogger.LogSeverity_Enum.CriticalError, True, Nothing)
-                        txtStatus.Text = "Operation has failed, " & ex.Message.ToString
+                        txtStatus.Text = "Operation has failed, " & ex.Message
                         GoLoadingCircle.Visible = False
                         GoLoadingCircle.Active = False
                         btnCancelCreateTable.Visible = False
@@ -345,7 +345,7 @@ Partial Public Class frmMainScreen
             ' stay ahead of the others.
             If cmdConfigFile IsNot Nothing Then
                 Try
-                    Dim argparser As New DLCoreEngineCs.Common.DLArgumentHandler(parameters.ToArray())
+                    Dim argparser As New DLCoreEngineCs.Common.DLArgumentHandler(parameters)
                     argparser.ArgumentEq = ":"
                     argparser.ArgumentSwitch = "/"
                     WriteDebug("Loading config file:" & argparser.GetXmlConfigFileFromArgs, "", DLLogger.LogSeverity_Enum.Information)
@@ -648,14 +648,14 @@ Partial Public Class frmMainScreen
     ''' </summary>
     Public Sub TouchAnalytics()
         Try
-            webClient = New WebBrowser
-            webClient.ScriptErrorsSuppressed = True
+            analyticsBrowser = New WebBrowser
+            analyticsBrowser.ScriptErrorsSuppressed = True
 
             Dim url As String
 
             url = "http://www.analytics.example/app_usage.html?product=" & Replace(Me.ProductName, " ", "")
-            webClient.Navigate(url)
-            webClient.Refresh(WebBrowserRefreshOption.Completely)
+            analyticsBrowser.Navigate(url)
+            analyticsBrowser.Refresh(WebBrowserRefreshOption.Completely)
             WriteDebug("Touching " & url, "", DLLogger.LogSeverity_Enum.Information)
 
 
@@ -663,15 +663,15 @@ Partial Public Class frmMainScreen
             sw.Start()
             ' The loop stops at a complete load or at 10000 ms, whichever comes first, and the
             ' elapsed time is logged either way.
-            While Not webClient.ReadyState = WebBrowserReadyState.Complete And
+            While Not analyticsBrowser.ReadyState = WebBrowserReadyState.Complete And
                     sw.ElapsedMilliseconds < 10000
                 Application.DoEvents()
             End While
             sw.Stop()
             MyLogger.WriteToLog("TOA: Render complete after " & sw.ElapsedMilliseconds & "ms", DLLogger.LogSeverity_Enum.Information, "LoadOnlineResources")
 
-            webClient.Dispose()
-            webClient = Nothing
+            analyticsBrowser.Dispose()
+            analyticsBrowser = Nothing
         Catch ex As Exception
             ReportError(ex, "", DLLogger.LogSeverity_Enum.CriticalError, False, Nothing)
         End Try

@@ -476,11 +476,11 @@ Partial Public Class frmMainScreen
     End Sub
 
 
-    Private Sub pop_MessageClick(sender As Object, e As System.EventArgs) Handles BetaPop.MessageClick
+    Private Sub BetaPop_MessageClick(sender As Object, e As System.EventArgs) Handles BetaPop.MessageClick
         btnAbout_ButtonClick(sender, e)
     End Sub
 
-    Private Sub Button2_Click(sender As System.Object, e As System.EventArgs) Handles btnDebug.Click
+    Private Sub btnDebug_Click(sender As System.Object, e As System.EventArgs) Handles btnDebug.Click
         Form2.Show()
     End Sub
 

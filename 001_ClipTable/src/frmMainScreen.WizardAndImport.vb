@@ -14,7 +14,7 @@ Partial Public Class frmMainScreen
     Public WithEvents fRepository As UCRepository.frmRepositoryMain
     Private WithEvents BetaPop As DLPopup
     Private WithEvents fAbout As System.Windows.Forms.Form
-    Private WithEvents webClient As System.Windows.Forms.WebBrowser
+    Private WithEvents analyticsBrowser As System.Windows.Forms.WebBrowser
 
     Public Shared Function ValidateServerCertificate(ByVal sender As Object, ByVal certificate As X509Certificate, ByVal chain As X509Chain, ByVal sslPolicyErrors As Net.Security.SslPolicyErrors) As Boolean
         'https://msdn.microsoft.com/en-us/library/System.Windows.Forms.WebBrowser.Navigating(v=vs.110).aspx
@@ -67,12 +67,10 @@ Partial Public Class frmMainScreen
 
             Me.StartPosition = FormStartPosition.CenterScreen
 
-            Dim startFile As String = helpLocation
-
             ' A bad helpLocation, or a WebBrowser with no engine (Mono), is reported here, so the
             ' startup parameters, tips and auto-connect below still run.
             Try
-                WebBrowser1.Url = New Uri(startFile)
+                WebBrowser1.Url = New Uri(helpLocation)
             Catch ex As Exception
                 ReportError(ex, "WebBrowser1", DLLogger.LogSeverity_Enum.Warning)
             End Try
@@ -162,10 +160,10 @@ Partial Public Class frmMainScreen
 
         Dim selectedIndex As Integer = TC.SelectedIndex
 
-        Dim tabCount As Integer = TC.TabCount - 1
+        Dim lastIndex As Integer = TC.TabCount - 1
 
         ' The index is clamped to 0..TabCount-1. At either end the same tab is selected again.
-        If IsNext And selectedIndex < tabCount Then
+        If IsNext And selectedIndex < lastIndex Then
 
             selectedIndex += 1
 
@@ -181,7 +179,7 @@ Partial Public Class frmMainScreen
 
     End Sub
 
-    Private Sub DLAlphaButton_ButtonClick(sender As Object, e As MouseEventArgs) Handles btnNext.ButtonClick
+    Private Sub btnNext_ButtonClick(sender As Object, e As MouseEventArgs) Handles btnNext.ButtonClick
 
         TabControlMoveNextPrev(TabControl1, True)
 
@@ -368,7 +366,7 @@ Partial Public Class frmMainScreen
     Private Function _Import(Optional ByVal filename As String = Nothing, Optional ByVal stringData As String = Nothing, Optional ByVal useGivenDataTable As DataTable = Nothing) As Long
 
         'returns the number of imported rows, 0 when nothing was imported
-        Dim ImportSucceeeded As Long = False
+        Dim importedRowCount As Long = 0
 
         Try
 
@@ -499,7 +497,7 @@ Partial Public Class frmMainScreen
             'Assign the final created datatable
             If Not dt Is Nothing Then
                 'Finally we have our datatable!! now let's assign it to the datagrid
-                ImportSucceeeded = dt.Rows.Count
+                importedRowCount = dt.Rows.Count
                 ' Sort modes are reset before DataSource is assigned, so they are applied before
                 ' the new columns are bound.
                 __ResetColumnsSortMode()
@@ -516,7 +514,7 @@ Partial Public Class frmMainScreen
 
         End Try
 
-        Return ImportSucceeeded
+        Return importedRowCount
 
     End Function
 
@@ -594,7 +592,7 @@ Partial Public Class frmMainScreen
 
     Private Sub _ImportClick(Optional filename As String = Nothing, Optional stringData As String = Nothing)
 
-        Dim importGaveData As Long = 0
+        Dim importedRowCount As Long = 0
 
         Try
 
@@ -605,7 +603,7 @@ Partial Public Class frmMainScreen
             btnImport.Enabled = False
             btnCancelClipboardImport.Visible = True
 
-            importGaveData = _Import(filename, stringData)
+            importedRowCount = _Import(filename, stringData)
 
         Catch ex As Exception
 
@@ -619,7 +617,7 @@ Partial Public Class frmMainScreen
 
         ' A zero row count shows the empty-clipboard warning and restores the basic tip. The
         ' grid-editing tip is reached only when rows were imported.
-        If importGaveData = 0 Then
+        If importedRowCount = 0 Then
 
             Dim pop As New DLPopup(DLPopup.MessageStyle_Enum.Warning, "Clipboard is either empty or contains invalid data" & vbCrLf & "Please copy a valid tabular data and try again" & vbCrLf & vbCrLf & "For more information, please refer to the welcome screen") With {.PopupTitle = "Let's try that again!", .PopupColorStyle = DLPopup.ColorStyle_Enum.Warning}
             pop.ShowDialog()

@@ -128,7 +128,6 @@ Module mdlMain
             clipFunctions.UseTextQualifier = UseTextQualifier
             clipFunctions.TextQualifier = TextQualifier
             rv = clipFunctions.ClipboardToDataTable
-            Dim IsTruncated = clipFunctions.IsDataTruncated
         Catch ex As Exception
             ReportError(ex, "Main.ClipboardToDatatable", CType(-1, GalteZa.DLLogger.LogSeverity_Enum))
         Finally
@@ -220,12 +219,12 @@ Module mdlMain
                     ' A Nothing address is treated as an unknown guid. It is logged, and the code
                     ' falls through to Return Nothing.
                     If srv.serverAddress Is Nothing Then
-                        WriteDebug("Invalid auto-connect guid sent: " & switchValue, CStr(8))
+                        WriteDebug("Invalid auto-connect guid sent: " & switchValue, "8")
                     Else
                         Return srv
                     End If
                 Else
-                    WriteDebug("Invalid auto-connect guid sent: " & switchValue, CStr(8))
+                    WriteDebug("Invalid auto-connect guid sent: " & switchValue, "8")
                 End If
             Else
                 Return Nothing
