@@ -23,27 +23,27 @@ Public Class DLDataTypeSelector
         Dim lastItem As String = ""
 
 
-        Dim mysqlDataType As New GalteZa.SqlLib.StructSQLDataType
+        Dim sqlDataType As New GalteZa.SqlLib.StructSQLDataType
         ' With no type set, default to NVARCHAR 255 so the loop can preselect it.
         If Me.CurrentDataType.DataType Is Nothing Then
-            Dim mydatatype2 As New GalteZa.SqlLib.StructSQLDataType
-            mydatatype2.DataType = "NVARCHAR"
-            mydatatype2.DataLength = 255
-            Me.CurrentDataType = mydatatype2
+            Dim defaultDataType As New GalteZa.SqlLib.StructSQLDataType
+            defaultDataType.DataType = "NVARCHAR"
+            defaultDataType.DataLength = 255
+            Me.CurrentDataType = defaultDataType
         End If
 
         For Each myDataType In SQLDataTypes
 
             ' Each .NET type maps to a SQL type with a length of 255.
-            mysqlDataType = SqlLib1.ConvertDataTableTypeToSQLTypeAndSize(myDataType, 255)
+            sqlDataType = SqlLib1.ConvertDataTableTypeToSQLTypeAndSize(myDataType, 255)
 
-            i = Me.cboDataTypes.Items.Add(mysqlDataType.DataType)
+            i = Me.cboDataTypes.Items.Add(sqlDataType.DataType)
 
             ' Only the matching type is selected, and it shows the current length rather than 255.
-            If mysqlDataType.DataType = Me.CurrentDataType.DataType Then
+            If sqlDataType.DataType = Me.CurrentDataType.DataType Then
                 Me.cboDataTypes.SelectedIndex = i
-                mysqlDataType.DataLength = Me.CurrentDataType.DataLength 'update existing field with the new datalength from form
-                Me.txtDataLength.Text = mysqlDataType.DataLength
+                sqlDataType.DataLength = Me.CurrentDataType.DataLength 'update existing field with the new datalength from form
+                Me.txtDataLength.Text = sqlDataType.DataLength
             End If
         Next
 

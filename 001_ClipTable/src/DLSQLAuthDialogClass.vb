@@ -47,7 +47,6 @@ Public Class DLSQLAuthDialogClass
         Dim aAllowedList() As Char
         aAllowedList = AllowedChars.ToCharArray ' Get our allowed char array to a string.
 
-        Dim GetString As String = TheString
         Dim iFoundPos, Looper As Integer
 
         Try
@@ -211,7 +210,6 @@ Public Class DLSQLAuthDialogClass
 
             dtResult.Rows.Clear()
 
-            Dim ShareFound As Boolean = False
             Dim dtRow As DataRow = Nothing
             Machines = objBL.GetMasterBrowseList()
             Dim thrdCheckPort() As Threading.Thread

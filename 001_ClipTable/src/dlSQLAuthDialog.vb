@@ -395,7 +395,6 @@ Public Class DLSQLAuthDialog
         Dim arrChars() As Char = AllowedChars.ToCharArray
 
         Dim r As Integer
-        Dim stTemp As String = TheString
         Try
 
             retTemp = 0
@@ -615,7 +614,7 @@ Public Class DLSQLAuthDialog
         Return TempTable
     End Function
 
-    Private Sub GetSqlServerList2()
+    Private Sub GetSqlServerList()
 
     End Sub
 
@@ -677,8 +676,7 @@ Public Class DLSQLAuthDialog
     End Sub
 
     Private Sub SetProtocolSelection()
-        Dim lProto As Integer
-        lProto = cboConnectionProtocol.Items.Add("Default")
+        cboConnectionProtocol.Items.Add("Default")
         cboConnectionProtocol.Items.Add("TCP/IP")
         cboConnectionProtocol.Items.Add("Named Pipes")
         cboConnectionProtocol.Items.Add("Shared Memory")
@@ -702,8 +700,7 @@ Public Class DLSQLAuthDialog
     ''' </summary>
     Private Sub lvServers_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles lvServers.DoubleClick
 
-        Dim tempServerName As String = lvServers.SelectedItems(0).Text
-        AddServerToComboList(tempServerName)
+        AddServerToComboList(lvServers.SelectedItems(0).Text)
 
         cboServerName.Text = lvServers.SelectedItems(0).Text
         tMain.SelectTab(0)
@@ -887,7 +884,6 @@ Public Class DLSQLAuthDialog
 
 
             WriteDebug("Testing Connection...")
-            Dim parent = Me.ParentForm
             Me.gWorking.Visible = True
             Me.gWorking.Active = True
             Me.btnTestConnection.Enabled = False
