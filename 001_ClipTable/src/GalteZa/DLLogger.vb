@@ -194,10 +194,8 @@ Public Class DLLogger
     Friend Function logFileSizeK() As Long
         Try
             Dim FInfo As FileInfo
-            Dim FSize As Long
             FInfo = New IO.FileInfo(logFilename)
-            FSize = CLng(FInfo.Length / 1024)
-            Return FSize
+            Return CLng(FInfo.Length / 1024)
         Catch ex As Exception
             Return 0
         End Try
@@ -208,16 +206,16 @@ Public Class DLLogger
     ''' sName as the source.
     ''' </summary>
     Public Sub ReportError(ByVal ex As Exception, Optional ByVal sName As String = "", Optional ByVal includeMsgBox As Boolean = False)
-        Dim MyName As String = ""
+        Dim msg As String = ""
         If sName = "" Then sName = ex.Source
         If sName <> "" Then
-            MyName = MyName & sName & "."
+            msg = msg & sName & "."
         End If
-        MyName = MyName & ex.Message.ToString
-        Me.WriteToLog(MyName.ToString, LogSeverity_Enum.LogSeverity_Error, ex.Source)
+        msg = msg & ex.Message
+        Me.WriteToLog(msg, LogSeverity_Enum.LogSeverity_Error, ex.Source)
 
         If includeMsgBox Then
-            MsgBox(MyName, MsgBoxStyle.Critical)
+            MsgBox(msg, MsgBoxStyle.Critical)
         End If
     End Sub
     Public Sub WriteDebug(ByVal message As String, Optional ByVal messageSource As String = "", Optional ByVal severity As LogSeverity_Enum = LogSeverity_Enum.LogSeverity_Verbose)

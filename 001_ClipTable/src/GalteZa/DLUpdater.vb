@@ -165,7 +165,7 @@ Public Class DLUpdater
     End Function
 
     Public Event DownloadProgress(ByVal prDone As Integer)
-    Public Event DownloadStarting(ByVal downloadedFile As String)
+    Public Event DownloadStarting(ByVal downloadUrl As String)
     Public Event DownloadCompleted(ByVal isSuccess As Boolean)
 
     Public Function downloadNewVersion() As Boolean
@@ -210,8 +210,8 @@ Public Class DLUpdater
         client.DownloadFileAsync(uri, localFile)
 
     End Sub
-    Private Sub DownloadCompletedCallback(ByVal ender As Object, ByVal e As System.ComponentModel.AsyncCompletedEventArgs)
-        CType(ender, System.Net.WebClient).Dispose()
+    Private Sub DownloadCompletedCallback(ByVal sender As Object, ByVal e As System.ComponentModel.AsyncCompletedEventArgs)
+        CType(sender, System.Net.WebClient).Dispose()
         RaiseEvent DownloadCompleted(e.Error Is Nothing AndAlso Not e.Cancelled)
 
     End Sub
@@ -220,8 +220,8 @@ Public Class DLUpdater
         RaiseEvent DownloadProgress(e.ProgressPercentage)
     End Sub
 
-    Public Sub New(ByVal _currentProductVersionString As String)
-        currentProductVersionString = _currentProductVersionString
+    Public Sub New(ByVal productVersion As String)
+        currentProductVersionString = productVersion
     End Sub
 End Class
 End Namespace

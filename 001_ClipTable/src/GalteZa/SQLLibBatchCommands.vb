@@ -70,10 +70,8 @@ Public Class SQLLibBatchCommands
 
 
         Dim node As SQLLibBatchCommands.BatchCommand
-        Dim suppliedBaseTN As TreeNode = BaseTN
         Dim LastKeyDependencies As TreeNode() = {}
-        Dim lastNode As String = ""
-        Dim expandedIndex As Integer = 0
+        Dim parentKey As String = ""
 
         Dim newTN As New TreeNode
         Try
@@ -82,7 +80,7 @@ Public Class SQLLibBatchCommands
                 node = stmt.Value
 
                 'setup variables for processing
-                lastNode = node.dependsOnDictionaryKey
+                parentKey = node.dependsOnDictionaryKey
 
                 ' make sure not recursively requeting a subkey that was asked for earlier.
                 If addSpecificKey = "" Then
@@ -93,7 +91,7 @@ Public Class SQLLibBatchCommands
                         'either add this one at level 0 (in this process)
                         'if its dependent on multiple subkeys,
 
-                        If lastNode Is Nothing Then
+                        If parentKey Is Nothing Then
                             'add if unique and no parents (highest level parent)
                             BaseTN.Nodes.Add(stmt.Key, stmt.Key)
 
@@ -102,7 +100,7 @@ Public Class SQLLibBatchCommands
                             'recurse into parent tree
 
 
-                                LastKeyDependencies = BaseTN.Nodes.Find(lastNode, True)
+                                LastKeyDependencies = BaseTN.Nodes.Find(parentKey, True)
                             ' Find searches all descendants by node name; only the first match is
                             ' used as the parent.
                             If LastKeyDependencies.Count > 0 Then
@@ -128,7 +126,7 @@ Public Class SQLLibBatchCommands
                                 ' Cleared so this loop goes back to placing every key.
                                 addSpecificKey = ""
 
-                                LastKeyDependencies = BaseTN.Nodes.Find(lastNode, True)
+                                LastKeyDependencies = BaseTN.Nodes.Find(parentKey, True)
                                 If LastKeyDependencies.Count > 0 Then
 
                                     ' after adding children for a given parent add node
@@ -139,7 +137,7 @@ Public Class SQLLibBatchCommands
 
                                     'recursion didnt work
                                     '!!!!!!!!!!!!!!!CYCLIC OR IMPOSSIBLE LINK!!!!!!!!!!!!!!!!!
-                                    Throw New Exception("Could not find Parent key: " & lastNode)
+                                    Throw New Exception("Could not find Parent key: " & parentKey)
                                 End If
 
                             End If
@@ -153,15 +151,15 @@ Public Class SQLLibBatchCommands
                 ElseIf stmt.Key = addSpecificKey Then
                     'Deals with only allowing up to ONE instance of a dictionary key..
 
-                    lastNode = node.dependsOnDictionaryKey
-                    If lastNode Is Nothing Then
+                    parentKey = node.dependsOnDictionaryKey
+                    If parentKey Is Nothing Then
                         'add if unique or no parents 
                         BaseTN.Nodes.Add(stmt.Key, stmt.Key)
                         addSpecificKey = ""
                         ' The requested key is placed, so leave the loop and return to the caller.
                         Exit Try
                     End If
-                    LastKeyDependencies = BaseTN.Nodes.Find(lastNode, True)
+                    LastKeyDependencies = BaseTN.Nodes.Find(parentKey, True)
 
                     If LastKeyDependencies.Count > 0 Then
 
@@ -190,7 +188,7 @@ Public Class SQLLibBatchCommands
                         addSpecificKey = ""
 
 
-                        LastKeyDependencies = BaseTN.Nodes.Find(lastNode, True)
+                        LastKeyDependencies = BaseTN.Nodes.Find(parentKey, True)
 
                         If LastKeyDependencies.Count > 0 Then
                             newTN = LastKeyDependencies(0)
@@ -200,7 +198,7 @@ Public Class SQLLibBatchCommands
                             '!!!!!!!!!!!!!!!CYCLIC OR IMPOSSIBLE LINK!!!!!!!!!!!!!!!!!
                             '!!!!!!!!!!!!!!!CYCLIC OR IMPOSSIBLE LINK!!!!!!!!!!!!!!!!!
                             'recursed level into parent which still had no parent.
-                            Throw New Exception("Could not find Parent key: " & lastNode)
+                            Throw New Exception("Could not find Parent key: " & parentKey)
 
                         End If
                     End If
@@ -225,12 +223,9 @@ Public Class SQLLibBatchCommands
         Dim SubKeyArray() As String
 
         Dim DTResultArray() As DataTable = Nothing
-        Dim asyncResult As IAsyncResult = Nothing
-
-        Dim asyncResultKeySerializeDict As New Dictionary(Of String, IAsyncResult)
         Dim SQLTextArray() As String
         Dim bcount As Integer = 0
-        Dim index2 As Integer = 0
+        Dim index As Integer = 0
 
         ' Starts empty so ReDim Preserve can grow it one element per pending statement.
         ReDim SQLTextArray(-1)
@@ -244,15 +239,15 @@ Public Class SQLLibBatchCommands
             ' that run SQL and are dependent on parent cmds outside the list
 
             'extract sub keys into array
-            For Each subkey2 In _BatchStatements
-                SubKeyArray(index2) = subkey2.Key
-                index2 += 1
+            For Each subkey In _BatchStatements
+                SubKeyArray(index) = subkey.Key
+                index += 1
             Next
 
-            For index2 = 0 To UBound(SubKeyArray)
+            For index = 0 To UBound(SubKeyArray)
                 'just collecting up the sql to fire
 
-                Dim bc As SQLLibBatchCommands.BatchCommand = _BatchStatements.Item(SubKeyArray(index2))
+                Dim bc As SQLLibBatchCommands.BatchCommand = _BatchStatements.Item(SubKeyArray(index))
                 If bc.BatchExecutionStatus = EnumBatchExecutionStatus.BatchExecutionStatusNew Then
                     'Add to list of sql to fire
                     ReDim Preserve SQLTextArray(bcount)
@@ -267,7 +262,7 @@ Public Class SQLLibBatchCommands
                 End If
                 ' BatchCommand is a Structure, so bc is a copy. Without writing it back, ExecIndex
                 ' is lost.
-                _BatchStatements.Item(SubKeyArray(index2)) = bc
+                _BatchStatements.Item(SubKeyArray(index)) = bc
 
             Next
 
@@ -278,7 +273,6 @@ Public Class SQLLibBatchCommands
             ' one call regardless of it.
             TreeNode = convertBatchStatementsToHierarchyTree(TreeNode, _BatchStatements)
 
-            BatchCommandTreeNode = New TreeNode
             BatchCommandTreeNode = TreeNode
 
             ' The returned tables are in the same order as SQLTextArray, which is what ExecIndex
@@ -287,9 +281,9 @@ Public Class SQLLibBatchCommands
 
 
 
-            For index2 = 0 To UBound(SubKeyArray)
+            For index = 0 To UBound(SubKeyArray)
                 'Update _batch statement table with results..
-                Dim bc As BatchCommand = _BatchStatements.Item(SubKeyArray(index2))
+                Dim bc As BatchCommand = _BatchStatements.Item(SubKeyArray(index))
                 ' -1 marks statements not run in this batch; they keep their earlier result and
                 ' status.
                 If bc.ExecIndex >= 0 Then
@@ -299,7 +293,7 @@ Public Class SQLLibBatchCommands
                     bc.RowsAffected = bc.DTResult.Rows.Count
                     ' Written back for the same reason as the copy above; otherwise the result is
                     ' discarded.
-                    BatchStatements.Item(SubKeyArray(index2)) = bc
+                    BatchStatements.Item(SubKeyArray(index)) = bc
 
                 End If
 

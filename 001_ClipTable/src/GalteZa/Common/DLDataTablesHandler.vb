@@ -102,18 +102,15 @@ Public Class DLDataTablesHandler
 
     Public Function SaveDataTableToDataTableFile(dt As DataTable, filename As String) As Boolean
         SaveDataTableToDataTableFile = False
-        Dim xmlData As structXmlSchemaData
 
-        xmlData = dataTableToXMLText(dt)
-
-        SaveDataTableToDataTableFile = SaveXMLDataToDataTableFile(xmlData, filename)
+        SaveDataTableToDataTableFile = SaveXMLDataToDataTableFile(dataTableToXMLText(dt), filename)
 
     End Function
 
     Public Function LoadXmlDataFromDataTableFile(filename As String) As structXmlSchemaData
         Dim reader As System.IO.StreamReader
         Dim gZipStream As System.IO.Compression.GZipStream
-        Dim xmlSchema As String = ""
+        Dim fileText As String = ""
 
         LoadXmlDataFromDataTableFile = Nothing
 
@@ -123,23 +120,21 @@ Public Class DLDataTablesHandler
             gZipStream = New System.IO.Compression.GZipStream(fStream, System.IO.Compression.CompressionMode.Decompress)
 
             reader = New StreamReader(gZipStream)
-            xmlSchema = reader.ReadToEnd
+            fileText = reader.ReadToEnd
             Dim dataPos As Long
-            dataPos = xmlSchema.IndexOf("<!data!>")
-            LoadXmlDataFromDataTableFile.xmlSchema = Left(xmlSchema, CInt(dataPos))
+            dataPos = fileText.IndexOf("<!data!>")
+            LoadXmlDataFromDataTableFile.xmlSchema = Left(fileText, CInt(dataPos))
             ' Takes everything after the marker, including the line break WriteLine put there. For 100
             ' characters with the marker at index 40, this keeps the last 100 - 48 = 52.
-            LoadXmlDataFromDataTableFile.xmlData = Right(xmlSchema, CInt(Len(xmlSchema) - (dataPos + 8)))
+            LoadXmlDataFromDataTableFile.xmlData = Right(fileText, CInt(Len(fileText) - (dataPos + 8)))
         End Using
     End Function
 
     Public Function LoadDataTableFromDataTableFile(filename As String) As DataTable
-        Dim dt As DataTable = New DataTable
         Dim xmlText As structXmlSchemaData
 
         xmlText = LoadXmlDataFromDataTableFile(filename)
-        dt = XMLTextToDataTable(xmlText)
-        Return dt
+        Return XMLTextToDataTable(xmlText)
 
     End Function
 
