@@ -24,7 +24,7 @@ Public Class DLDataGridViewExtender
     Protected Overrides Sub OnPaint(ByVal e As System.Windows.Forms.PaintEventArgs)
         MyBase.OnPaint(e)
     End Sub
-    Private Sub DataGridView1_MouseDown(sender As Object, e As MouseEventArgs) Handles Me.MouseDown
+    Private Sub DLDataGridViewExtender_MouseDown(sender As Object, e As MouseEventArgs) Handles Me.MouseDown
 
         Try
 
@@ -53,7 +53,7 @@ Public Class DLDataGridViewExtender
         End Try
     End Sub
 
-    Private Sub DataGridView1_ColumnHeaderMouseClick(sender As Object, e As DataGridViewCellMouseEventArgs) Handles Me.ColumnHeaderMouseClick
+    Private Sub DLDataGridViewExtender_ColumnHeaderMouseClick(sender As Object, e As DataGridViewCellMouseEventArgs) Handles Me.ColumnHeaderMouseClick
 
         Try
             Me.Columns(e.ColumnIndex).Selected = True
@@ -68,7 +68,7 @@ Public Class DLDataGridViewExtender
         Next
     End Sub
 
-    Private Sub DataGridView1_DataBindingComplete(sender As Object, e As System.Windows.Forms.DataGridViewBindingCompleteEventArgs) Handles Me.DataBindingComplete
+    Private Sub DLDataGridViewExtender_DataBindingComplete(sender As Object, e As System.Windows.Forms.DataGridViewBindingCompleteEventArgs) Handles Me.DataBindingComplete
         Dim col As DataGridViewColumn
         For Each col In Me.Columns
             col.SortMode = DataGridViewColumnSortMode.NotSortable
@@ -76,7 +76,7 @@ Public Class DLDataGridViewExtender
         Me.AutoResizeColumns()
     End Sub
 
-    Private Sub DataGridView1_ColumnAdded(sender As Object, e As DataGridViewColumnEventArgs) Handles Me.ColumnAdded
+    Private Sub DLDataGridViewExtender_ColumnAdded(sender As Object, e As DataGridViewColumnEventArgs) Handles Me.ColumnAdded
         If e.Column.SortMode <> DataGridViewColumnSortMode.NotSortable Then
 
             e.Column.SortMode = DataGridViewColumnSortMode.NotSortable
@@ -84,7 +84,7 @@ Public Class DLDataGridViewExtender
         End If
 
     End Sub
-    Private Sub DataGridView1_CellValidating(sender As Object, e As DataGridViewCellValidatingEventArgs) Handles Me.CellValidating
+    Private Sub DLDataGridViewExtender_CellValidating(sender As Object, e As DataGridViewCellValidatingEventArgs) Handles Me.CellValidating
         ' Widens the column before the DataRow takes the value, which it refuses past MaxLength.
         If AutoExtendFieldSize = True And TypeOf Me.DataSource Is DataTable Then
             Dim col As DataColumn = CType(Me.DataSource, DataTable).Columns(Me.Columns(e.ColumnIndex).DataPropertyName)
@@ -96,7 +96,7 @@ Public Class DLDataGridViewExtender
             End If
         End If
     End Sub
-    Private Sub DataGridView1_DataError(sender As Object, e As DataGridViewDataErrorEventArgs) Handles Me.DataError
+    Private Sub DLDataGridViewExtender_DataError(sender As Object, e As DataGridViewDataErrorEventArgs) Handles Me.DataError
         ReportError(e.Exception, "DataGrid.DataError", GalteZa.DLLogger.LogSeverity_Enum.LogSeverity_Error, True, Nothing)
     End Sub
     Private Sub RenameColumn()

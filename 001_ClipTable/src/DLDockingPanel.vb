@@ -142,7 +142,6 @@ Public Class DLDockingPanel
 
 
         ItterationStep = (EndValue - StartValue) / 10
-        Dim count As Integer = 1
         Dim Direction As Boolean
         If EndValue > StartValue Then Direction = True Else Direction = False
 
@@ -164,7 +163,6 @@ Public Class DLDockingPanel
                 ' EndValue once the decay has made them tiny.
                 If ItterationStep < 1 And ItterationStep >= 0 Then ItterationStep = 1
                 If ItterationStep > -1 And ItterationStep <= 0 Then ItterationStep = -1
-                count += 1
             Loop
         End If
     End Sub

@@ -182,16 +182,16 @@ Public Class DLSQLEditor
 
         Dim fPart As Single
         Dim fCurFont As Single = SQLText.Font.Size
-        Dim fLast As Single = CSng(0)
+        Dim fStep As Single = 0
 
         If bIn = False Then JumpSize = JumpSize * -1
-        fLast = JumpSize / 10
+        fStep = JumpSize / 10
         fCurFont = fCurFont + JumpSize
-        If fCurFont <= CSng(0) Or fCurFont >= 200 Then
+        If fCurFont <= 0 Or fCurFont >= 200 Then
             fCurFont = fCurFont - JumpSize
         End If
         If bAnimate Then
-            For fPart = SQLText.Font.Size To fCurFont Step fLast
+            For fPart = SQLText.Font.Size To fCurFont Step fStep
                 SQLText.Font = New Font(SQLText.Font.Name, _
                 fPart, SQLText.Font.Style, SQLText.Font.Unit)
             Next
@@ -223,7 +223,7 @@ Public Class DLSQLEditor
     End Sub
 
 #Region "Handle Events"
-    Public Sub DLSQLEditor_Keyup(ByVal sender As Object, _
+    Public Sub DLSQLEditor_KeyDown(ByVal sender As Object, _
                                   ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown, SQLText.KeyDown
 
         If e.Control And e.KeyCode = Keys.F11 Then
@@ -320,23 +320,23 @@ Public Class DLSQLEditor
 #End Region
     Private Function _SearchText(ByVal sText As String) As Integer
         Dim iFound As Integer
-        Dim iLength As Integer = 0
+        Dim iPos As Integer = 0
         iFound = 0
         Dim sAllText As String
         With SQLText
             sAllText = .Document.TextContent
             ' The search starts at the caret, so each Next moves on to the following match; after the
             ' last one it starts again from the top.
-            iLength = InStr(.ActiveTextAreaControl.TextArea.Caret.Offset + 1, sAllText, sText)
-            If iLength = 0 Then
-                iLength = InStr(sAllText, sText)
+            iPos = InStr(.ActiveTextAreaControl.TextArea.Caret.Offset + 1, sAllText, sText)
+            If iPos = 0 Then
+                iPos = InStr(sAllText, sText)
             End If
-            If iLength > 0 Then
+            If iPos > 0 Then
                 iFound = iFound + 1
                 ' Show the match: put the caret after it and select the found text (InStr counts
                 ' from 1).
-                .ActiveTextAreaControl.TextArea.Caret.Position = .Document.OffsetToPosition(iLength - 1 + Len(sText))
-                .ActiveTextAreaControl.SelectionManager.SetSelection(.Document.OffsetToPosition(iLength - 1), .Document.OffsetToPosition(iLength - 1 + Len(sText)))
+                .ActiveTextAreaControl.TextArea.Caret.Position = .Document.OffsetToPosition(iPos - 1 + Len(sText))
+                .ActiveTextAreaControl.SelectionManager.SetSelection(.Document.OffsetToPosition(iPos - 1), .Document.OffsetToPosition(iPos - 1 + Len(sText)))
             End If
         End With
         Return iFound

@@ -12,8 +12,8 @@ Public Class frmAbout
     Public Property ChangeLogFile As String = Application.StartupPath & "\ChangeLog.txt"
     Private IsUpgradeAvailable As Boolean = False
 
-    Private LogImageOriginal As Bitmap
-    Private LogImageHighlight As Bitmap
+    Private LogoImageOriginal As Bitmap
+    Private LogoImageHighlight As Bitmap
     Private WithEvents dlCommon As New GalteZa.Common.DLCommonFunctions
 
 
@@ -22,7 +22,7 @@ Public Class frmAbout
 
     Private cpu As Integer = 0
 
-    Private Sub btnOK_ButtonClick(sender As Object, e As EventArgs) Handles btnOK2.ButtonClick
+    Private Sub btnOK2_ButtonClick(sender As Object, e As EventArgs) Handles btnOK2.ButtonClick
         '
         '   Cancels the download of the latest version
         '
@@ -179,8 +179,8 @@ Public Class frmAbout
                 ChangeLogFile = Application.StartupPath & "\Text\ChangeLog.txt"
             End If
 
-            LogImageOriginal = PictureBox1.Image.Clone
-            LogImageHighlight = PictureBox3.Image
+            LogoImageOriginal = PictureBox1.Image.Clone
+            LogoImageHighlight = PictureBox3.Image
         Catch ex As Exception
             ReportError(ex, "About.New", DLLogger.LogSeverity_Enum.Error, False, Nothing)
         End Try
@@ -209,7 +209,7 @@ Public Class frmAbout
         _viewChangeLog()
     End Sub
 
-    Private Sub btnOK_ButtonClick(sender As Object, e As MouseEventArgs) Handles btnOK2.ButtonClick
+    Private Sub btnOK2_ButtonClick(sender As Object, e As MouseEventArgs) Handles btnOK2.ButtonClick
         'no code needed for the mouse event
     End Sub
 
@@ -238,7 +238,7 @@ Public Class frmAbout
                 IsAnimationUp = Not IsAnimationUp
             End If
 
-            PictureBox1.Image = fx.BlendImageFast(LogImageOriginal, LogImageHighlight, iAnim, Nothing)
+            PictureBox1.Image = fx.BlendImageFast(LogoImageOriginal, LogoImageHighlight, iAnim, Nothing)
 
         Catch ex As Exception
             ReportError(ex, "About.setLogoAnimation", DLLogger.LogSeverity_Enum.Error, False, Nothing)
@@ -246,7 +246,7 @@ Public Class frmAbout
     End Sub
 
 
-    Private Sub TimerAnimation_Tick(sender As Object, e As EventArgs) Handles TimerLogoAnimation.Tick
+    Private Sub TimerLogoAnimation_Tick(sender As Object, e As EventArgs) Handles TimerLogoAnimation.Tick
         '
         '   Every tick change logo
         '   between original and highlight using a blend effect

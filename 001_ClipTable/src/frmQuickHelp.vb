@@ -8,12 +8,12 @@ Public Class frmQuickHelp
 
     Public Sub ShowContent()
 
-        Dim TempString As String = Application.StartupPath + StartupObject
+        Dim pagePath As String = Application.StartupPath + StartupObject
         Try
-            WebBrowser1.Url = New Uri(TempString)
+            WebBrowser1.Url = New Uri(pagePath)
         Catch ex As Exception
             ' Mono's WebBrowser has no engine here; the window still opens, and the page stays beside the exe.
-            ReportError(ex, "frmQuickHelp.ShowContent " & TempString, GalteZa.DLLogger.LogSeverity_Enum.Warning)
+            ReportError(ex, "frmQuickHelp.ShowContent " & pagePath, GalteZa.DLLogger.LogSeverity_Enum.Warning)
         End Try
     End Sub
 
@@ -28,7 +28,7 @@ Public Class frmQuickHelp
         End Set
     End Property
 
-    Private Sub frmHelpScreen_Load(sender As System.Object, e As System.EventArgs) Handles Me.Load
+    Private Sub frmQuickHelp_Load(sender As System.Object, e As System.EventArgs) Handles Me.Load
         ShowContent()
     End Sub
 End Class
