@@ -310,8 +310,8 @@ Public Class DLCommonFunctions
         If UseTextQualifier AndAlso TextQualifier <> "" Then
             q = TextQualifier
         End If
-        Dim unquoted As New Regex(Regex.Escape(q) & ".*?" & Regex.Escape(q), RegexOptions.Singleline)
-        Dim lines As String() = unquoted.Replace(text.Substring(0, Math.Min(text.Length, 65536)), "").Split({rowDelimiter}, StringSplitOptions.RemoveEmptyEntries)
+        Dim quotedPart As New Regex(Regex.Escape(q) & ".*?" & Regex.Escape(q), RegexOptions.Singleline)
+        Dim lines As String() = quotedPart.Replace(text.Substring(0, Math.Min(text.Length, 65536)), "").Split({rowDelimiter}, StringSplitOptions.RemoveEmptyEntries)
         Dim lineCount As Integer = Math.Min(lines.Length, 50)
         Dim best As String = vbTab
         Dim bestConsistent As Boolean = False
