@@ -17,8 +17,7 @@ Namespace Global.UCRepository
 
         Public Sub New(ByVal logger As Object)
             InitializeComponent()
-            Dim repository As New UCRepository(logger, Nothing)
-            Items = repository.RepositoryItems
+            Items = New UCRepository(logger, Nothing).RepositoryItems
             Items.InitStandaloneConnection()
             LoadTree()
         End Sub
